@@ -1,0 +1,9 @@
+Partial Class IntelliSenseRichTextBox
+    Inherits System.Windows.Forms.RichTextBox
+
+    Private Sub InitializeComponent()
+        Me.SuspendLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+End Class
