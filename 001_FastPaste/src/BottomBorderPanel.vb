@@ -16,7 +16,7 @@ Friend Class BottomBorderPanel
       Me.InitializeComponent()
 
       ' Add any initialization after the InitializeComponent() call.
-      Me.Dock = DockStyle.Bottom
+      Me.Dock = System.Windows.Forms.DockStyle.Bottom
       Me.TabStop = False
    End Sub
 #End Region

@@ -3,6 +3,11 @@ Imports System.IO
 Imports System.ComponentModel
 
 ''' <summary>
+''' Handles MruList.ItemSelected: target names the file of the clicked entry.
+''' </summary>
+Friend Delegate Sub ItemSelectedHandler(ByVal sender As Object, ByVal target As FileTarget)
+
+''' <summary>
 ''' Implements a most recently used list.<br/>
 ''' Applications use MRU lists to provide quick access to documents and files recently opened by the user.<br/>
 ''' Specify the <see cref="MaximumLength"/> property for the number of items in the list,

@@ -113,7 +113,7 @@ Friend Module SettingsImporter
 
         For Each recentFile As String In recentFiles
             If Not String.IsNullOrEmpty(recentFile) Then
-                mainForm.MyMruManager.a(recentFile)
+                mainForm.MyMruManager.Add(recentFile)
             End If
         Next
 

@@ -121,6 +121,13 @@ Public Interface IEditor
     Event ContentChanged As System.EventHandler
     Sub Focus()
 End Interface
+''' <summary>
+''' An editor whose content has the type T.
+''' </summary>
+Public Interface IEditor(Of T)
+    Inherits IEditor
+    Shadows Property Content() As T
+End Interface
 End Namespace
 
 Namespace FastPaste.Utils

@@ -3,6 +3,7 @@ using System.Collections.Generic;
 
 using System.IO;
 using System.Globalization;
+using FastPaste.Ini;
 
 namespace STDL6Migrate
 {
@@ -33,14 +34,14 @@ namespace STDL6Migrate
                 }
             }
             IniFile ini = new IniFile(sFPINI);
-            if (ini.IniReadValue("FastPaste3", "AlreadyMigratedToFastPaste3") == "true")
+            if (ini.ReadValue("FastPaste3", "AlreadyMigratedToFastPaste3") == "true")
             {
                 return -1;
             }
 
             Dictionary<string, string> dictSTDLFiles = new Dictionary<string, string>();
-            string sDefaultProject = ini.IniReadValue("FastPaste", "DefaultProjectName");
-            string sDefaultProjectPath = ini.IniReadValue("FastPaste", "DefaultProjectPath");
+            string sDefaultProject = ini.ReadValue("FastPaste", "DefaultProjectName");
+            string sDefaultProjectPath = ini.ReadValue("FastPaste", "DefaultProjectPath");
             string sDefaultDB = Path.Combine(sDefaultProjectPath, sDefaultProject);
             if (!File.Exists(sDefaultDB) && OriginalInstallationPathUsed && File.Exists(Path.Combine(OriginalInstallationPath, sDefaultProject)))
                 sDefaultDB = Path.Combine(OriginalInstallationPath, sDefaultProject);
@@ -48,8 +49,8 @@ namespace STDL6Migrate
             ProcessFPFile(sDefaultDB, dictSTDLFiles, bDefaultDB);
             for (int i = 1; i <= 10; i++) // for each recent project
             {
-                ProcessFPFile(ini.IniReadValue("FastPaste", "RecentProject" + i.ToString(System.Globalization.CultureInfo.InvariantCulture)), dictSTDLFiles, false);
-                ProcessFPFile(ini.IniReadValue("FastProjects", "FastProject" + i.ToString(CultureInfo.InvariantCulture)), dictSTDLFiles, false);
+                ProcessFPFile(ini.ReadValue("FastPaste", "RecentProject" + i.ToString(System.Globalization.CultureInfo.InvariantCulture)), dictSTDLFiles, false);
+                ProcessFPFile(ini.ReadValue("FastProjects", "FastProject" + i.ToString(CultureInfo.InvariantCulture)), dictSTDLFiles, false);
             }
             if (OriginalInstallationPathUsed)
             {
@@ -70,33 +71,33 @@ namespace STDL6Migrate
                 return -1;
             }
 
-            ini.IniWriteValue("FastPaste3", "AlreadyMigratedToFastPaste3", "true");
+            ini.WriteValue("FastPaste3", "AlreadyMigratedToFastPaste3", "true");
             ini = new IniFile(sMyDocs);
 
 
             if (dictSTDLFiles.ContainsKey(sDefaultDB))
             {
-                ini.IniWriteValue("FastPaste", "DefaultProjectName", Path.GetFileName(dictSTDLFiles[sDefaultDB]));
-                ini.IniWriteValue("FastPaste", "DefaultProjectPath", Path.GetDirectoryName(dictSTDLFiles[sDefaultDB]));
+                ini.WriteValue("FastPaste", "DefaultProjectName", Path.GetFileName(dictSTDLFiles[sDefaultDB]));
+                ini.WriteValue("FastPaste", "DefaultProjectPath", Path.GetDirectoryName(dictSTDLFiles[sDefaultDB]));
             }
             for (int i = 1; i <= 10; i++) // for each recent project
             {
-                string s = ini.IniReadValue("FastPaste", "RecentProject" + i.ToString(System.Globalization.CultureInfo.InvariantCulture));
+                string s = ini.ReadValue("FastPaste", "RecentProject" + i.ToString(System.Globalization.CultureInfo.InvariantCulture));
                 if (!string.IsNullOrEmpty(s))
                 {
                     foreach (string sKey in dictSTDLFiles.Keys)
                     {
                         if (sKey.ToUpperInvariant() == s.ToUpperInvariant())
-                            ini.IniWriteValue("FastPaste", "RecentProject" + i.ToString(System.Globalization.CultureInfo.InvariantCulture), dictSTDLFiles[sKey]);
+                            ini.WriteValue("FastPaste", "RecentProject" + i.ToString(System.Globalization.CultureInfo.InvariantCulture), dictSTDLFiles[sKey]);
                     }
                 }
-                s = ini.IniReadValue("FastProjects", "FastProject" + i.ToString(System.Globalization.CultureInfo.InvariantCulture));
+                s = ini.ReadValue("FastProjects", "FastProject" + i.ToString(System.Globalization.CultureInfo.InvariantCulture));
                 if (!string.IsNullOrEmpty(s))
                 {
                     foreach (string sKey in dictSTDLFiles.Keys)
                     {
                         if (sKey.ToUpperInvariant() == s.ToUpperInvariant())
-                            ini.IniWriteValue("FastProjects", "FastProject" + i.ToString(System.Globalization.CultureInfo.InvariantCulture), dictSTDLFiles[sKey]);
+                            ini.WriteValue("FastProjects", "FastProject" + i.ToString(System.Globalization.CultureInfo.InvariantCulture), dictSTDLFiles[sKey]);
                     }
                 }
             }

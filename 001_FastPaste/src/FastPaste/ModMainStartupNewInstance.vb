@@ -72,10 +72,10 @@ Public MustInherit Class modMainStartupNewInstance
         ' Remember if we exited ok last time, and set the flag to false this time,
         ' since if we exit ok this time, it is set to True again on shutdown
         Dim exitedOk = My.Settings.Application_ExitedOk
-        ' The previous value is read first. It becomes True again only in OnApplicationShutdown,
-        ' so a crash leaves it False for the next start.
+        ' The previous value is read first and handed on. The flag becomes True again only in
+        ' OnApplicationShutdown, so a crash leaves it False for the next start.
         My.Settings.Application_ExitedOk = False
-        modError.Initialize(My.Settings.Application_ExitedOk)
+        modError.Initialize(exitedOk)
 
 
         ' ---------------------------------------------------------------------
@@ -135,7 +135,7 @@ Public MustInherit Class modMainStartupNewInstance
         ' Attached before the wait, so a completion during the loop sets workerDone.
         AddHandler modMain.frmMainInstance.OpenProjectBackgroundWorker.RunWorkerCompleted, onProjectsOpened
 
-        modMain.frmMainInstance.bz()
+        modMain.frmMainInstance.OpenStartupProject()
 
         Do Until workerDone OrElse splashTimerTotal >= timeToWait
             System.Threading.Thread.Sleep(splashTimerInterval)

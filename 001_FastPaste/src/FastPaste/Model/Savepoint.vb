@@ -674,7 +674,7 @@ Namespace FastPaste.Model
 
 		Public Shared Function GetDefaultProjectPath() As String
 			If String.IsNullOrEmpty(Settings.QuickLoad_DefaultProject) Then
-				Dim projectPath As String = SafeGetFolderPath(Environment.SpecialFolder.MyDocuments)
+				Dim projectPath As String = modFiles.SafeGetFolderPath(Environment.SpecialFolder.MyDocuments)
 
 				Return Path.Combine(Path.Combine(projectPath, "FastPaste"), "Default.fastpaste")
 			Else

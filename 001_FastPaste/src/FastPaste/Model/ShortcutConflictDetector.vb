@@ -115,8 +115,8 @@ Namespace FastPaste.Model
                 cfDetected = False
                 ' With no shortcut, every check above returns NoConflict, so the error is cleared.
                 If Me.DetectGlobalHotkeysConflict AndAlso inf IsNot Nothing Then
-                    Dim kmed As New GlobalHotkeyChecker(inf)
-                    If kmed.IsSupportRegister(onControl) = False Then
+                    Dim kmed As New Tellenia.Interop.Hotkey(inf)
+                    If kmed.CanRegister(onControl) = False Then
                         If ignoringConflictsWithMyOwns = False Then
                             Me.SetError(onControl, "CannotBecauseConflictBroadcast")
                             cfDetected = True

@@ -13,7 +13,7 @@ Public Class AbstractForm
             MyBase.OnExtraUnhandledException(sender, args)
             Exit Sub
         End If
-        HandleException(CType(args.ExceptionObject, SystemException), StringTable.LookupString(17409))
+        modError.HandleException(CType(args.ExceptionObject, SystemException), StringTable.LookupString(17409))
     End Sub
 
 End Class

@@ -281,7 +281,6 @@ Partial Class ClipDetailForm
         '
         'MyShortcutConflictDetector
         '
-        Me.MyShortcutConflictDetector.BlinkRate = 0
         Me.MyShortcutConflictDetector.BlinkStyle = System.Windows.Forms.ErrorBlinkStyle.NeverBlink
         Me.MyShortcutConflictDetector.ContainerControl = Me
         Me.MyShortcutConflictDetector.DisplayControl = Me.ShortcutTextBox

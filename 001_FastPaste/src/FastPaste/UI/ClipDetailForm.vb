@@ -116,7 +116,7 @@ Public Class ClipDetailForm
             End If
             EditorPanel.Controls.Add(newEditor)
             Dim uc As System.Windows.Forms.UserControl = TryCast(newEditor, System.Windows.Forms.UserControl)
-            If Not (uc Is Nothing) Then uc.Dock = DockStyle.Fill
+            If Not (uc Is Nothing) Then uc.Dock = System.Windows.Forms.DockStyle.Fill
             ' Editor is assigned before Content so that ContentChanged from the new editor is
             ' handled by this form.
             Me.Editor = newEditor
@@ -203,6 +203,23 @@ Public Class ClipDetailForm
         End If
         DataBindings.Add("KeepSize", My.Settings, "ClipDetailForm_KeepSize", True, DataSourceUpdateMode.OnPropertyChanged)
         DataBindings.Add("KeepLocation", My.Settings, "ClipDetailForm_KeepLocation", True, DataSourceUpdateMode.OnPropertyChanged)
+    End Sub
+
+    ''' <summary>
+    ''' Bound to the setting ClipDetailForm_KeepSize: when set, the size the dialog closes with is
+    ''' the size it opens with next time.
+    ''' </summary>
+    Public Property KeepSize As Boolean = False
+
+    ''' <summary>
+    ''' Bound to the setting ClipDetailForm_KeepLocation: when set, the dialog opens next time where
+    ''' it was closed.
+    ''' </summary>
+    Public Property KeepLocation As Boolean = False
+
+    Private Sub ClipDetailForm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        If KeepSize Then My.Settings.ClipDetailForm_Size = Me.Size
+        If KeepLocation Then My.Settings.ClipDetailForm_Location = Me.Location
     End Sub
 
     Private Sub ClipDetailForm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown

@@ -21,7 +21,7 @@ Public Class ContactForm
     End Sub
 
     Private Sub btnSend_Click(sender As Object, e As EventArgs) Handles btnSend.Click
-        If Not EmailValidator.ValidateEmailAddress(txtEmail.Text) Then
+        If Not EmailValidator.IsMailLink(txtEmail.Text) Then
             MsgBox("Invalid email address.", MsgBoxStyle.Exclamation)
             txtEmail.Focus()
             Return

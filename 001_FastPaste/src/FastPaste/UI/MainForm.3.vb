@@ -75,7 +75,7 @@ Partial Public Class MainForm
 
         Dim ret As DialogResult = form.ShowDialog(Me)
 
-        bo()
+        _hotkeyRegistrarPrimary.EnableAll()
 
         _hotkeyRegistrarSecondary.EnableAll()
 
@@ -226,6 +226,7 @@ Partial Public Class MainForm
         ' The MRU entry and the dirty flag are updated only when Save succeeds.
         If CurrentProject.Save(Nothing) Then
             MyMruManager.Add(CurrentProject.File.FullName)
+            MyMruManager.Save()
             CurrentProject.IsDirty = False
         End If
         Me.RefreshTitleBar()
@@ -330,7 +331,7 @@ Partial Public Class MainForm
         ' keeps the button disabled.
         MakeProjectDefaultBarButtonItem.Enabled = hasFile
 
-        bp()
+        BindClipHotkeys()
     End Sub
 
     Private Sub LoadProjectInBackground(sender As Object, e As DoWorkEventArgs)
@@ -403,6 +404,7 @@ Partial Public Class MainForm
         project.IsDirty = False
         If project.File IsNot Nothing Then
             MyMruManager.Add(project.File.FullName)
+            MyMruManager.Save()
         End If
 
         ' FastPaste_2 projects are re-saved straight away. Save errors are swallowed so the
@@ -559,7 +561,8 @@ Partial Public Class MainForm
             ' Long entries keep the first 47 characters and then the ellipsis resource. Newlines
             ' were already flattened so each entry stays on one line.
             If s.Length > strLen Then s = s.Substring(0, strLen - 3) + My.Resources.ellipses_caracter
-            Dim mi As New ToolStripMenuItem(s, My.Resources.Copy_16, AddressOf OnCopyClick)
+            Dim handler As New ClipCopyPasteHandler(Nothing) With {.Item = item}
+            Dim mi As New ToolStripMenuItem(s, My.Resources.Copy_16, AddressOf handler.OnCopyPasteClick)
             mic.Add(mi)
         Next
     End Sub
@@ -579,7 +582,8 @@ Partial Public Class MainForm
             Dim bi As New DevExpress.XtraBars.BarButtonItem()
             bi.Caption = s
             bi.Glyph = My.Resources.Copy_16
-            AddHandler bi.ItemClick, AddressOf OnCopyClick2
+            Dim handler As New ClipPasteItemHandler(Nothing) With {.Item = item}
+            AddHandler bi.ItemClick, AddressOf handler.OnPasteClick
             mic.Add(bi)
             retVal = True
         Next

@@ -33,7 +33,7 @@ Partial Public Class MainForm
         ClipTable.Columns = Convert.ToInt32(Settings.Options_ClipGrid_Columns)
         ClipTable.ResumeLayout()
 
-        cb()
+        ApplyGridLayout()
 
         RedrawHelper.EnableRedraw(ClipTable)
         RemoveWaitCursor()
@@ -52,14 +52,14 @@ Partial Public Class MainForm
     Private Sub OnLayoutSettingsChanged(sender As Object, args As SettingsChangedEventArgs)
         ShowWaitCursor(False)
         RedrawHelper.DisableRedraw(ClipTable)
-        cb()
+        ApplyGridLayout()
         RedrawHelper.EnableRedraw(ClipTable)
         RemoveWaitCursor()
         ClipTable.Refresh()
     End Sub
 
     Private Sub OnReloadSettingsChanged(sender As Object, e As SettingsChangedEventArgs)
-        ca()
+        ApplyHotkeySettings()
     End Sub
 #End Region
 
@@ -85,7 +85,7 @@ Partial Public Class MainForm
 
         Public Sub OnMenuItemClick(s As Object, args As ItemClickEventArgs)
             ' The owning form is passed as the sender, not the clicked menu item.
-            Me.Owner.bg(Me.Owner, New FileTarget(Me.MenuName))
+            Me.Owner.OnRecentProjectSelected(Me.Owner, New FileTarget(Me.MenuName))
         End Sub
     End Class
 

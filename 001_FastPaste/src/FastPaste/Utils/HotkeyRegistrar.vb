@@ -7,10 +7,10 @@ Namespace FastPaste.Utils
 ''' its handlers back.
 ''' </summary>
 Public Class HotkeyRegistrar
-    Implements IEnumerable(Of GlobalHotkeyChecker)
+    Implements IEnumerable(Of Tellenia.Interop.Hotkey)
 
     Private ReadOnly _Control As Control = Nothing
-    Private ReadOnly _hotkeys As IDictionary(Of String, GlobalHotkeyChecker) = New Dictionary(Of String, GlobalHotkeyChecker)
+    Private ReadOnly _hotkeys As IDictionary(Of String, Tellenia.Interop.Hotkey) = New Dictionary(Of String, Tellenia.Interop.Hotkey)
     Private ReadOnly _pressedHandlers As IDictionary(Of String, IList(Of HotkeyPressedEventHandler)) = New Dictionary(Of String, IList(Of HotkeyPressedEventHandler))
 
     Public Sub New(control As Control)
@@ -25,29 +25,29 @@ Public Class HotkeyRegistrar
     Public Function Register(hotkeyName As String, keyinfo As Tellenia.Utils.KeyInfo) As Boolean
         If _hotkeys.ContainsKey(hotkeyName) Then
             'We already registered this hotkey, check it's key combination
-            Dim hotkey As GlobalHotkeyChecker = _hotkeys(hotkeyName)
+            Dim hotkey As Tellenia.Interop.Hotkey = _hotkeys(hotkeyName)
             ' Same combination: the existing object is reused, so Handle_HotkeyPressed is not
             ' subscribed to it a second time.
             If hotkey.KeyInfo.Equals(keyinfo) Then
                 'The same - just re-enable the hotkey and return
-                hotkey.RegisterHotKey(_Control)
+                hotkey.Register(_Control)
                 Return hotkey.Registered
             Else
                 'Hotkey modified...
                 'Disable existing hotkey and remove it from the list
-                hotkey.UnregisterHotkey()
+                hotkey.Unregister()
                 _hotkeys.Remove(hotkeyName)
             End If
         End If
 
         'Create new hotkey object
-        Dim ahk As New GlobalHotkeyChecker(keyinfo)
+        Dim ahk As New Tellenia.Interop.Hotkey(keyinfo)
         ' Subscribed before registration, so the first press is already routed by name.
-        AddHandler ahk.HotkeyPressed, AddressOf Handle_HotkeyPressed
+        AddHandler ahk.Pressed, AddressOf Handle_HotkeyPressed
         _hotkeys.Add(hotkeyName, ahk)
 
         'Register a new hotkey
-        ahk.RegisterHotKey(_Control)
+        ahk.Register(_Control)
         Return ahk.Registered
     End Function
 
@@ -63,7 +63,7 @@ Public Class HotkeyRegistrar
         End If
 
         If Not _hotkeys.ContainsKey(hotkeyName) Then Return False
-        _hotkeys(hotkeyName).UnregisterHotkey()
+        _hotkeys(hotkeyName).Unregister()
 
         _hotkeys.Remove(hotkeyName)
         Return True
@@ -74,8 +74,8 @@ Public Class HotkeyRegistrar
     ''' dictionary is never changed while it is being enumerated.
     ''' </summary>
     Public Sub UnregisterAll(Optional removeHandlers As Boolean = False)
-        For Each hotkeyName As KeyValuePair(Of String, GlobalHotkeyChecker) In _hotkeys
-            hotkeyName.Value.UnregisterHotkey()
+        For Each hotkeyName As KeyValuePair(Of String, Tellenia.Interop.Hotkey) In _hotkeys
+            hotkeyName.Value.Unregister()
         Next
 
         _hotkeys.Clear()
@@ -89,14 +89,14 @@ Public Class HotkeyRegistrar
     ''' Names and key combinations are kept, so EnableAll can register the same combinations again.
     ''' </summary>
     Public Sub DisableAll()
-        For Each hotkey As GlobalHotkeyChecker In _hotkeys.Values
-            hotkey.UnregisterHotkey()
+        For Each hotkey As Tellenia.Interop.Hotkey In _hotkeys.Values
+            hotkey.Unregister()
         Next
     End Sub
 
     Public Sub EnableAll()
-        For Each hotkey As GlobalHotkeyChecker In _hotkeys.Values
-            hotkey.RegisterHotKey(_Control)
+        For Each hotkey As Tellenia.Interop.Hotkey In _hotkeys.Values
+            hotkey.Register(_Control)
         Next
     End Sub
 
@@ -116,14 +116,14 @@ Public Class HotkeyRegistrar
         Dim hotkeyName As String = Nothing
         ' If the sender is no longer in the dictionary, hotkeyName stays Nothing. No handler runs,
         ' and Handled keeps the default of the new args.
-        For Each hotkey As KeyValuePair(Of String, GlobalHotkeyChecker) In _hotkeys
+        For Each hotkey As KeyValuePair(Of String, Tellenia.Interop.Hotkey) In _hotkeys
             If sender.Equals(hotkey.Value) Then
                 hotkeyName = hotkey.Key
                 Exit For
             End If
         Next
 
-        Dim hpea As New HotkeyPressedEventArgs(DirectCast(sender, GlobalHotkeyChecker), hotkeyName)
+        Dim hpea As New HotkeyPressedEventArgs(DirectCast(sender, Tellenia.Interop.Hotkey), hotkeyName)
 
         'Dispatch the event to registered handlers
         If hotkeyName IsNot Nothing AndAlso _pressedHandlers.ContainsKey(hotkeyName) Then
@@ -140,7 +140,7 @@ Public Class HotkeyRegistrar
 
 #Region "IEnumerable members"
 
-    Public Function GetEnumerator() As IEnumerator(Of GlobalHotkeyChecker) Implements IEnumerable(Of GlobalHotkeyChecker).GetEnumerator
+    Public Function GetEnumerator() As IEnumerator(Of Tellenia.Interop.Hotkey) Implements IEnumerable(Of Tellenia.Interop.Hotkey).GetEnumerator
         Return _hotkeys.Values.GetEnumerator
     End Function
 
@@ -163,13 +163,13 @@ End Class
 Public Class HotkeyPressedEventArgs
     Inherits HandledEventArgs
 
-    Public Sub New(hotkey As GlobalHotkeyChecker, hotkeyName As String)
+    Public Sub New(hotkey As Tellenia.Interop.Hotkey, hotkeyName As String)
         _hotkey = hotkey
         _hotkeyName = hotkeyName
     End Sub
 
-    Private _hotkey As GlobalHotkeyChecker = Nothing
-    Public ReadOnly Property Hotkey As GlobalHotkeyChecker
+    Private _hotkey As Tellenia.Interop.Hotkey = Nothing
+    Public ReadOnly Property Hotkey As Tellenia.Interop.Hotkey
         Get
             Return _hotkey
         End Get

@@ -1653,5 +1653,311 @@ Namespace My.Resources
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to Cha&amp;nge License.
+        '''</summary>
+        Friend ReadOnly Property Cha_nge_License() As String
+            Get
+                Return ResourceManager.GetString("Cha_nge_License", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to -.
+        '''</summary>
+        Friend ReadOnly Property dash() As String
+            Get
+                Return ResourceManager.GetString("dash", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to day(s) ago].
+        '''</summary>
+        Friend ReadOnly Property day_s__ago_invariant__end() As String
+            Get
+                Return ResourceManager.GetString("day_s__ago_invariant__end", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to Default Project Not Found.
+        '''</summary>
+        Friend ReadOnly Property Default_Project_Not_Found() As String
+            Get
+                Return ResourceManager.GetString("Default_Project_Not_Found", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to {0}. {1}.
+        '''</summary>
+        Friend ReadOnly Property DISPLAY_FORMAT() As String
+            Get
+                Return ResourceManager.GetString("DISPLAY_FORMAT", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to ....
+        '''</summary>
+        Friend ReadOnly Property ellipses_caracter() As String
+            Get
+                Return ResourceManager.GetString("ellipses_caracter", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to Enter L&amp;icense.
+        '''</summary>
+        Friend ReadOnly Property Enter_L_icense() As String
+            Get
+                Return ResourceManager.GetString("Enter_L_icense", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to Error Opening Project.
+        '''</summary>
+        Friend ReadOnly Property Error_Opening_Project() As String
+            Get
+                Return ResourceManager.GetString("Error_Opening_Project", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to Gathering Hotkey.
+        '''</summary>
+        Friend ReadOnly Property Gathering_Hotkey() As String
+            Get
+                Return ResourceManager.GetString("Gathering_Hotkey", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to ].
+        '''</summary>
+        Friend ReadOnly Property invariant__end() As String
+            Get
+                Return ResourceManager.GetString("invariant__end", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to No Opened Project.
+        '''</summary>
+        Friend ReadOnly Property No_Opened_Project() As String
+            Get
+                Return ResourceManager.GetString("No_Opened_Project", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to No opened project can be closed..
+        '''</summary>
+        Friend ReadOnly Property No_opened_project_can_be_closed_() As String
+            Get
+                Return ResourceManager.GetString("No_opened_project_can_be_closed_", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to Opening.
+        '''</summary>
+        Friend ReadOnly Property Opening() As String
+            Get
+                Return ResourceManager.GetString("Opening", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to Project Conversion Warning.
+        '''</summary>
+        Friend ReadOnly Property Project_Conversion_Warning() As String
+            Get
+                Return ResourceManager.GetString("Project_Conversion_Warning", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to Project Decryption Successful.
+        '''</summary>
+        Friend ReadOnly Property Project_Decryption_Successful() As String
+            Get
+                Return ResourceManager.GetString("Project_Decryption_Successful", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to Project Encryption Successful.
+        '''</summary>
+        Friend ReadOnly Property Project_Encryption_Successful() As String
+            Get
+                Return ResourceManager.GetString("Project_Encryption_Successful", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to [blank].
+        '''</summary>
+        Friend ReadOnly Property space_caracter() As String
+            Get
+                Return ResourceManager.GetString("space_caracter", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to [License expired.
+        '''</summary>
+        Friend ReadOnly Property start_invariant__License_expired() As String
+            Get
+                Return ResourceManager.GetString("start_invariant__License_expired", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to [License expired 1 day ago].
+        '''</summary>
+        Friend ReadOnly Property start_invariant__License_expired_1_day_ago_invariant__end() As String
+            Get
+                Return ResourceManager.GetString("start_invariant__License_expired_1_day_ago_invariant__end", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to [License Expired!].
+        '''</summary>
+        Friend ReadOnly Property start_invariant__License_Expired__invariant__end() As String
+            Get
+                Return ResourceManager.GetString("start_invariant__License_Expired__invariant__end", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to [Non-Commercial use only].
+        '''</summary>
+        Friend ReadOnly Property start_invariant__Non_Commercial_use_only() As String
+            Get
+                Return ResourceManager.GetString("start_invariant__Non_Commercial_use_only", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to [.
+        '''</summary>
+        Friend ReadOnly Property start_invariant__project() As String
+            Get
+                Return ResourceManager.GetString("start_invariant__project", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to The current version of the program does not support project encryption. Do you want to upgrade to a higher edition?.
+        '''</summary>
+        Friend ReadOnly Property The_current_version_of() As String
+            Get
+                Return ResourceManager.GetString("The_current_version_of", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to The default project was not found:.
+        '''</summary>
+        Friend ReadOnly Property The_default_project() As String
+            Get
+                Return ResourceManager.GetString("The_default_project", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to The new project is open.
+        '''</summary>
+        Friend ReadOnly Property The_new_project_is_open() As String
+            Get
+                Return ResourceManager.GetString("The_new_project_is_open", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to The project.
+        '''</summary>
+        Friend ReadOnly Property The_project() As String
+            Get
+                Return ResourceManager.GetString("The_project", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to The project was loaded successfully.
+        '''</summary>
+        Friend ReadOnly Property The_project_was_loaded_succ() As String
+            Get
+                Return ResourceManager.GetString("The_project_was_loaded_succ", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to The project was not decrypted.
+        '''</summary>
+        Friend ReadOnly Property The_project_was_not_decrypte() As String
+            Get
+                Return ResourceManager.GetString("The_project_was_not_decrypte", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to The project was saved successfully.
+        '''</summary>
+        Friend ReadOnly Property The_project_was_saved_suc() As String
+            Get
+                Return ResourceManager.GetString("The_project_was_saved_suc", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to The trial version does not support project encryption. Do you want to buy a license?.
+        '''</summary>
+        Friend ReadOnly Property The_trial_version_does_not_su() As String
+            Get
+                Return ResourceManager.GetString("The_trial_version_does_not_su", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to This project is created with an older version of the program. It is converted to the current format when it is saved..
+        '''</summary>
+        Friend ReadOnly Property This_project_is_created_with() As String
+            Get
+                Return ResourceManager.GetString("This_project_is_created_with", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to was successfully decrypted..
+        '''</summary>
+        Friend ReadOnly Property was_successfully_decrypted_() As String
+            Get
+                Return ResourceManager.GetString("was_successfully_decrypted_", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to was successfully encrypted. You need its password to open it again..
+        '''</summary>
+        Friend ReadOnly Property was_successfully_encrypted__You_() As String
+            Get
+                Return ResourceManager.GetString("was_successfully_encrypted__You_", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to was successfully opened.
+        '''</summary>
+        Friend ReadOnly Property was_successfully_opened() As String
+            Get
+                Return ResourceManager.GetString("was_successfully_opened", resourceCulture)
+            End Get
+        End Property
     End Module
 End Namespace

@@ -371,6 +371,55 @@ Partial Public Class ApplicationBar
         h(r)
     End Sub
 
+    ''' <summary>
+    ''' Docks the bar at its edge with the width (left and right) or height (top and bottom) of r:
+    ''' the shell is asked for the place, the answer keeps that size, the place is reserved and the
+    ''' form moved there.
+    ''' </summary>
+    Private Sub h(ByVal r As Rectangle)
+        Dim edge As DockStyle = Dock
+        Dim width As Integer = r.right - r.left
+        Dim height As Integer = r.bottom - r.top
+        Dim screenBounds As System.Drawing.Rectangle = Screen.FromHandle(Registree.Handle).Bounds
+
+        Select Case edge
+            Case DockStyle.Left, DockStyle.Right
+                r.top = screenBounds.Top
+                r.bottom = screenBounds.Bottom
+                If edge = DockStyle.Left Then
+                    r.left = screenBounds.Left
+                Else
+                    r.left = screenBounds.Right - width
+                End If
+                r.right = r.left + width
+            Case Else
+                r.left = screenBounds.Left
+                r.right = screenBounds.Right
+                If edge = DockStyle.Top Then
+                    r.top = screenBounds.Top
+                Else
+                    r.top = screenBounds.Bottom - height
+                End If
+                r.bottom = r.top + height
+        End Select
+
+        QueryPosition(r, edge)
+        Select Case edge
+            Case DockStyle.Left
+                r.right = r.left + width
+            Case DockStyle.Right
+                r.left = r.right - width
+            Case DockStyle.Top
+                r.bottom = r.top + height
+            Case DockStyle.Bottom
+                r.top = r.bottom - height
+        End Select
+        SetPosition(r, edge)
+
+        mLocationToMoveFromCode = New Point(r.left, r.top)
+        Registree.Bounds = New System.Drawing.Rectangle(r.left, r.top, r.right - r.left, r.bottom - r.top)
+    End Sub
+
 
     ''' <summary>
     ''' Passes WM_ACTIVATE on to the shell, which appbars are expected to do.

@@ -222,7 +222,7 @@ Public Class MainFormActions
 
         ' An open modal dialog, if one is found, is brought forward instead, since the form behind
         ' it takes no input while it is open.
-        Dim frmActiveDialog As Form = FindActiveModalForm(frmToShow)
+        Dim frmActiveDialog As Form = modWindowInfo.FindActiveModalForm(frmToShow)
 
         If frmActiveDialog IsNot Nothing Then
             NativeWindowApi.SetForegroundWindow(frmActiveDialog)

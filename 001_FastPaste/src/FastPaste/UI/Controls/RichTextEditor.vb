@@ -4,7 +4,7 @@ Imports System.IO
 
 Namespace FastPaste.UI.Controls
 Partial Public Class RichTextEditor
-    Implements Interfaces.IEditor(Of String)
+    Implements IEditor(Of String)
     Dim SupportedExt As Object() = {New Object() {"RTF文本", "*.rtf"}, New Object() {"TEXT文件", "*.txt"}}
     ''' <summary>
     ''' Scratch box used only by Content; it is never added to Controls.
@@ -32,13 +32,13 @@ Partial Public Class RichTextEditor
         OpenFileDialog.Filter = String.Format("所有支持文件|{0}|所有文件|*.*", strFilter2)
     End Sub
 
-    Public ReadOnly Property EditorToolStrip As ToolStrip Implements Interfaces.IEditor.EditorToolStrip
+    Public ReadOnly Property EditorToolStrip As ToolStrip Implements IEditor.EditorToolStrip
         Get
             Return Me.CommandToolStrip
         End Get
     End Property
 
-    Public Sub Focus() Implements Interfaces.IEditor.Focus
+    Public Sub Focus() Implements IEditor.Focus
         Me.ContentRichTextBox.Focus()
     End Sub
 
@@ -85,7 +85,7 @@ Partial Public Class RichTextEditor
         RaiseEvent ContentChanged(Me, e)
     End Sub
     Public Event ContentChanged As EventHandler _
-        Implements Interfaces.IEditor(Of String).ContentChanged
+        Implements IEditor(Of String).ContentChanged
     
     ''' <summary>
     ''' This also handles TextChanged, so undo and redo follow edits as well as caret moves.
@@ -263,13 +263,13 @@ Partial Public Class RichTextEditor
     End Sub
 
 #Region "实现IEditor接口"
-    Public ReadOnly Property IsValid() As Boolean Implements FastPaste.UI.Controls.Interfaces.IEditor.IsValid
+    Public ReadOnly Property IsValid() As Boolean Implements FastPaste.UI.Controls.IEditor.IsValid
         Get
             Return True
         End Get
     End Property
 
-    Public Property Content() As String Implements FastPaste.UI.Controls.Interfaces.IEditor(Of String).Content
+    Public Property Content() As String Implements FastPaste.UI.Controls.IEditor(Of String).Content
         Get
             ' An empty editor yields Nothing rather than an empty RTF document, so callers must
             ' handle Nothing.
@@ -301,7 +301,7 @@ Partial Public Class RichTextEditor
     ''' Untyped interface member. It forwards to Content, and non-string values are passed as their
     ''' ToString.
     ''' </summary>
-    Private Property Content1() As Object Implements Interfaces.IEditor.Content
+    Private Property Content1() As Object Implements IEditor.Content
         Get
             Return MyClass.Content
         End Get

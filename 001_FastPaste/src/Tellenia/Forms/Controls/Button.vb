@@ -49,11 +49,11 @@ Namespace Tellenia.Forms.Controls
             End Set
         End Property
         ''' <summary>
-        ''' Buildin shows only the image, Text only the text, ImageAndText both.
+        ''' Image shows only the image, Text only the text, ImageAndText both.
         ''' </summary>
         Private Sub updateStyle()
             Select Case Style
-                Case ButtonStyle.Buildin
+                Case ButtonStyle.Image
                     MyBase.Text = Nothing
                     MyBase.Image = _image
                 Case ButtonStyle.ImageAndText

@@ -8,7 +8,7 @@ Public Class FormFooter : Inherits UserControl
         ' This call is required by the designer.
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
-        Me.Dock = DockStyle.Bottom
+        Me.Dock = System.Windows.Forms.DockStyle.Bottom
         ' The panel docks to the bottom and is skipped as a tab stop itself. Its child controls
         ' keep their own tab order.
         Me.TabStop = False

@@ -47,7 +47,7 @@ Public Class TextBox
     ''' With keepPlaceholder the placeholder stays visible while focused, until the box is left or
     ''' clicked.
     ''' </summary>
-    Public Sub Focus(ByVal keepPlaceholder As Boolean)
+    Public Overloads Sub Focus(ByVal keepPlaceholder As Boolean)
         If keepPlaceholder Then
             bKeepPlaceholder = True
             SetPlaceholder(True)
@@ -117,7 +117,7 @@ Public Class TextBox
     Private Sub TriggerDefaultButton()
         Dim p As Control = Me.Parent
         While p IsNot Nothing
-            Dim frm As Form = TryCast(p, Form)
+            Dim frm As System.Windows.Forms.Form = TryCast(p, System.Windows.Forms.Form)
             If frm IsNot Nothing Then
                 ' The search stops at the nearest form, even when that form has no AcceptButton.
                 If frm.AcceptButton Is Nothing Then Exit While

@@ -1,6 +1,10 @@
 Namespace Tellenia.Forms.Controls
 Public Class ToolStrip : Inherits System.Windows.Forms.ToolStrip
 
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
     <System.ComponentModel.DefaultValue(True)> _
     Public Property ClickThrough() As Boolean = True
 
