@@ -221,7 +221,9 @@ Public Class ClipActions
                     newGraphic.Clear(Color.White)
                     newGraphic.DrawImage(img, 0, 0, img.Width, img.Height)
                     newGraphic.Save()
-                    objectToPaste.SetData(DataFormats.Bitmap, True, newBitmap)
+                    ' The clipboard gets its own copy: the Using below disposes newBitmap, and Mono
+                    ' reads the data object only when the clipboard is asked.
+                    objectToPaste.SetData(DataFormats.Bitmap, True, New Bitmap(newBitmap))
                     ClipboardHelper.brc(objectToPaste)
                 End Using
             End Using

@@ -314,6 +314,11 @@ Public Class ClipControl
                                 Me.PreviewTextBox.SelectionStart = Me.PreviewTextBox.Text.Length
                                 e.SuppressKeyPress = True
                                 e.Handled = True
+                            ElseIf Not Me.PreviewTextBox.ReadOnly Then
+                                ' Mono's text box pastes nothing once this handler has read the
+                                ' clipboard, so the text box's own paste is done here.
+                                Me.PreviewTextBox.Paste(text)
+                                e.SuppressKeyPress = True
                             End If
                         ElseIf System.Windows.Forms.Clipboard.ContainsData(DataFormats.Rtf) And Me.Item.IsEmpty Then
                             Dim intputrtf As Object = Clipboard.GetData(DataFormats.Rtf)

@@ -1,0 +1,265 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports System.Drawing
+Imports FastPaste.Model
+Imports FastPaste.UI
+Imports FastPaste.UI.Actions
+Imports FastPaste.UI.Controls
+Imports Tellenia.Utils
+
+''' <summary>
+''' The clip jobs (tiles, clip details, copy and paste, clipboard tools) through the program's own
+''' forms and actions, on the X clipboard.
+''' </summary>
+Public Class ClipTests
+
+    ''' <summary>The main window as the start makes it, with a new project's 30 clips loaded.</summary>
+    Private Shared Function OpenMainForm() As MainForm
+        ' No clip keeps a hotkey from an earlier run.
+        SettingsModule.Settings.Application_ClipHotkeys = ""
+        GetType(ClipItemShortcuts).GetField("s", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
+        Dim form As New MainForm()
+        form.NewProject()
+        Dim until As DateTime = DateTime.Now.AddSeconds(20)
+        While (Not form.IsProjectOpened OrElse form.ClipTable.Items Is Nothing) AndAlso DateTime.Now < until
+            Application.DoEvents()
+        End While
+        Return form
+    End Function
+
+    ''' <summary>Raises a protected event method (drag and drop, key down) as the window system does.</summary>
+    Private Shared Sub Raise(ctrl As Control, method As String, args As EventArgs)
+        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctrl, New Object() {args})
+    End Sub
+
+    ' J20: each type reaches the clipboard in its formats.
+    <Fact>
+    Public Sub CopyPutsTextRtfAndImageOnClipboard()
+        Using form As MainForm = OpenMainForm()
+            SettingsModule.Settings.Options_AfterPasteAction = FastPaste.Options.AfterPasteActions.Noop
+            ClipActions.Instance().Copy(New ClipItem With {.Content = "plain clip"})
+            Assert.Equal("plain clip", Clipboard.GetText())
+
+            Dim rtf As New ClipItem(ClipItem.TypeEnum.RtfText) With {.Content = "{\rtf1\ansi Rich {\b bold}\par}"}
+            ClipActions.Instance().Copy(rtf)
+            Assert.Contains("\b bold", CStr(Clipboard.GetData(DataFormats.Rtf)))
+            Assert.Equal("Rich bold", Clipboard.GetText().Trim())
+
+            Dim image As New ClipItem(ClipItem.TypeEnum.Image) With {.Content = New Bitmap(8, 6), .Name = "Shot"}
+            ClipActions.Instance().Copy(image)
+            ' Mono's clipboard lists the image but gives none back, so the file and the PNG stay.
+            Assert.True(Clipboard.ContainsImage())
+            Dim files As Specialized.StringCollection = Clipboard.GetFileDropList()
+            Assert.True(File.Exists(files(0)))
+            Assert.StartsWith("Shot", Path.GetFileName(files(0)))
+
+            ' An empty clip clears the clipboard.
+            ClipActions.Instance().Copy(New ClipItem())
+            Assert.False(Clipboard.ContainsText())
+        End Using
+    End Sub
+
+    ' J15 and J21: the Paste button copies, or with autopaste pastes into the last active window;
+    ' with no window known the status says so and the after-paste action is skipped.
+    <Fact>
+    Public Sub PasteButtonFollowsAutopasteAndAfterPasteAction()
+        Using form As MainForm = OpenMainForm()
+            form.Show()
+            Dim tile As ClipControl = form.ClipTable._clipControls(0)
+            tile.Item.Content = "to paste"
+            SettingsModule.Settings.Options_AfterPasteAction = FastPaste.Options.AfterPasteActions.Hide
+            SettingsModule.Settings.Options_PasteMethod = FastPaste.Options.PasteMethods.Control_V
+            SettingsModule.Settings.Options_EnableAutopaste = True
+            form.LastActiveWindow = Nothing
+            Clipboard.Clear()
+            tile.CopyButton.PerformClick()
+            Application.DoEvents()
+            Assert.Equal("to paste", Clipboard.GetText())
+            Assert.True(form.Visible)
+            Dim status As Object = GetType(MainForm).GetProperty("StatusBarStaticItem", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)
+            Assert.Contains("18085", CStr(CallByName(status, "Caption", CallType.Get)))
+            Assert.Same(tile.Item, form.ClipTable.SelectedClip)
+
+            SettingsModule.Settings.Options_EnableAutopaste = False
+            tile.Item.Content = "to copy"
+            tile.CopyButton.PerformClick()
+            Assert.Equal("to copy", Clipboard.GetText())
+            Assert.False(form.Visible)
+            SettingsModule.Settings.Options_AfterPasteAction = FastPaste.Options.AfterPasteActions.Noop
+        End Using
+    End Sub
+
+    ' J22: typing and Ctrl+V of text, RTF and an image file into tiles set the clips and mark the project changed.
+    <Fact>
+    Public Sub TileTakesTypedTextAndPastedRtfAndImage()
+        Using form As MainForm = OpenMainForm()
+            form.Show()
+            Dim tiles = form.ClipTable._clipControls
+            Assert.False(form.CurrentProject.IsDirty)
+            tiles(0).PreviewTextBox.Text = "typed"
+            Assert.Equal(ClipItem.TypeEnum.Text, tiles(0).Item.Type)
+            Assert.Equal("typed", tiles(0).Item.Content)
+            Assert.True(form.CurrentProject.IsDirty)
+            Clipboard.SetText(" more")
+            tiles(0).PreviewTextBox.SelectionStart = 5
+            Raise(tiles(0).PreviewTextBox, "OnKeyDown", New KeyEventArgs(Keys.V Or Keys.Control))
+            Assert.Equal("typed more", tiles(0).Item.Content)
+
+            Dim data As New DataObject()
+            data.SetData(DataFormats.Rtf, "{\rtf1\ansi Pasted\par}")
+            Clipboard.SetDataObject(data, True)
+            Dim ctrlV As New KeyEventArgs(Keys.V Or Keys.Control)
+            Raise(tiles(1).PreviewTextBox, "OnKeyDown", ctrlV)
+            Assert.True(ctrlV.Handled)
+            Assert.Equal(ClipItem.TypeEnum.RtfText, tiles(1).Item.Type)
+            Assert.True(tiles(1).PreviewTextBox.ReadOnly)
+
+            Dim imageFile As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".png")
+            Call New Bitmap(5, 4).Save(imageFile, Imaging.ImageFormat.Png)
+            Clipboard.SetFileDropList(New Specialized.StringCollection From {imageFile})
+            Raise(tiles(2).PreviewTextBox, "OnKeyDown", New KeyEventArgs(Keys.V Or Keys.Control))
+            Assert.Equal(ClipItem.TypeEnum.Image, tiles(2).Item.Type)
+            Assert.Equal(New Size(5, 4), CType(tiles(2).Item.Content, Image).Size)
+            Assert.True(tiles(2).PreviewPictureBox.Visible)
+        End Using
+    End Sub
+
+    ' J13: in move mode a tile dropped on another swaps their clips in the project.
+    <Fact>
+    Public Sub DroppingTileOnAnotherSwapsClips()
+        Using form As MainForm = OpenMainForm()
+            Dim tiles = form.ClipTable._clipControls
+            Dim first As ClipItem = tiles(0).Item, second As ClipItem = tiles(1).Item
+            first.Content = "first"
+            second.Content = "second"
+            Raise(tiles(1), "OnDragDrop", New DragEventArgs(New DataObject(tiles(0)), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move))
+            Assert.Same(second, form.CurrentProject(0))
+            Assert.Same(first, form.CurrentProject(1))
+            Assert.Same(second, tiles(0).Item)
+            Assert.Same(first, tiles(1).Item)
+            Assert.Equal(1, second.Sequence)
+            Assert.True(form.CurrentProject.IsDirty)
+        End Using
+    End Sub
+
+    ' J23: ClipDetailForm, shown as a tile's More button shows it, writes type, content, name and
+    ' hotkey back on OK; the hotkey is kept as XML in a setting and read back from there.
+    <Fact>
+    Public Sub DetailFormSetsTypeContentNameAndHotkey()
+        Using form As MainForm = OpenMainForm()
+            Dim item As ClipItem = form.CurrentProject(4)
+            ClipItemShortcuts.SetShortcut(item.Sequence, Nothing)
+            Dim hotkey As New KeyInfo(Keys.F7, True, False, True, False)
+            Dim detail As New ClipDetailForm()
+            detail.Item = item
+            Dim timer As New Timer With {.Interval = 200}
+            AddHandler timer.Tick,
+                Sub()
+                    timer.Stop()
+                    CType(detail.EditorPanel.Controls(0), IEditor).Content = "hello world"
+                    detail.ToolStrip.Items("RtfTypeToolStripButton").PerformClick()
+                    detail.NameTextBox.Text = "Greeting"
+                    detail.ShortcutTextBox.Shortcut = hotkey
+                    detail.OkButton.PerformClick()
+                End Sub
+            timer.Start()
+            Assert.Equal(DialogResult.OK, form.ShowClipDetailForm(detail))
+
+            Assert.Equal(ClipItem.TypeEnum.RtfText, item.Type)
+            Assert.StartsWith("{\rtf", CStr(item.Content))
+            Assert.Equal("hello world", New RichTextBox With {.Rtf = CStr(item.Content)}.Text.TrimEnd())
+            Assert.Equal("Greeting", item.GetDisplayName())
+            GetType(ClipItemShortcuts).GetField("s", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
+            Assert.Contains("F7", SettingsModule.Settings.Application_ClipHotkeys)
+            Dim stored As KeyInfo = ClipItemShortcuts.GetShortcut(item)
+            Assert.True(stored = hotkey)
+            Assert.Equal("Ctrl+Alt+F7", stored.ToString())
+            ' Without a stored key a clip has its default one: Ctrl+Shift for clips 11 to 20.
+            ClipItemShortcuts.SetShortcut(item.Sequence, Nothing)
+            Assert.Null(ClipItemShortcuts.GetShortcut(item, False))
+            Assert.Equal("Ctrl+5", ClipItemShortcuts.GetShortcut(item).ToString())
+            Assert.Equal("Ctrl+Shift+2", ClipItemShortcuts.GetDefaultShortcut(12).ToString())
+        End Using
+    End Sub
+
+    ' J23: the conflict check of the detail form: another clip's key, an application hotkey and a
+    ' quick-project key, in that order of precedence; the clip's own key is no conflict.
+    <Fact>
+    Public Sub ConflictDetectorReportsClipAppAndQuickProjectKeys()
+        Using form As MainForm = OpenMainForm(), box As New TextBox()
+            Dim clip3 As ClipItem = form.CurrentProject(2)
+            Dim appKey As New KeyInfo(Keys.F9, True, True, True, False)
+            SettingsModule.Settings(SettingKeys.ShowHideHotkey) = appKey
+            Dim key As KeyInfo = Nothing, owner As Object = Nothing
+            Dim detector As New ShortcutConflictDetector With {.ShortcutGetter = Function(c) key, .ContextGetter = Function(c) owner, .DetectGlobalHotkeysConflict = False}
+
+            key = New KeyInfo(Keys.D3, True, False, False, False)
+            detector.Validate(box)
+            Assert.Equal("CannotBecauseConflict", detector.GetError(box))
+            owner = clip3
+            detector.Validate(box)
+            Assert.Equal("", detector.GetError(box))
+
+            key = appKey
+            detector.Validate(box)
+            Assert.Equal("CannotBecauseConflictWithApp", detector.GetError(box))
+            Assert.Equal(ShortcutConflictType.MyConflict, ShortcutConflictDetector.DetectOnUserShortcuts(appKey, SettingKeys.ShowHideHotkey))
+
+            key = ShortcutKeys.GetKeyInfo(4)
+            ClipItemShortcuts.SetShortcut(14, New KeyInfo(Keys.F11, False, False, False, False))
+            detector.Validate(box)
+            Assert.Equal("CannotBecauseActivationConflict", detector.GetError(box))
+            ClipItemShortcuts.SetShortcut(14, Nothing)
+
+            key = New KeyInfo(Keys.F12, False, True, False, False)
+            detector.Validate(box)
+            Assert.Equal("", detector.GetError(box))
+            key = Nothing
+            detector.Validate(box)
+            Assert.Equal("", detector.GetError(box))
+        End Using
+    End Sub
+
+    ' J16: the text tools change the text on the clipboard; the date and time copies put today on it.
+    <Fact>
+    Public Sub ClipboardToolsChangeTheText()
+        Dim tools As ClipboardActions = ClipboardActions.Instance()
+        Clipboard.SetText("Hello World")
+        tools.ToLowerCase()
+        Assert.Equal("hello world", Clipboard.GetText())
+        tools.ToUpperCase()
+        Assert.Equal("HELLO WORLD", Clipboard.GetText())
+        Clipboard.SetText("the BIG dog. a cat")
+        tools.ToTitleCase()
+        Assert.Equal("The Big Dog. A Cat", Clipboard.GetText())
+        Clipboard.SetText("the BIG dog. a cat")
+        SettingsModule.Settings.Options_KeepCapitalsWhenSentenceCase = False
+        tools.ToSentenceCase()
+        Assert.Equal("The big dog. A cat", Clipboard.GetText())
+        Clipboard.SetText("the BIG dog. a cat")
+        SettingsModule.Settings.Options_KeepCapitalsWhenSentenceCase = True
+        tools.ToSentenceCase()
+        Assert.Equal("The BIG dog. A cat", Clipboard.GetText())
+        Clipboard.SetText("Crème brûlée")
+        tools.RemoveDiacritics()
+        Assert.Equal("Creme brulee", Clipboard.GetText())
+        tools.ReverseText()
+        Assert.Equal("eelurb emerC", Clipboard.GetText())
+        tools.CopyCurrentDateToClipboard()
+        Assert.Equal(String.Format(Global.UI.Properties.Resources.FORMAT_CURRENT_DATE, DateTime.Now), Clipboard.GetText())
+        tools.CopyCurrentTimeToClipboard()
+        Assert.False(String.IsNullOrEmpty(Clipboard.GetText()))
+        tools.CopyCurrentDateTimeToClipboard()
+        Assert.Contains(DateTime.Now.Year.ToString(), Clipboard.GetText())
+    End Sub
+
+    ' J16: Clear empties the clipboard; a tool on an empty clipboard leaves it empty.
+    <Fact>
+    Public Sub ClearEmptiesClipboard()
+        Clipboard.SetText("something")
+        ClipboardActions.Instance().Clear()
+        Assert.False(Clipboard.ContainsText())
+        Assert.True(ClipboardActions.Instance().ToUpperCase())
+        Assert.False(Clipboard.ContainsText())
+    End Sub
+End Class
