@@ -201,6 +201,17 @@ Module EmailValidator
 
 		Return True
 	End Function
+
+	''' <summary>
+	''' True when the text, trimmed, is one plain mail address (the contact form's sender).
+	''' </summary>
+	Public Function ValidateEmailAddress(ByVal strMail As String) As Boolean
+		Try
+			Return New MailAddress(strMail.Trim).Address = strMail.Trim
+		Catch
+			Return False
+		End Try
+	End Function
 #End Region
 
 #Region "Get Shortcut URL from internet shortcut file (*.url)"

@@ -275,15 +275,16 @@ Module LicenseManager
 
         If trialStartDate.HasValue Then
             Dim dopedTimes As Integer = RawTrialDopedTimes()
-            ' Days since the date written by MarkTrialInitializationStartDate.
-            Dim trialdays As Integer = DateDiff(DateInterval.Day, trialStartDate.Value, DateTime.Now.Date)
+            ' Days since the date written by MarkTrialInitializationStartDate. Named apart from the
+            ' constant TrialDays, which a local of the same name would hide.
+            Dim elapsedDays As Integer = DateDiff(DateInterval.Day, trialStartDate.Value, DateTime.Now.Date)
 
             ' A stored date in the future is treated as the whole trial used.
-            If trialdays < 0 Then
-                trialdays = TrialDays
+            If elapsedDays < 0 Then
+                elapsedDays = TrialDays
             End If
 
-            Dim diffFromStartDate As Integer = TrialDays - trialdays
+            Dim diffFromStartDate As Integer = TrialDays - elapsedDays
             If diffFromStartDate < 0 Then diffFromStartDate = 0
 
             Dim daysLeft As Integer

@@ -21,7 +21,7 @@ Public Class ContactForm
     End Sub
 
     Private Sub btnSend_Click(sender As Object, e As EventArgs) Handles btnSend.Click
-        If Not EmailValidator.IsMailLink(txtEmail.Text) Then
+        If Not EmailValidator.ValidateEmailAddress(txtEmail.Text) Then
             MsgBox("Invalid email address.", MsgBoxStyle.Exclamation)
             txtEmail.Focus()
             Return
@@ -41,7 +41,7 @@ Public Class ContactForm
             modWaitCursor.ShowWaitCursor(False)
             f.Message = "Sending message..."
             f.Show()
-            success = FeedbackSender.SendFeedback(txtMessage.Text, txtName.Text, txtEmail.Text, FeedbackSender.FeedbackTarget.Primary)
+            success = FeedbackSender.SendFeedback(txtMessage.Text, txtEmail.Text, txtName.Text, FeedbackSender.FeedbackTarget.Primary)
             f.Close()
             modWaitCursor.RemoveWaitCursor()
         End Using

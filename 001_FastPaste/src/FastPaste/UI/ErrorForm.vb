@@ -325,8 +325,8 @@ Public Class ErrorForm
             blnOK = FeedbackSender.SendFeedback(
                 modError.GenerateErrorReport(Me.txtEmail.Text,
                                              Me.txtReport.Text),
-                    "Bug report",
                     Me.txtEmail.Text,
+                    "Bug report",
                     FeedbackSender.FeedbackTarget.Secondary)
             frmWait.Close()
 

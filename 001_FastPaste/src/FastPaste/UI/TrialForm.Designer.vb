@@ -37,7 +37,7 @@ Partial Class TrialForm
         Me.btnPurchase = New System.Windows.Forms.Button()
         Me.btnUnlock = New System.Windows.Forms.Button()
         Me.btnContact = New System.Windows.Forms.Button()
-        Me.btnContinue = New SplitButton()
+        Me.btnContinue = New Tellenia.Forms.Controls.SplitButton()
         Me.cmTrialEditions = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.mnuStandard = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuProfessional = New System.Windows.Forms.ToolStripMenuItem()
@@ -350,7 +350,7 @@ Partial Class TrialForm
     Friend WithEvents btnUnlock As System.Windows.Forms.Button
     Friend WithEvents picTestimonial As System.Windows.Forms.PictureBox
     Friend WithEvents ToolTipMain As System.Windows.Forms.ToolTip
-    Friend WithEvents btnContinue As SplitButton
+    Friend WithEvents btnContinue As Tellenia.Forms.Controls.SplitButton
     Friend WithEvents cmTrialEditions As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents mnuStandard As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuProfessional As System.Windows.Forms.ToolStripMenuItem

@@ -527,7 +527,7 @@ Public NotInheritable Class SplitButton
         If IsMouseInSplit OrElse AlwaysDropDown Then
             RaiseEvent SplitButtonClick(Me, ea)
         ElseIf _contextMenu Is Nothing OrElse Not _contextMenu.Visible Then
-            Dim f As Form = Me.FindForm()
+            Dim f As System.Windows.Forms.Form = Me.FindForm()
             If f IsNot Nothing Then
                 ' As with a standard Button, a value other than None closes a modal form.
                 f.DialogResult = DialogResult
