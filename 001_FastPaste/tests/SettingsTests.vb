@@ -7,7 +7,8 @@ Public Class SettingsTests
     <Fact>
     Public Sub SavedSettingsComeBackAfterReload()
         Dim project As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".fp")
-        File.Delete(IO.Path.Combine(My.Paths.ApplicationDirectory, "App.config"))
+        Dim file As String = IO.Path.Combine(My.Paths.ApplicationDirectory, "App.config")
+        IO.File.Delete(file)
         Dim settings As New My.MySettings()
         settings.ClipDetailForm_Location = New Point(12, 34)
         settings.Options_ClipGrid_Rows = 15D
@@ -16,7 +17,7 @@ Public Class SettingsTests
         settings(SettingKeys.QuickLoadProject3) = project
         settings.Options_ShowHideHotkey = New KeyInfo(Keys.F7, True, False, True, False)
         settings.Save()
-        Assert.True(File.Exists(IO.Path.Combine(My.Paths.ApplicationDirectory, "App.config")))
+        Assert.True(IO.File.Exists(file))
 
         Dim reloaded As New My.MySettings()
         Assert.Equal(New Point(12, 34), reloaded.ClipDetailForm_Location)
@@ -25,5 +26,8 @@ Public Class SettingsTests
         Assert.Equal(FastPaste.eSTDLEdition.FastPasteProfessional, reloaded.TrialEdition)
         Assert.Equal(project, reloaded(SettingKeys.QuickLoadProject3))
         Assert.Equal(New KeyInfo(Keys.F7, True, False, True, False), reloaded.Options_ShowHideHotkey)
+        ' the other tests start from the defaults
+        IO.File.Delete(file)
+        My.Settings.Reload()
     End Sub
 End Class
