@@ -1061,7 +1061,9 @@ Namespace FastPaste.UI
             '
             Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
             Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-            Me.AutoSize = True
+            ' Not auto-sized: Mono lays the docked bars and grid of an auto-sized form out only once,
+            ' so they would keep that size when the window is resized, docked or restored from the tray.
+            Me.AutoSize = False
             Me.ClientSize = New System.Drawing.Size(584, 562)
             Me.Controls.Add(Me.ProgressPanel)
             Me.Controls.Add(Panel1)

@@ -52,12 +52,12 @@ Partial Public Class MainForm
 #Region "Public Methods"
 
     Public Overloads Sub Close(force As Boolean)
-        _isForceClose = force
-
         'Try to close the project now
         If Not Actions.SaveChanges(False) Then
             Exit Sub
         End If
+        ' Set only once the close goes on, so a cancelled save prompt leaves the next close asking.
+        _isForceClose = force
 
         LastWindowTimer.Enabled = False
         Close()

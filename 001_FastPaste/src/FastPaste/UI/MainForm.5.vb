@@ -430,8 +430,9 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' The application bar needs the window handle, so this first runs on Load. Turning docking off
-    ''' gives the window its own place back.
+    ''' The application bar needs the window handle and would be moved by the start position, so
+    ''' this first runs once the window is shown. Turning docking off gives the window its own place
+    ''' back.
     ''' </summary>
     Private Sub ApplyDocking()
         If CBool(My.Settings(SettingKeys.EnableDocking)) Then
@@ -660,7 +661,7 @@ Partial Public Class MainForm
         End Select
     End Sub
 
-    Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub OnFormShown(sender As Object, e As EventArgs) Handles Me.Shown
         ApplyDocking()
     End Sub
 

@@ -116,7 +116,9 @@ Partial Public Class OptionsForm
                 ' The button has one label when no file is set and another when one is.
                 ' OpenButtonClick browses in the first case and clears in the second.
                 browseButton.Text = If(String.IsNullOrEmpty(pathBox.Text), StringTable.LookupString(1227), StringTable.LookupString(2869))
-                AddHandler browseButton.Click, Sub(sender, e) Me.OpenButtonClick(sender, e, pathBox, i)
+                ' Each button keeps its own slot number, not the loop variable.
+                Dim index As Integer = i
+                AddHandler browseButton.Click, Sub(sender, e) Me.OpenButtonClick(sender, e, pathBox, index)
 
                 .RowStyles.Add(New RowStyle(SizeType.AutoSize))
                 .SetRow(rowLabel, i)
