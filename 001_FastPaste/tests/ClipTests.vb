@@ -13,20 +13,6 @@ Imports Tellenia.Utils
 ''' </summary>
 Public Class ClipTests
 
-    ''' <summary>The main window as the start makes it, with a new project's 30 clips loaded.</summary>
-    Private Shared Function OpenMainForm() As MainForm
-        ' No clip keeps a hotkey from an earlier run.
-        SettingsModule.Settings.Application_ClipHotkeys = ""
-        GetType(ClipItemShortcuts).GetField("s", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
-        Dim form As New MainForm()
-        form.NewProject()
-        Dim until As DateTime = DateTime.Now.AddSeconds(20)
-        While (Not form.IsProjectOpened OrElse form.ClipTable.Items Is Nothing) AndAlso DateTime.Now < until
-            Application.DoEvents()
-        End While
-        Return form
-    End Function
-
     ''' <summary>Raises a protected event method (drag and drop, key down) as the window system does.</summary>
     Private Shared Sub Raise(ctrl As Control, method As String, args As EventArgs)
         GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctrl, New Object() {args})

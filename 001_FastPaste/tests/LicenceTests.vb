@@ -16,6 +16,8 @@ Public Class LicenceTests
         SettingsModule.Settings.TrialEdition = eSTDLEdition.FastPasteStandard
         LicenseManager.CurrentCustomer = New stCustomerData
         GetType(LicenseManager).GetField("fLastTrialCheck", Hidden).SetValue(Nothing, Nothing)
+        ' no main window of an earlier test owns the dialogs
+        FastPaste.modMain.frmMainInstance = Nothing
     End Sub
 
     ''' <summary>Stores a date under a trial value, encoded the way LicenseManager stores it.</summary>

@@ -14,28 +14,6 @@ Imports Tellenia.Utils
 ''' </summary>
 Public Class MainWindowTests
 
-    Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
-
-    ''' <summary>The main window as the start makes it, with the given project (else a new one) loaded.</summary>
-    Private Shared Function OpenMainForm(Optional projectFile As String = Nothing) As MainForm
-        ' The windows of earlier tests are gone: their settings watchers stop listening.
-        GetType(ApplicationSettingsBase).GetField("SettingsSaving", Flags).SetValue(SettingsModule.Settings, Nothing)
-        ' Every clip has its default hotkey.
-        SettingsModule.Settings.Application_ClipHotkeys = ""
-        GetType(ClipItemShortcuts).GetField("s", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
-        Dim form As New MainForm()
-        form.OpenProject(projectFile)
-        WaitForLoad(form)
-        Return form
-    End Function
-
-    Private Shared Sub WaitForLoad(form As MainForm)
-        Dim until As DateTime = DateTime.Now.AddSeconds(20)
-        Do
-            Application.DoEvents()
-        Loop While (form.OpenProjectBackgroundWorker.IsBusy OrElse Not form.IsProjectOpened OrElse form.ClipTable.Items IsNot form.CurrentProject.Items) AndAlso DateTime.Now < until
-    End Sub
-
     Private Shared Function SaveProject(ParamArray texts As String()) As String
         Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".fastpaste")
         Dim project As New Savepoint(file)
@@ -52,10 +30,6 @@ Public Class MainWindowTests
         If prop IsNot Nothing Then Return prop.GetValue(form)
         Return GetType(MainForm).GetField(name, Flags).GetValue(form)
     End Function
-
-    Private Shared Sub Click(item As BarItem)
-        GetType(BarItem).GetMethod("OnClick", Flags).Invoke(item, New Object() {Nothing})
-    End Sub
 
     ''' <summary>The WM_HOTKEY that Windows posts for a registered hotkey, through that hotkey's message filter.</summary>
     Private Shared Function Press(form As MainForm, registrar As String, hotkeyName As String) As Boolean
@@ -74,7 +48,7 @@ Public Class MainWindowTests
         Dim form As New MainForm()
         Try
             form.OpenStartupProject()
-            WaitForLoad(form)
+            WaitFor(Function() Not form.OpenProjectBackgroundWorker.IsBusy AndAlso form.IsProjectOpened AndAlso form.ClipTable.Items Is form.CurrentProject.Items)
             Assert.Equal(file, form.CurrentProject.File.FullName)
             Assert.Equal(30, form.ClipTable.Items.Count)
             Assert.Equal("first", form.ClipTable.Items(0).Content)
@@ -121,7 +95,7 @@ Public Class MainWindowTests
                 Assert.True(DirectCast(Member(form, "ClipsContextBarSubItem"), BarSubItem).Enabled)
 
                 Assert.True(Press(form, "_hotkeyRegistrarPrimary", ShortcutKeys.BuildSettingKey(1)))
-                WaitForLoad(form)
+                WaitFor(Function() Not form.OpenProjectBackgroundWorker.IsBusy AndAlso form.IsProjectOpened AndAlso form.ClipTable.Items Is form.CurrentProject.Items)
                 Assert.Equal(quickProject, form.CurrentProject.File.FullName)
                 Assert.Equal("quick", form.ClipTable.Items(0).Content)
             Finally

@@ -21,30 +21,6 @@ Public Class ProjectTests
         Return timer
     End Function
 
-    ''' <summary>Lets the window work (the load worker reports through it) until done holds.</summary>
-    Private Shared Sub WaitFor(done As Func(Of Boolean))
-        Dim until As DateTime = DateTime.Now.AddSeconds(20)
-        While Not done() AndAlso DateTime.Now < until
-            Application.DoEvents()
-        End While
-    End Sub
-
-    ''' <summary>The main window as the start shows it, with a new project; no clip keeps a key from an earlier run.</summary>
-    Private Shared Function OpenMainForm() As MainForm
-        SettingsModule.Settings.Application_ClipHotkeys = ""
-        GetType(ClipItemShortcuts).GetField("s", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
-        Dim form As New MainForm()
-        form.Show()
-        form.NewProject()
-        WaitFor(Function() form.IsProjectOpened AndAlso form.ClipTable.Items IsNot Nothing)
-        Return form
-    End Function
-
-    ''' <summary>Clicks a menu or toolbar item.</summary>
-    Private Shared Sub Click(item As DevExpress.XtraBars.BarItem)
-        GetType(DevExpress.XtraBars.BarItem).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(item, {Nothing})
-    End Sub
-
     ''' <summary>Runs opening and waits until the grid shows another project, the one of path (Nothing for a new one).</summary>
     Private Shared Sub Open(form As MainForm, path As String, opening As Action)
         Dim before As Savepoint = form.CurrentProject
@@ -68,6 +44,7 @@ Public Class ProjectTests
     Public Sub NewSaveAsAndOpenKeepClipsNamesTypesAndImages()
         Dim path As String = TempFile("project.fastpaste")
         Using form As MainForm = OpenMainForm()
+            form.Show()
             Open(form, Nothing, Sub() Click(form.NewProjectBarButtonItem))
             form.CurrentProject(0).Content = "plain"
             form.CurrentProject(0).Name = "Greeting"
@@ -139,6 +116,7 @@ Public Class ProjectTests
         WriteOldProject(path)
         Dim oldBytes As Byte() = File.ReadAllBytes(path)
         Using form As MainForm = OpenMainForm()
+            form.Show()
             Open(form, path, Sub() form.Actions.OpenProjectFromFile(path))
             Dim items As IList(Of ClipItem) = form.CurrentProject.Items
             Assert.Equal({"Old text", "Old rtf", "Old image", Nothing}, items.Take(4).Select(Function(i) i.Name).ToArray())
@@ -162,9 +140,11 @@ Public Class ProjectTests
         project.Items.Add(New ClipItem With {.Content = "recent"})
         Assert.True(project.Save())
         Using form As MainForm = OpenMainForm()
+            form.Show()
             Open(form, path, Sub() form.Actions.OpenProjectFromFile(path))
         End Using
         Using restarted As MainForm = OpenMainForm()
+            restarted.Show()
             Assert.Equal(path, restarted.MyMruManager.Items(0))
             GetType(DevExpress.XtraBars.BarItem).GetMethod("OnContainerOpening", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(restarted.RecentProjectsBarSubItem, Nothing)
             Open(restarted, path, Sub() Click(restarted.RecentProjectsBarSubItem.ItemLinks(0).Item))
@@ -184,6 +164,7 @@ Public Class ProjectTests
         Assert.True(New Savepoint(path).Save())
         Try
             Using form As MainForm = OpenMainForm()
+            form.Show()
                 Open(form, path, Sub() form.Actions.OpenProjectFromFile(path))
                 Using Accept()
                     form.Actions.MakeProjectDefault()
@@ -205,6 +186,7 @@ Public Class ProjectTests
         Try
             SettingsModule.Settings(SettingKeys.QuickLoadProject2) = path
             Using form As MainForm = OpenMainForm()
+            form.Show()
                 Dim buttons = form.MyToolBar.ItemLinks.Select(Function(link) link.Item).Where(Function(item) item.Visibility = DevExpress.XtraBars.BarItemVisibility.Always AndAlso item.Hint = path).ToList()
                 Assert.Equal(IO.Path.GetFileNameWithoutExtension(path), buttons.Single().Caption)
                 Open(form, path, Sub() Click(buttons.Single()))
@@ -249,6 +231,7 @@ Public Class ProjectTests
     Public Sub PublishSavesEachClipNumberNameAndHotkey()
         Dim path As String = TempFile("published.html")
         Using form As MainForm = OpenMainForm()
+            form.Show()
             form.CurrentProject(0).Content = "first"
             form.CurrentProject(2).Content = "third"
             form.CurrentProject(2).Name = "Named"
@@ -278,6 +261,7 @@ Public Class ProjectTests
         Dim files As String() = modMain.GetFilesToDeployToUSB()
         Try
             Using form As MainForm = OpenMainForm()
+            form.Show()
                 form.DeployFolderBrowserDialog.SelectedPath = folder
                 SettingsModule.Settings.Application_IsPortableMode = False
                 modMain.FPInfo.Edition = eSTDLEdition.FastPasteProfessional
