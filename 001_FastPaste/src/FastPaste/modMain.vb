@@ -82,6 +82,8 @@ Public Module modMain
         ' With ThrowException, UI-thread exceptions leave Application.Run instead of going to
         ' Application.ThreadException, so the Try block below sees them.
         Application.SetUnhandledExceptionMode(Windows.Forms.UnhandledExceptionMode.ThrowException)
+        ' Mono keeps UI-thread exceptions inside Application.Run and raises this event instead.
+        AddHandler Application.ThreadException, Sub(sender, args) modError.HandleException(args.Exception, StringTable.LookupString(8311))
 
         ' When this is off, exceptions are left unhandled and reach the runtime or an attached
         ' debugger.
