@@ -136,6 +136,7 @@ Public Class ClipTests
             Dim item As ClipItem = form.CurrentProject(4)
             ClipItemShortcuts.SetShortcut(item.Sequence, Nothing)
             Dim hotkey As New KeyInfo(Keys.F7, True, False, True, False)
+            SettingsModule.Settings.Options_ShowHideHotkey = Nothing ' no application hotkey takes it
             Dim detail As New ClipDetailForm()
             detail.Item = item
             Dim timer As New Timer With {.Interval = 200}

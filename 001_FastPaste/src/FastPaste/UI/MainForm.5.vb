@@ -665,8 +665,18 @@ Partial Public Class MainForm
         ApplyDocking()
     End Sub
 
+    ' Mono raises Resize while it shows a window hidden minimized, before MainFormActions.Show restores
+    ' it; hiding it there left the window on screen marked hidden, its bars undrawn.
+    Private _isShowing As Boolean
+
+    Protected Overrides Sub SetVisibleCore(value As Boolean)
+        _isShowing = value
+        MyBase.SetVisibleCore(value)
+        _isShowing = False
+    End Sub
+
     Private Sub OnFormResize(sender As Object, e As EventArgs) Handles Me.Resize
-        If WindowState = FormWindowState.Minimized AndAlso CBool(My.Settings(SettingKeys.HideWhenMinimized)) Then
+        If Not _isShowing AndAlso WindowState = FormWindowState.Minimized AndAlso CBool(My.Settings(SettingKeys.HideWhenMinimized)) Then
             Actions.Hide()
         End If
     End Sub
