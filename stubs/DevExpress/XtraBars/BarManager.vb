@@ -140,32 +140,18 @@ Namespace DevExpress.XtraBars
         End Sub
     End Class
 
-    Public Class BarCollection
-        Inherits RangeCollection(Of Bar)
+    ''' <summary>The manager's bars or items: each one added is told its manager.</summary>
+    Public Class ManagedCollection(Of T)
+        Inherits RangeCollection(Of T)
 
-        Private ReadOnly _manager As BarManager
+        Private ReadOnly _attach As Action(Of T)
 
-        Friend Sub New(manager As BarManager)
-            _manager = manager
+        Friend Sub New(attach As Action(Of T))
+            _attach = attach
         End Sub
 
-        Protected Overrides Sub InsertItem(index As Integer, bar As Bar)
-            bar.Manager = _manager
-            MyBase.InsertItem(index, bar)
-        End Sub
-    End Class
-
-    Public Class BarManagerItems
-        Inherits RangeCollection(Of BarItem)
-
-        Private ReadOnly _manager As BarManager
-
-        Friend Sub New(manager As BarManager)
-            _manager = manager
-        End Sub
-
-        Protected Overrides Sub InsertItem(index As Integer, item As BarItem)
-            item.Manager = _manager
+        Protected Overrides Sub InsertItem(index As Integer, item As T)
+            _attach(item)
             MyBase.InsertItem(index, item)
         End Sub
     End Class
@@ -179,14 +165,14 @@ Namespace DevExpress.XtraBars
         Implements ISupportInitialize
 
         Private _initCount As Integer
-        Private ReadOnly _bars As BarCollection
-        Private ReadOnly _items As BarManagerItems
+        Private ReadOnly _bars As ManagedCollection(Of Bar)
+        Private ReadOnly _items As ManagedCollection(Of BarItem)
         Private ReadOnly _dockControls As New RangeCollection(Of BarDockControl)()
         Private ReadOnly _repositoryItems As New RepositoryItemCollection()
 
         Public Sub New()
-            _bars = New BarCollection(Me)
-            _items = New BarManagerItems(Me)
+            _bars = New ManagedCollection(Of Bar)(Sub(bar) bar.Manager = Me)
+            _items = New ManagedCollection(Of BarItem)(Sub(item) item.Manager = Me)
         End Sub
 
         Public Sub New(container As IContainer)
@@ -204,13 +190,13 @@ Namespace DevExpress.XtraBars
         Public Property AllowShowToolbarsPopup As Boolean = True
         Public Property ShowFullMenus As Boolean
 
-        Public ReadOnly Property Bars As BarCollection
+        Public ReadOnly Property Bars As ManagedCollection(Of Bar)
             Get
                 Return _bars
             End Get
         End Property
 
-        Public ReadOnly Property Items As BarManagerItems
+        Public ReadOnly Property Items As ManagedCollection(Of BarItem)
             Get
                 Return _items
             End Get
