@@ -169,6 +169,40 @@ Public Class ClipTests
         End Using
     End Sub
 
+    ' J23: text typed into the details dialog's rich-text editor, a word made bold, is the clip's RTF on OK
+    ' and is shown again by the next dialog.
+    <Fact>
+    Public Sub RichTextTypedInDetailFormIsKeptOnOk()
+        Using form As MainForm = OpenMainForm()
+            Dim item As New ClipItem(ClipItem.TypeEnum.RtfText)
+            Dim detail As New ClipDetailForm()
+            detail.Item = item
+            Dim timer As New Timer With {.Interval = 200}
+            AddHandler timer.Tick,
+                Sub()
+                    timer.Stop()
+                    Dim editor As RichTextEditor = CType(detail.EditorPanel.Controls(0), RichTextEditor)
+                    editor.ContentRichTextBox.SelectedText = "rich five"
+                    editor.ContentRichTextBox.Select(5, 4)
+                    editor.BoldToolStripButton.PerformClick()
+                    detail.OkButton.PerformClick()
+                End Sub
+            timer.Start()
+            Assert.Equal(DialogResult.OK, form.ShowClipDetailForm(detail))
+            Dim rtf As String = CStr(item.Content)
+            Assert.Contains("\b five", rtf)
+            Assert.Equal("rich five", New RichTextBox With {.Rtf = rtf}.Text.TrimEnd())
+            ' More opens it again with its text and bold.
+            Using again As New ClipDetailForm With {.Item = item}
+                Dim box As RichTextBox = CType(again.EditorPanel.Controls(0), RichTextEditor).ContentRichTextBox
+                again.Show()
+                box.Select(5, 4)
+                Assert.Equal("five", box.SelectedText)
+                Assert.True(box.SelectionFont.Bold)
+            End Using
+        End Using
+    End Sub
+
     ' J23: the conflict check of the detail form: another clip's key, an application hotkey and a
     ' quick-project key, in that order of precedence; the clip's own key is no conflict.
     <Fact>

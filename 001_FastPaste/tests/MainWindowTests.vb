@@ -107,7 +107,7 @@ Public Class MainWindowTests
         End Using
     End Sub
 
-    ' J13: the Window menu's column items lay the 30 clips out in one, two or three columns.
+    ' J13: the Window menu's column items lay the 30 clips out in one, two or three columns; Show numbers.
     <Fact>
     Public Sub ColumnLayoutItemsRelayTheGrid()
         Using form As MainForm = OpenMainForm()
@@ -125,6 +125,16 @@ Public Class MainWindowTests
             Assert.Equal(1, form.ClipTable.Columns)
             Assert.Equal(30, form.ClipTable.Rows)
             Assert.False(three.Checked)
+            ' Show numbers ticked shows the "1#" labels, unticked hides them.
+            Dim numbers As BarCheckItem = DirectCast(Member(form, "ShowNumbersBarCheckItem"), BarCheckItem)
+            Dim tile As FastPaste.UI.Controls.ClipControl = form.ClipTable._clipControls(0)
+            form.Show()
+            For Each shown As Boolean In {Not numbers.Checked, numbers.Checked}
+                Click(numbers)
+                tile.TableLayout.PerformLayout()
+                Assert.Equal(shown, numbers.Checked)
+                Assert.Equal(shown, tile.Label.Width > 0)
+            Next
         End Using
     End Sub
 

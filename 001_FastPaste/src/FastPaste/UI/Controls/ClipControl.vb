@@ -178,7 +178,7 @@ Public Class ClipControl
     Private m_Skip_RefreshItem_Method As Boolean = False
 
     Private Sub RefreshStyle()
-        If Not Me.ShowNumber Then
+        If Me.ShowNumber Then
             Me.TableLayout.ColumnStyles(0).Width = 0
             Me.TableLayout.ColumnStyles(0).SizeType = SizeType.AutoSize
         Else

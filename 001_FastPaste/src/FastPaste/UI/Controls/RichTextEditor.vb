@@ -16,6 +16,8 @@ Partial Public Class RichTextEditor
         InitializeComponent()
         ' 在 InitializeComponent() 调用之后添加任何初始化。
         ContentRichTextBox.Focus()
+        ' Mono drops the formatting of Rtf set before the text box has a handle.
+        Me.CreateControl()
         ' For example, the save filter becomes "RTF文本|*.rtf|TEXT文件|*.txt|所有文件|*.*". The open
         ' filter becomes "所有支持文件|*.rtf;*.txt|所有文件|*.*", replacing the designer's filter.
         Dim builder1 As New StringBuilder
@@ -66,6 +68,8 @@ Partial Public Class RichTextEditor
             Catch ex As ArgumentException
                 Me.ContentRichTextBox.Text = s
             End Try
+            ' Mono raises no TextChanged when Rtf is set.
+            RaiseEvent ContentChanged(Me, EventArgs.Empty)
             Me.ContentRichTextBox.Focus()
         End If
     End Sub
@@ -186,6 +190,8 @@ Partial Public Class RichTextEditor
         ' A style the font family cannot show is skipped without a message.
         If CanChangeFont(ContentRichTextBox.SelectionFont, requestedStyle) Then
             ContentRichTextBox.SelectionFont = New Font(ContentRichTextBox.SelectionFont, requestedStyle)
+            ' Mono raises no TextChanged for a change of format.
+            RaiseEvent ContentChanged(Me, EventArgs.Empty)
         End If
     End Sub
 
@@ -198,6 +204,7 @@ Partial Public Class RichTextEditor
             ' Refreshes the toolbar to match the font just chosen. The handler ignores e, so
             ' Nothing is passed.
             ContentRichTextBox_SelectionChanged(ContentRichTextBox, Nothing)
+            RaiseEvent ContentChanged(Me, EventArgs.Empty)
         End If
     End Sub
 
@@ -206,6 +213,7 @@ Partial Public Class RichTextEditor
         If Me.ColorDialog.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             Me.ContentRichTextBox.SelectionColor = Me.ColorDialog.Color
             Me.ContentRichTextBox_SelectionChanged(Me.ContentRichTextBox, Nothing)
+            RaiseEvent ContentChanged(Me, EventArgs.Empty)
         End If
     End Sub
 
@@ -234,6 +242,7 @@ Partial Public Class RichTextEditor
 
     Private Sub BulletToolStripButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BulletToolStripButton.Click
         ContentRichTextBox.SelectionBullet = BulletToolStripButton.Checked
+        RaiseEvent ContentChanged(Me, EventArgs.Empty)
     End Sub
 
     Private Sub AlignToolStripButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LeftAlignToolStripButton.Click, CenterAlignToolStripButton.Click, _
@@ -245,6 +254,7 @@ Partial Public Class RichTextEditor
         ElseIf sender Is RightAlignToolStripButton Then
             Me.ContentRichTextBox.SelectionAlignment = HorizontalAlignment.Right
         End If
+        RaiseEvent ContentChanged(Me, EventArgs.Empty)
     End Sub
     
     Private Sub SetAlignState()
@@ -279,7 +289,9 @@ Partial Public Class RichTextEditor
                 ' The RTF is copied into the scratch box and selected there, so the user's
                 ' selection and caret in the visible box stay unchanged.
                 bufferRichTextBox.Rtf = ContentRichTextBox.Rtf
-                bufferRichTextBox.SelectAll()
+                ' Mono's SelectAll selects nothing after Rtf is set, and its Rtf adds a last empty
+                ' line, so exactly the visible box's text is selected.
+                bufferRichTextBox.Select(0, len)
                 Return bufferRichTextBox.SelectedRtf
             End While
             Return Nothing
@@ -292,8 +304,11 @@ Partial Public Class RichTextEditor
                 ' Inserting as SelectedRtf into the cleared box, then copying its whole Rtf,
                 ' always gives the visible box a complete document.
                 bufferRichTextBox.SelectedRtf = value
+                ContentRichTextBox.Rtf = bufferRichTextBox.Rtf
+            Else
+                ' Mono reads the Rtf of an empty box as one empty line.
+                ContentRichTextBox.Clear()
             End If
-            ContentRichTextBox.Rtf = bufferRichTextBox.Rtf
         End Set
     End Property
 
