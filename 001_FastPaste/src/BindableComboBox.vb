@@ -27,18 +27,14 @@ Class BindableComboBox
         End Set
     End Property
     Private m_ItemsSource As System.Collections.IEnumerable = Nothing
+    Private ReadOnly shownItems As New List(Of Object)
     <System.ComponentModel.DefaultValue(GetType(Object), Nothing)> _
     Public Shadows Property SelectedItem As Object
         Get
-            ' Maps the index back by walking the source, so source order must match the shown
-            ' order.
+            ' Maps the index to the source item shown at that place at the last update, so a
+            ' source changed or replaced since then does not move it.
             Dim idx = SelectedIndex
-            If idx >= 0 Then
-                For Each o In ItemsSource
-                    If idx = 0 Then Return o
-                    idx -= 1
-                Next
-            End If
+            If idx >= 0 AndAlso idx < shownItems.Count Then Return shownItems(idx)
             Return Nothing
         End Get
         Set(value As Object)
@@ -67,6 +63,7 @@ Class BindableComboBox
         ' Read before Clear, because SelectedItem depends on SelectedIndex.
         Dim so = SelectedItem
         MyBase.Items.Clear()
+        shownItems.Clear()
         If ItemsSource IsNot Nothing Then
             Dim cnt = 0
             For Each o In ItemsSource
@@ -75,6 +72,7 @@ Class BindableComboBox
                 Else
                     MyBase.Items.Add(o)
                 End If
+                shownItems.Add(o)
                 ' Reselects by reference, so an equal but distinct instance is not restored.
                 If o Is so Then Me.SelectedIndex = cnt
                 cnt += 1

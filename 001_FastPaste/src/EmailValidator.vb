@@ -33,27 +33,17 @@ Module EmailValidator
 	Private dicShortcutFiles As New Dictionary(Of String, String)
 
 	Sub New()
-		' http://www.netomatix.com/RegExpValidator.aspx
-		'   Matches „www“ only valid domains, supports:
-		'   -   any number of domain extensions
-		'   -   multiple domains
-		'   -   space for padding
-		'   -   without protocol at front
-		'   Matches        Does not match
-		'   „ www.test.com „       „ www-asd.com „
-		'   „www.test.com „       „www.test.comm „
-		'   See: http://tools.ietf.org/html/rfc3696 . Example:
-		'   www.test.com   http://www.test.com                     http://www.test.com/path/?eval
-		'                  https://www.sub.test-test.com/path/     http://test-test.test. name.com/path?eval
+		' One mail address: a local part, "@" and a domain of dot-separated labels, e.g.
+		' "john.smith@mail.example.com". See: http://tools.ietf.org/html/rfc3696
 
 		rxMail = New Regex(
-			"^(( +)([wW]{3}\.)?([A-Z,a-z]{1})([A-Z,a-z,0-9,\-]{1,61}[A-Z,a-z])*((\.([A-Z,a-z]{2}|[A-Z,a-z]{3}))|(\.([A-Z,a-z]{2}|[A-Z,a-z]{3}))(\.([A-Z,a-z]{2}))))(( +)([wW]{3}\.)?([A-Z,a-z]{1})([A-Z,a-z,0-9,\-]{1,61}[A-Z,a-z])*((\.([A-Z,a-z]{2}|[A-Z,a-z]{3}))|(\.([A-Z,a-z]{2}|[A-Z,a-z]{3}))(\.([A-Z,a-z]{2}))))*( +)$",
+			"^[A-Za-z0-9._%+\-]+@([A-Za-z0-9]([A-Za-z0-9\-]{0,61}[A-Za-z0-9])?\.)+[A-Za-z]{2,}$",
 			RegexOptions.Compiled Or RegexOptions.ECMAScript
 		)
 
-		' Enforce a protocol with cProtocols
+		' Enforce a protocol with cProtocols, at the start of the link
 		rxProtocol = New Regex(
-			cMailTo & ".*|" & cHttp & "|" & cHttps & "|" & cFtp,
+			"^(" & cMailTo & ".*|" & cHttp & "|" & cHttps & "|" & cFtp & ")",
 			RegexOptions.Compiled Or RegexOptions.ECMAScript
 		)
 	End Sub
@@ -222,13 +212,14 @@ Module EmailValidator
 	Public Function GetShortcutUrl(ByVal strFilePath As String) As String
 		If Not File.Exists(strFilePath) Then Return Nothing
 
-		Dim reader As New StreamReader(New FileStream(strFilePath, FileMode.Open))
-
 		Dim strURL As String = Nothing
+
+		Using reader As New StreamReader(New FileStream(strFilePath, FileMode.Open, FileAccess.Read))
 
 		Dim bSectionFound As Boolean = False
 		Do
-			Dim strLine As String = reader.ReadLine.Trim
+			' An empty file gives no line at all.
+			Dim strLine As String = If(reader.ReadLine, "").Trim
 
 			If strLine.ToLowerInvariant = cShortcutSection.ToLowerInvariant Then
 				bSectionFound = True
@@ -243,8 +234,7 @@ Module EmailValidator
 			strURL = RemoveStart(strLine, cShortcutUrlKey)
 			Exit Do
 		Loop Until reader.Peek = -1
-
-		reader.Close()
+		End Using
 
 		Return strURL
 	End Function

@@ -82,6 +82,7 @@ Friend Module FeedbackSender
             Dim responseStream As Stream = response.GetResponseStream()
             Dim reader As StreamReader = New StreamReader(responseStream)
             Dim responseText As String = reader.ReadToEnd()
+            response.Close()
 
             ' Only an exact match of the whole response counts as accepted.
             If responseText = StringTable.LookupString(24315) Then

@@ -55,11 +55,12 @@ End Function
 ''' </summary>
 ''' <param name="FontName">Font name to check.</param>
 Public Function IsFontInstalled(ByVal FontName As String) As Boolean
-    Dim f As Font = New Font(FontName, 9)
+    Using f As Font = New Font(FontName, 9)
 
     ' A name that is not installed yields a font with a substituted family, so the names differ.
     ' The comparison ignores case and surrounding whitespace.
     Return (f.Name.ToLowerInvariant.Trim = FontName.ToLowerInvariant.Trim)
+    End Using
 End Function
 
 #End Region

@@ -162,7 +162,7 @@ Friend Class MruList
         Set(value As IList(Of String))
             ' Marking the list as loaded stops a later Load from replacing the assigned list with
             ' the registry contents.
-            m_Items = DirectCast(value, List(Of String))
+            m_Items = value.Take(MaximumLength).ToList()
             IsLoaded = True
         End Set
     End Property
@@ -236,17 +236,16 @@ Friend Class MruList
 
             m_Items.Clear()
 
-            Dim rkey As RegistryKey = Registry.CurrentUser.OpenSubKey(MruRegistryPath)
+            Using rkey As RegistryKey = Registry.CurrentUser.OpenSubKey(MruRegistryPath)
             If rkey IsNot Nothing Then
                 ' Only value names with indexes 0 to MaximumLength - 1 are read. Empty or missing
                 ' values and repeated paths are skipped, so gaps close up.
                 For inx As Integer = 0 To MaximumLength - 1
                     Dim key As String = StringTable.LookupString(57048) & inx.ToString()
 
-                    ' A missing value falls back to an empty string and is skipped below. A
-                    ' non-string value makes the cast throw, which is caught, and IsLoaded stays
-                    ' False.
-                    Dim value As String = DirectCast((rkey.GetValue(key, "")), String)
+                    ' A missing or non-string value gives an empty string or Nothing and is
+                    ' skipped below.
+                    Dim value As String = TryCast((rkey.GetValue(key, "")), String)
 
                     If Not String.IsNullOrEmpty(value) Then
                         If Not m_Items.Contains(value) Then
@@ -255,6 +254,7 @@ Friend Class MruList
                     End If
                 Next
             End If
+            End Using
 
             IsLoaded = True
 
@@ -280,7 +280,7 @@ Friend Class MruList
         End If
 
         Try
-            Dim rkey As RegistryKey = Registry.CurrentUser.CreateSubKey(MruRegistryPath)
+            Using rkey As RegistryKey = Registry.CurrentUser.CreateSubKey(MruRegistryPath)
 
             If rkey IsNot Nothing Then
                 Dim inx As Integer
@@ -299,6 +299,7 @@ Friend Class MruList
                     rkey.SetValue(StringTable.LookupString(57048) & inx.ToString(), m_Items(inx))
                 Next
             End If
+            End Using
 
             Return True
         Catch ex As System.Exception

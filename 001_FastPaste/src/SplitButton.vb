@@ -142,7 +142,7 @@ Friend NotInheritable Class SplitButton
             Dim idx As Integer = .Width - Me.SplitSize
             ' The split part is the rightmost SplitSize pixels. For example, with width 74 and
             ' SplitSize 24, idx is 50, the split covers x 50 to 73 and the button part x 0 to 49.
-            Return New Rectangle(Me.ClientRectangle.X + Math.Max(idx, 0), Me.ClientRectangle.Y, Math.Min(Me.SplitSize, idx), Me.ClientSize.Height)
+            Return New Rectangle(Me.ClientRectangle.X + Math.Max(idx, 0), Me.ClientRectangle.Y, Math.Min(Me.SplitSize, .Width), Me.ClientSize.Height)
          End With
       End Get
    End Property
@@ -290,7 +290,7 @@ Friend NotInheritable Class SplitButton
       Return MyBase.ProcessCmdKey(message, keyData)
    End Function
    Protected Overrides Function ProcessMnemonic(ByVal charCode As Char) As Boolean
-      If Control.IsMnemonic(charCode, Me.Text) Then
+      If Control.IsMnemonic(charCode, Me.Text) AndAlso Me.CanSelect Then
          Me.OnClick(System.EventArgs.Empty)
          Return True
       End If

@@ -203,6 +203,62 @@ Public Class ClipTests
         End Using
     End Sub
 
+    ' J23: Esc in the details dialog asks before it drops the changes; Yes drops them.
+    <Fact>
+    Public Sub EscapeWithChangesAsksAndYesDropsThem()
+        Using form As MainForm = OpenMainForm()
+            Dim item As New ClipItem With {.Content = "kept"}
+            Dim detail As New ClipDetailForm With {.Item = item}
+            Dim edit As New Timer With {.Interval = 200}, answer As New Timer With {.Interval = 200}
+            AddHandler edit.Tick,
+                Sub()
+                    edit.Stop()
+                    CType(detail.EditorPanel.Controls(0), IEditor).Content = "changed"
+                    answer.Start()
+                    GetType(ClipDetailForm).GetMethod("ProcessCmdKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(detail, {New Message(), Keys.Escape})
+                End Sub
+            AddHandler answer.Tick,
+                Sub()
+                    For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                        answer.Stop()
+                        box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()
+                    Next
+                End Sub
+            edit.Start()
+            Assert.Equal(DialogResult.Cancel, form.ShowClipDetailForm(detail))
+            Assert.Equal("kept", item.Content)
+        End Using
+    End Sub
+
+    ' J23: the image editor of the details dialog saves in the type chosen in its save dialog, and a
+    ' file that is no image is refused with a message.
+    <Fact>
+    Public Sub ImageEditorSavesTheChosenTypeAndRefusesOtherFiles()
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Using host As New Form, editor As New ImageEditor With {.Dock = System.Windows.Forms.DockStyle.Fill}
+            host.Controls.Add(editor)
+            host.Show()
+            editor.Content = New Bitmap(8, 8)
+            editor.SaveFileDialog.InitialDirectory = folder
+            editor.SaveFileDialog.FileName = IO.Path.Combine(folder, "clip.jpg")
+            editor.SaveFileDialog.FilterIndex = 1
+            Using Accept()
+                editor.SaveToFileToolStripButton.PerformClick()
+            End Using
+            Assert.Equal(New Byte() {&HFF, &HD8}, IO.File.ReadAllBytes(IO.Path.Combine(folder, "clip.jpg")).Take(2).ToArray())
+            Dim notes As String = IO.Path.Combine(folder, "notes.txt")
+            IO.File.WriteAllText(notes, "no image")
+            editor.OpenFileDialog.InitialDirectory = folder
+            editor.OpenFileDialog.FileName = notes
+            editor.OpenFileDialog.FilterIndex = 2
+            Using Accept()
+                editor.OpenFromFileToolStripButton.PerformClick()
+            End Using
+            Assert.Equal(New Size(8, 8), editor.Content.Size)
+        End Using
+    End Sub
+
     ' J23: the conflict check of the detail form: another clip's key, an application hotkey and a
     ' quick-project key, in that order of precedence; the clip's own key is no conflict.
     <Fact>

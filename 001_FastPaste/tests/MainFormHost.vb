@@ -31,6 +31,18 @@ Friend Module MainFormHost
         Loop While Not done() AndAlso DateTime.Now < until
     End Sub
 
+    ''' <summary>Accepts each dialog that opens (file dialogs, message boxes) with its default button, as Enter does.</summary>
+    Friend Function Accept() As Timer
+        Dim timer As New Timer With {.Interval = 300}
+        AddHandler timer.Tick, Sub()
+                                   For Each dialog As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                       If dialog.Modal AndAlso dialog.AcceptButton IsNot Nothing Then dialog.AcceptButton.PerformClick()
+                                   Next
+                               End Sub
+        timer.Start()
+        Return timer
+    End Function
+
     ''' <summary>Clicks a menu or toolbar item.</summary>
     Friend Sub Click(item As BarItem)
         GetType(BarItem).GetMethod("OnClick", Flags).Invoke(item, New Object() {Nothing})

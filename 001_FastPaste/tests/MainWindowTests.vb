@@ -125,6 +125,11 @@ Public Class MainWindowTests
             Assert.Equal(1, form.ClipTable.Columns)
             Assert.Equal(30, form.ClipTable.Rows)
             Assert.False(three.Checked)
+            ' A grid made with its size lays out its tiles at once.
+            Using grid As New FastPaste.UI.Controls.ClipGrid(2, 3)
+                Dim table As TableLayoutPanel = DirectCast(GetType(FastPaste.UI.Controls.ClipGrid).GetField("_Table", Flags).GetValue(grid), TableLayoutPanel)
+                Assert.Equal(6, table.Controls.Count)
+            End Using
             ' Show numbers ticked shows the "1#" labels, unticked hides them.
             Dim numbers As BarCheckItem = DirectCast(Member(form, "ShowNumbersBarCheckItem"), BarCheckItem)
             Dim tile As FastPaste.UI.Controls.ClipControl = form.ClipTable._clipControls(0)

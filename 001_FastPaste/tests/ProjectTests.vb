@@ -9,18 +9,6 @@ Imports FastPaste.UI
 ''' <summary>The project jobs (J3–J11) through MainForm's menu items, its actions and their real dialogs.</summary>
 Public Class ProjectTests
 
-    ''' <summary>Accepts each dialog that opens (file dialogs, message boxes) with its default button, as Enter does.</summary>
-    Private Shared Function Accept() As Timer
-        Dim timer As New Timer With {.Interval = 300}
-        AddHandler timer.Tick, Sub()
-                                   For Each dialog As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       If dialog.Modal AndAlso dialog.AcceptButton IsNot Nothing Then dialog.AcceptButton.PerformClick()
-                                   Next
-                               End Sub
-        timer.Start()
-        Return timer
-    End Function
-
     ''' <summary>Runs opening and waits until the grid shows another project, the one of path (Nothing for a new one).</summary>
     Private Shared Sub Open(form As MainForm, path As String, opening As Action)
         Dim before As Savepoint = form.CurrentProject
@@ -171,6 +159,11 @@ Public Class ProjectTests
                 End Using
                 Assert.Equal(path, SettingsModule.Settings.QuickLoad_DefaultProject)
                 Open(form, Nothing, Sub() form.Actions.NewProject())
+                ' A new project has no file to make the default.
+                Using Accept()
+                    form.Actions.MakeProjectDefault()
+                End Using
+                Assert.Equal(path, SettingsModule.Settings.QuickLoad_DefaultProject)
                 Open(form, path, Sub() Click(form.LoadDefaultProjectBarButtonItem))
             End Using
         Finally
@@ -211,6 +204,10 @@ Public Class ProjectTests
         Dim opened As Savepoint = Savepoint.Open(path)
         Assert.True(opened.IsEncrypted)
         Assert.Throws(Of InvalidOperationException)(Function() opened.Items)
+        ' Saved again before it is decrypted, it keeps its encrypted data.
+        Dim copy As String = TempFile("copy.fastpaste")
+        Assert.True(opened.Save(New FileInfo(copy)))
+        Assert.True(Savepoint.Open(copy).Decrypt("right"))
         Using dialog As New DecryptSavepointForm With {.Project = opened}
             dialog.Show()
             dialog.PasswordTextBox.Text = "wrong"
@@ -234,7 +231,7 @@ Public Class ProjectTests
             form.Show()
             form.CurrentProject(0).Content = "first"
             form.CurrentProject(2).Content = "third"
-            form.CurrentProject(2).Name = "Named"
+            form.CurrentProject(2).Name = "Named & co"
             Using export As New ExportForm With {.Project = form.CurrentProject}
                 export.MySaveFileDialog.InitialDirectory = IO.Path.GetDirectoryName(path)
                 export.MySaveFileDialog.FileName = path
@@ -248,8 +245,26 @@ Public Class ProjectTests
         Dim html As String = File.ReadAllText(path)
         Dim row As String = "<TD class='number'>{0}</TD>" & Environment.NewLine & "<TD class='body'>{1}</TD>" & Environment.NewLine & "<TD class='body'>{2}</TD>"
         Assert.Contains(String.Format(row, 1, "first", "Ctrl+1"), html)
-        Assert.Contains(String.Format(row, 3, "Named", "Ctrl+3"), html)
+        Assert.Contains(String.Format(row, 3, "Named &amp; co", "Ctrl+3"), html)
         Assert.DoesNotContain("<TD class='number'>2</TD>", html)
+    End Sub
+
+    ' J5: a save that fails leaves the project unsaved, and Yes in the save prompt then stops the next step.
+    <Fact>
+    Public Sub FailedSaveKeepsTheProjectUnsaved()
+        Dim folder As String = TempFile("folder.fastpaste")
+        Directory.CreateDirectory(folder)
+        Using form As MainForm = OpenMainForm()
+            form.Show()
+            form.CurrentProject.File = New FileInfo(folder)
+            form.CurrentProject.IsDirty = True
+            Assert.False(form.Actions.Save())
+            Assert.True(form.CurrentProject.IsDirty)
+            Using Accept()
+                Assert.False(form.Actions.SaveChanges())
+            End Using
+            form.CurrentProject.IsDirty = False
+        End Using
     End Sub
 
     ' J11: Portable option is refused unless portable; portable and licensed, it copies the program's files from its

@@ -8,7 +8,8 @@ Public Class SettingsTests
     Public Sub SavedSettingsComeBackAfterReload()
         Dim project As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".fp")
         Dim file As String = IO.Path.Combine(My.Paths.ApplicationDirectory, "App.config")
-        IO.File.Delete(file)
+        ' A file that is no settings file is read as empty and written over.
+        IO.File.WriteAllText(file, "not settings")
         Dim settings As New My.MySettings()
         settings.ClipDetailForm_Location = New Point(12, 34)
         settings.Options_ClipGrid_Rows = 15D

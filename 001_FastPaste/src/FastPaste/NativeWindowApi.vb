@@ -13,6 +13,7 @@ Public MustInherit Class NativeWindowApi
     Public Enum CopyFileFlags As Integer
         FailIfExists = &H1
         FileRestartable = &H2
+        AllowDecryptedDestination = &H8
     End Enum
 
     ''' <summary>

@@ -24,7 +24,7 @@ Public Class WindowInfoConverter
     End Function
 
     Public Overrides Function ConvertFrom(ByVal context As ITypeDescriptorContext, ByVal culture As CultureInfo, ByVal value As Object) As Object
-        Dim str As String = DirectCast(value, String)
+        Dim str As String = TryCast(value, String)
         If Not str Is Nothing Then
             Dim text As String = str.Trim()
             ' Blank or whitespace-only text yields Nothing rather than a WindowInfo.

@@ -234,6 +234,8 @@ Public MustInherit Class modError
     Catch ex As System.Security.SecurityException
       Return "Framework subkey missing or restricted."
 
+    Finally
+      objSubKey.Close()
     End Try
 
   End Function
@@ -267,7 +269,7 @@ Public MustInherit Class modError
     Catch ex As System.Security.SecurityException
       Return False
     Catch ex As UnauthorizedAccessException
-      Return True
+      Return False
 
     Catch ex As IO.IOException
       Return False

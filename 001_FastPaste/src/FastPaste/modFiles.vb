@@ -295,7 +295,7 @@ Public MustInherit Class modFiles
     Dim source As String = Path.GetFullPath(sourceFileName)
     Dim destination As String = Path.GetFullPath(destFileName)
 
-    Dim flags As NativeWindowApi.CopyFileFlags = NativeWindowApi.CopyFileFlags.FileRestartable
+    Dim flags As NativeWindowApi.CopyFileFlags = NativeWindowApi.CopyFileFlags.FileRestartable Or NativeWindowApi.CopyFileFlags.AllowDecryptedDestination
     If Not overwrite Then
       flags = flags Or NativeWindowApi.CopyFileFlags.FailIfExists
     End If

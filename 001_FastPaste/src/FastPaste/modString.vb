@@ -45,6 +45,19 @@ Public MustInherit Class modString
 				"""", _
 				"&quot;" _
 		)
+		' The angle brackets are replaced before the line breaks add their own tags.
+		strValue = _
+			Replace( _
+				strValue, _
+				"<", _
+				"&lt;" _
+		)
+		strValue = _
+			Replace( _
+				strValue, _
+				">", _
+				"&gt;" _
+		)
 		' Only a CRLF pair becomes a line break; a lone LF or CR is left as is.
 		strValue = _
 			Replace( _

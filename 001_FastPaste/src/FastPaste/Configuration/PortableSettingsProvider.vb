@@ -98,11 +98,11 @@ Public Class PortableSettingsProvider
             Dim sw As New System.IO.FileInfo(SettingsPath)
             ' FileMode.Create truncates any existing file, so the whole document is rewritten on
             ' each save.
-            Dim gzs As New System.IO.Compression.GZipStream(sw.Open(System.IO.FileMode.Create), System.IO.Compression.CompressionMode.Compress, False)
+            Using gzs As New System.IO.Compression.GZipStream(sw.Open(System.IO.FileMode.Create), System.IO.Compression.CompressionMode.Compress, False)
 
             'Save the xml file
             SettingsXmlDocument.Save(gzs)
-            gzs.Close()
+            End Using
         Catch ex As Exception
             'Ignore if cant save, device been ejected
         End Try
@@ -124,9 +124,9 @@ Public Class PortableSettingsProvider
                     ' The file is loaded once and cached. If it is missing, not gzip data or not
                     ' valid XML, an empty document with a root node is built instead, and the next
                     ' save overwrites the file.
-                    Dim gzs As New System.IO.Compression.GZipStream(sr.Open(System.IO.FileMode.Open), System.IO.Compression.CompressionMode.Decompress, False)
+                    Using gzs As New System.IO.Compression.GZipStream(sr.Open(System.IO.FileMode.Open), System.IO.Compression.CompressionMode.Decompress, False)
                     _xml.Load(gzs)
-                    gzs.Close()
+                    End Using
                 Catch ex As Exception
                     'Create new document
                     Dim dec As XmlDeclaration = _xml.CreateXmlDeclaration("1.0", "utf-8", String.Empty)
@@ -246,7 +246,8 @@ Public Class PortableSettingsProvider
         End If
 
         'Create nodes if they dont exist
-        For Each nome As String In path.Split("/"c)
+        ' A roaming setting has no segment and goes straight under the root.
+        For Each nome As String In path.Split(New Char() {"/"c}, StringSplitOptions.RemoveEmptyEntries)
             ' Each path segment is an XPath relative to the current parent, so existing nodes are
             ' reused instead of duplicated.
             Dim childNode As XmlNode = parentNode.SelectSingleNode(nome)

@@ -126,9 +126,10 @@ Public Class ClipItem
             Case TypeEnum.RtfText
                 ' The RichTextBox strips the RTF markup to plain text. RTF it cannot parse makes
                 ' the Rtf setter throw ArgumentException.
-                Dim rtf = New System.Windows.Forms.RichTextBox()
+                Using rtf = New System.Windows.Forms.RichTextBox()
                 rtf.Rtf = Content.ToString()
                 Return rtf.Text
+                End Using
             Case TypeEnum.Image
                 Return "Captured Image"
             Case TypeEnum.Script

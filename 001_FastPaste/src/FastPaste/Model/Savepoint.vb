@@ -62,7 +62,7 @@ Namespace FastPaste.Model
 			Try
 				Using fs As New FileStream(file.FullName, FileMode.Open)
 					Try
-						Dim formatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+						Dim formatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter With {.Binder = New ProjectTypesBinder}
 						Dim obj As Object = formatter.Deserialize(fs)
 
 						If TypeOf obj Is IList(Of ClipItem) Then
@@ -157,6 +157,7 @@ Namespace FastPaste.Model
 			Dim NOITEM = sNoItem & vbCrLf
 			Dim regNoContent As New Regex("Rtf\d+=" + sNoItem + vbCrLf)
 
+			Try
 			For idx As Integer = 1 To 30 Step 1
 				Dim section As String = "Entry" & idx
 
@@ -199,9 +200,10 @@ Namespace FastPaste.Model
 
 				ret.Items.Add(clip)
 			Next
-
+			Finally
 			'5. discard the temp file
 			tfile.Delete()
+			End Try
 
 			'6. return the result
 			ret.Version = SavePointVerisons.FastPaste_2
@@ -506,7 +508,8 @@ Namespace FastPaste.Model
 			Version = SavePointVerisons.FastPaste_3
 			' Encrypt to save the savepoint
 			Dim encrypted As Boolean = False
-			Dim plainItems As IList(Of ClipItem) = Me.Items
+			' Read from the field: the Items getter throws while the project is still encrypted.
+			Dim plainItems As IList(Of ClipItem) = _items
 			If UsesCryptography And IsDecrypted Then
 				Encrypt()
 				encrypted = True
@@ -535,8 +538,6 @@ Namespace FastPaste.Model
 				Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
 				bf.Serialize(fs, Me)
 
-				If encrypted Then Me.Items = plainItems
-
 				' Return the save result
 				ok = True
 			Catch ex As Exception
@@ -544,6 +545,7 @@ Namespace FastPaste.Model
 				Version = oldVersion
 				ok = False
 			Finally
+				If encrypted Then Me.Items = plainItems
 				' Dispose of the stream
 				If fs IsNot Nothing Then fs.Close()
 			End Try
@@ -629,7 +631,7 @@ Namespace FastPaste.Model
 			Dim success As Boolean = False
 			Dim bResult = Nothing
 			Try
-				Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+				Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter With {.Binder = New ProjectTypesBinder}
 				bResult = bf.Deserialize(cs)
 
 				If TypeOf (bResult) Is IList(Of ClipItem) Then
@@ -692,6 +694,20 @@ Namespace FastPaste.Model
 		End Function
 
 #End Region
+
+		''' <summary>
+		''' Lets a project file create only the types a project holds, so a file cannot make the
+		''' formatter build any other type.
+		''' </summary>
+		Private Class ProjectTypesBinder
+			Inherits System.Runtime.Serialization.SerializationBinder
+
+			Public Overrides Function BindToType(assemblyName As String, typeName As String) As Type
+				Dim t As Type = Type.GetType(typeName & ", " & assemblyName, False)
+				If {GetType(Savepoint), GetType(SavePointVerisons), GetType(ClipItem), GetType(ClipItem.TypeEnum), GetType(List(Of ClipItem)), GetType(Bitmap)}.Contains(t) Then Return t
+				Throw New System.Runtime.Serialization.SerializationException("Not a project type: " & typeName)
+			End Function
+		End Class
 
 	End Class
 

@@ -113,6 +113,8 @@ Public Class ClipDetailForm
                 ' removed separately.
                 EditorPanel.Controls.Clear()
                 Me.Controls.Remove(Me.Editor.EditorToolStrip)
+                Me.Editor.EditorToolStrip.Dispose()
+                CType(Me.Editor, IDisposable).Dispose()
             End If
             EditorPanel.Controls.Add(newEditor)
             Dim uc As System.Windows.Forms.UserControl = TryCast(newEditor, System.Windows.Forms.UserControl)
@@ -153,11 +155,12 @@ Public Class ClipDetailForm
                 If c.Type = Model.ClipItem.TypeEnum.RtfText Then
                     If newType = Model.ClipItem.TypeEnum.Script OrElse newType = Model.ClipItem.TypeEnum.Text Then
                         If Not ConfirmDrop("The formatting of the content will be lost. Do you want to continue?") Then Return False ' Text confirm drop
-                        Dim ctrl As New RichTextBox
+                        Using ctrl As New RichTextBox
                         ctrl.Rtf = c.Content.ToString
                         ' RichTextBox.Text separates lines with a bare LF, so each one is widened
                         ' back to CRLF; "a" LF "b" becomes "a" CR LF "b".
                         c.Content = ctrl.Text.Replace(vbLf, vbCrLf)
+                        End Using
                         c.Type = newType
                         Return True
                     End If
@@ -166,9 +169,10 @@ Public Class ClipDetailForm
                 If c.Type = Model.ClipItem.TypeEnum.Script OrElse c.Type = Model.ClipItem.TypeEnum.Text Then
                     ' Plain text converts to RTF without loss, so no confirmation is asked.
                     If newType = Model.ClipItem.TypeEnum.RtfText Then
-                        Dim ctrl As New RichTextBox
+                        Using ctrl As New RichTextBox
                         ctrl.Text = c.Content.ToString
                         c.Content = ctrl.Rtf
+                        End Using
                         c.Type = newType
                         Return True
                     End If
@@ -240,14 +244,15 @@ Public Class ClipDetailForm
                         If .IsIntelliSenceShown Then Return False
                     End With
                 End If
-                Dim cancel As DialogResult = DialogResult.No
+                Dim cancel As DialogResult = DialogResult.Yes
                 If HasChanges Then
                     cancel = MessageBox.Show(Me, "Discard changes?", "Close", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                 End If
-                ' Cancel in the prompt leaves the dialog open; the key is consumed either way.
-                If (cancel = DialogResult.Yes) Then
+                ' Yes discards, No keeps the changes as OK does, and Cancel in the prompt leaves the
+                ' dialog open; the key is consumed either way.
+                If (cancel = DialogResult.No) Then
                     OkButton.PerformClick()
-                ElseIf cancel = DialogResult.No Then
+                ElseIf cancel = DialogResult.Yes Then
                     StornoButton.PerformClick()
                 End If
                 Return True

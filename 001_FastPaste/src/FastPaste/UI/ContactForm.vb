@@ -7,15 +7,15 @@ Public Class ContactForm
         txtName.Text = SettingsModule.Settings.ContactForm_Name
         txtEmail.Text = SettingsModule.Settings.ContactForm_Email
 
-        ' Focus goes to the first empty field.
+        ' Focus goes to the first empty field once the form shows.
         If Not String.IsNullOrEmpty(txtName.Text) Then
             If Not String.IsNullOrEmpty(txtEmail.Text) Then
-                txtMessage.Focus()
+                Me.ActiveControl = txtMessage
             Else
-                txtEmail.Focus()
+                Me.ActiveControl = txtEmail
             End If
         Else
-            txtName.Focus()
+            Me.ActiveControl = txtName
         End If
 
     End Sub

@@ -319,7 +319,8 @@ Public Class ErrorForm
 
             frmWait.ShowProgress = False
             frmWait.Message = "Attempting to submit report..."
-            frmWait.ShowDialog(Me)
+            frmWait.Show(Me)
+            frmWait.Refresh()
 
             ' Send the user's error report.
             blnOK = FeedbackSender.SendFeedback(

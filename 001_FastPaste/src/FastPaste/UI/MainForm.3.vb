@@ -222,17 +222,19 @@ Partial Public Class MainForm
         StatusBarStaticItem.Caption = My.Resources.Gathering_Hotkey
     End Sub
 
-    Public Sub SaveProject()
-        ' The MRU entry and the dirty flag are updated only when Save succeeds.
-        If CurrentProject.Save(Nothing) Then
+    Public Function SaveProject() As Boolean
+        ' The MRU entry, the dirty flag and the status are updated only when Save succeeds.
+        Dim saved As Boolean = CurrentProject.Save(Nothing)
+        If saved Then
             MyMruManager.Add(CurrentProject.File.FullName)
             MyMruManager.Save()
             CurrentProject.IsDirty = False
+            ShowStatus(My.Resources.The_project_was_saved_suc, False)
         End If
         Me.RefreshTitleBar()
 
-        ShowStatus(My.Resources.The_project_was_saved_suc, False)
-    End Sub
+        Return saved
+    End Function
 
     Public Sub NewProject(Optional isFormStartup As Boolean = False)
         OpenProject(Nothing, isFormStartup)

@@ -10,6 +10,13 @@ Partial Class SplashScreenForm
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
+            If disposing Then
+                tagFontForDate.Dispose()
+                tagFontForLicense.Dispose()
+                tagBrushForText.Dispose()
+                tagFontForFullVersion.Dispose()
+                tagBrushForFullVersion.Dispose()
+            End If
         Finally
             MyBase.Dispose(disposing)
         End Try

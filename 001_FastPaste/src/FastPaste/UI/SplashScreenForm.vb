@@ -80,10 +80,10 @@ Public NotInheritable Class SplashScreenForm
 
         If FeatureManager.GetFeatureEnabled(eFeature.Licensing) Then
             iYPos = CInt(Me.Size.Height * drawingYRatio)
-            e.Graphics.DrawString(Me.tagLicenseStatus, tagFontForDate, tagBrushForText, New Point(iXPos, iYPos), New StringFormat)
+            e.Graphics.DrawString(Me.tagLicenseStatus, tagFontForDate, tagBrushForText, New Point(iXPos, iYPos), StringFormat.GenericDefault)
         End If
 
-        e.Graphics.DrawString(Me.tagFullVersion, Me.tagFontForFullVersion, tagBrushForFullVersion, oPoint, New StringFormat)
+        e.Graphics.DrawString(Me.tagFullVersion, Me.tagFontForFullVersion, tagBrushForFullVersion, oPoint, StringFormat.GenericDefault)
     End Sub
 End Class
 End Namespace

@@ -81,23 +81,24 @@ Public Class ProjectToHtmlConvertor
 
                 style = String.Empty
 
+                ' One class attribute holds all the row's classes; a browser keeps only the first.
                 If boundlineCounter = 1 Then
-                    style &= " class='top'"
+                    style &= " top"
                 End If
 
                 If boundlineCounter Mod 2 = 0 Then
-                    style &= " class='report_row even'"
+                    style &= " report_row even"
                 Else
-                    style &= " class='report_row odd'"
+                    style &= " report_row odd"
                 End If
 
                 ' Compared with the full item count, which includes skipped empty items, so
                 ' 'bottom' applies only when none were skipped.
                 If boundlineCounter = project.Items.Count Then
-                    style &= " class='bottom'"
+                    style &= " bottom"
                 End If
 
-                html.AppendLine("<TR" & style & ">")
+                html.AppendLine("<TR class='" & style.Trim() & "'>")
 
                 html.AppendLine("<TD class='number'>" & rowIndex.ToString & "</TD>")
 
@@ -126,15 +127,15 @@ Public Class ProjectToHtmlConvertor
     End Function
 
     ''' <summary>
-    ''' With amp set, every '&amp;' in the encoded text is replaced, including ones the encoding
-    ''' produced.
+    ''' With amp set, an '&amp;' that does not start an entity is replaced, so the entities the
+    ''' encoding produced stay as they are.
     ''' </summary>
     Private Function ConvertTextToHtml(text As String, Optional amp As Boolean = False) As String
         Dim result As String = RegistryGuard.HtmlEncode(text).ToString
         text = result
 
         If amp Then
-            text = text.Replace("&", "&amp;")
+            text = System.Text.RegularExpressions.Regex.Replace(text, "&(?!#?\w+;)", "&amp;")
         End If
 
         Return text

@@ -176,10 +176,11 @@ Public Class ClipActions
 
             ' The RichTextBox turns the RTF into plain text, so applications without RTF support
             ' can still read UnicodeText.
-            Dim r As System.Windows.Forms.RichTextBox = New System.Windows.Forms.RichTextBox()
+            Using r As System.Windows.Forms.RichTextBox = New System.Windows.Forms.RichTextBox()
             r.Rtf = rtfContent
 
             d.SetData(DataFormats.UnicodeText, r.Text.Replace(StringTable.LookupString(18072), StringTable.LookupString(20107)))
+            End Using
             ClipboardHelper.brc(d)
         End If
     End Sub

@@ -62,7 +62,8 @@ Public Class MainFormActions
                 ' Cleared so no later save prompt writes the deleted project back.
                 project.IsDirty = False
 
-                NewProject(True)
+                ' Only the deleted current project is replaced; another one leaves the open project as it is.
+                If project Is TargetForm.CurrentProject Then NewProject(True)
         End Select
     End Sub
 
@@ -70,7 +71,8 @@ Public Class MainFormActions
     ''' Sets the current project as default
     ''' </summary>
     Public Sub MakeProjectDefault()
-        If Not TargetForm.IsProjectOpened Then Exit Sub
+        ' A project never saved has no file to point the default at.
+        If Not TargetForm.IsProjectOpened OrElse TargetForm.CurrentProject.File Is Nothing Then Exit Sub
 
         Dim confirm = MessageBox.Show(TargetForm, Global.UI.Properties.Resources.MSG_PROMPT_MAKE_DEFAULT_PROJECT,
                                       Global.UI.Properties.Resources.MSGBOX_TITLE_QUESTION, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
@@ -150,10 +152,8 @@ Public Class MainFormActions
                 Return SaveAs()
             End If
 
-            TargetForm.SaveProject()
+            Return TargetForm.SaveProject()
         End With
-
-        Return True
     End Function
 
     ''' <summary>
@@ -176,13 +176,11 @@ Public Class MainFormActions
                     ' The file is replaced only on OK, so cancelling keeps the earlier path and
                     ' returns False.
                     .File = New FileInfo(TargetForm.MySaveFileDialog.FileName)
-                    TargetForm.SaveProject()
+                    Return TargetForm.SaveProject()
                 Case Else
                     Return False
             End Select
         End With
-
-        Return True
     End Function
 
     Public Sub Minimize()

@@ -24,19 +24,19 @@ Public Class WriteTextFile
             My.Computer.FileSystem.WriteAllText(Me.Path, Me.Content, Me.Append)
             Return True
         Catch ex As NotSupportedException
-            MessageBox.Show(Global.UI.Properties.Resources.EXCEPTION_MSG_FILE_NOT_SUPPORTED,
+            MessageBox.Show(_ownner, Global.UI.Properties.Resources.EXCEPTION_MSG_FILE_NOT_SUPPORTED,
                             Global.UI.Properties.Resources.GENERIC_EXCEPTION_TITLE, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As PathTooLongException
-            MessageBox.Show(Global.UI.Properties.Resources.EXCEPTION_MSG_PATH_TOO_LONG,
+            MessageBox.Show(_ownner, Global.UI.Properties.Resources.EXCEPTION_MSG_PATH_TOO_LONG,
                             Global.UI.Properties.Resources.GENERIC_EXCEPTION_TITLE, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As IOException
-            MessageBox.Show(Global.UI.Properties.Resources.EXCEPTION_MSG_FILE_IO,
+            MessageBox.Show(_ownner, Global.UI.Properties.Resources.EXCEPTION_MSG_FILE_IO,
                             Global.UI.Properties.Resources.EXCEPTION_TITLE_IO, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As SecurityException
-            MessageBox.Show(Global.UI.Properties.Resources.EXCEPTION_MSG_NO_FILE_ACCESS_PERMISSION,
+            MessageBox.Show(_ownner, Global.UI.Properties.Resources.EXCEPTION_MSG_NO_FILE_ACCESS_PERMISSION,
                             Global.UI.Properties.Resources.EXCEPTION_TITLE_NO_FILE_ACCESS_PERMISSION, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As Exception
-            MessageBox.Show(Global.UI.Properties.Resources.EXCEPTION_MSG_GENERIC,
+            MessageBox.Show(_ownner, Global.UI.Properties.Resources.EXCEPTION_MSG_GENERIC,
                             Global.UI.Properties.Resources.EXCEPTION_TITLE_GENERIC, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 

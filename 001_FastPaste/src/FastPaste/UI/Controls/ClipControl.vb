@@ -372,6 +372,8 @@ Public Class ClipControl
                                     Me.RefreshItem()
                                     e.SuppressKeyPress = True
                                     e.Handled = True
+                                Else
+                                    img.Dispose()
                                 End If
                             Catch
                             End Try

@@ -11,6 +11,12 @@ Namespace FastPaste.UI.Controls
                 If disposing AndAlso components IsNot Nothing Then
                     components.Dispose()
                 End If
+                ' The cached slots outside the table are not disposed with it.
+                If disposing Then
+                    For Each ctrl As ClipControl In _clipControls.Values
+                        ctrl.Dispose()
+                    Next
+                End If
             Finally
                 MyBase.Dispose(disposing)
             End Try

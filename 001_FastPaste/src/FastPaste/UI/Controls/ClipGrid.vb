@@ -150,7 +150,7 @@ Namespace FastPaste.UI.Controls
 
         Public Sub New(rows As Integer, cols As Integer)
             ' Holding the count above zero makes both the Rows and Columns setters skip
-            ' Reconfigure.
+            ' Reconfigure, which then runs once for both.
             _OpCount += 1
             Me.InitializeComponent()
             loadControls()
@@ -158,6 +158,7 @@ Namespace FastPaste.UI.Controls
             Me.Rows = rows
             Me.Columns = cols
             _OpCount -= 1
+            Reconfigure()
         End Sub
 
         Private Sub loadControls()

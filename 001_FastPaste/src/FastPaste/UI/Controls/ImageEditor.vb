@@ -66,6 +66,7 @@ Public Class ImageEditor
         Dim filterToken As Object()
 
         For Each filterToken In filterTokens
+            saveFormats.Add(CType(filterToken(0), ImageFormat))
             ' Each format adds "Name (pattern)|pattern|", e.g. "PNG Image (*.png)|*.png|". The
             ' trailing "|" lets "All files|*.*" follow directly.
             filterInfoBuilder.Append(String.Format("{0} ({1})|{1}|", filterToken(1).ToString(), filterToken(2).ToString()))
@@ -81,6 +82,11 @@ Public Class ImageEditor
         ' These filters replace the ones set in the designer.
         OpenFileDialog.Filter = String.Format("All supported image files|{0}|All files|*.*", filterExtensions)
     End Sub
+
+    ''' <summary>
+    ''' The format of each type in the save dialog's filter, in its order; "All files" has none.
+    ''' </summary>
+    Private ReadOnly saveFormats As New List(Of ImageFormat)
 
     Public Shadows Sub Focus() Implements IEditor.Focus
         MyBase.Focus()
@@ -117,11 +123,16 @@ Public Class ImageEditor
     End Function
 
     ''' <summary>
-    ''' Any exception from saving becomes False instead of propagating.
+    ''' Saves in the type chosen in the save dialog; with "All files" the image keeps its own
+    ''' format. Any exception from saving becomes False instead of propagating.
     ''' </summary>
     Private Function TrySave(ByVal path As String, ByRef img As System.Drawing.Image) As Boolean
         Try
-            img.Save(path)
+            If SaveFileDialog.FilterIndex <= saveFormats.Count Then
+                img.Save(path, saveFormats(SaveFileDialog.FilterIndex - 1))
+            Else
+                img.Save(path)
+            End If
             Return True
         Catch ex As Exception
             Return False
@@ -146,7 +157,11 @@ Public Class ImageEditor
         Dim clickResult As DialogResult = OpenFileDialog.ShowDialog(Me)
         Select Case clickResult
             Case Windows.Forms.DialogResult.OK
-                ReadFromFile(OpenFileDialog.FileName)
+                Try
+                    ReadFromFile(OpenFileDialog.FileName)
+                Catch ex As Exception
+                    MessageBox.Show(Me, "The file is not an image!", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                End Try
         End Select
     End Sub
 
@@ -154,7 +169,9 @@ Public Class ImageEditor
         Dim clickResult As DialogResult = SaveFileDialog.ShowDialog(Me)
         Select Case clickResult
             Case Windows.Forms.DialogResult.OK
-                TrySave(SaveFileDialog.FileName, PictureBox.Image)
+                If Not TrySave(SaveFileDialog.FileName, PictureBox.Image) Then
+                    MessageBox.Show(Me, "The image could not be saved!", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                End If
         End Select
     End Sub
 
@@ -215,6 +232,8 @@ Public Class ImageEditor
             SetPictureBoxImage(newImg)
             Return True
         End If
+        ' A declined image is not shown, so it is released here (one read from a file locks it).
+        If newImg IsNot Nothing Then newImg.Dispose()
         Return False
     End Function
 End Class

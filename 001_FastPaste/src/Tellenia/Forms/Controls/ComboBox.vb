@@ -13,7 +13,7 @@ Imports System.Windows.Forms
         Public Function GetSelectedValue() As Integer
 
             ' With nothing selected, this falls back to the first item so a value is always
-            ' returned. It needs at least one item, because index 0 is invalid on an empty list.
+            ' returned; with no items, nothing is selected and 0 is returned.
             If Me.SelectedIndex = -1 Then
                 Me.SelectFirstItem()
             End If
@@ -45,7 +45,7 @@ Imports System.Windows.Forms
         ''' </summary>
         Protected Sub SelectFirstItem()
 
-            Me.SelectedIndex = 0
+            If Me.Items.Count > 0 Then Me.SelectedIndex = 0
 
         End Sub
 

@@ -281,20 +281,14 @@ Namespace Tellenia.Forms.Controls
                     Dim cSelected As String = .SelectedItem.ToString
                     ' The part of the word already typed before the caret is cut off and replaced
                     ' by the whole suggestion, and any selected text is dropped. E.g. "sel" with
-                    ' caret at 3 and "select" gives "select" with the caret at 6.
+                    ' caret at 3 and "select" gives "select" with the caret at 6. Only that part
+                    ' is replaced, so the rest of the text keeps its format and the undo history.
                     Dim pos As Integer = SelectionStart
 
                     'between cursor and word base
-                    Dim text1 As String = Text.Substring(0, pos - CalculateOverlappingCharacters(Text.Substring(0, SelectionStart), cSelected))
-                    'between cursor and end of word
-                    Dim text2 As String = Text.Substring(pos + Me.SelectionLength)
-                    Text = text1
-                    AppendText(.SelectedItem.ToString)
-                    ' This length is taken before text2 is appended, so it marks the end of the
-                    ' inserted suggestion, where the caret goes.
-                    Dim textEnd As Integer = Text.Length
-                    AppendText(text2)
-                    SelectionStart = textEnd
+                    Dim overlap As Integer = CalculateOverlappingCharacters(Text.Substring(0, SelectionStart), cSelected)
+                    [Select](pos - overlap, overlap + Me.SelectionLength)
+                    SelectedText = cSelected
 
                 End If
 

@@ -268,9 +268,9 @@ Public NotInheritable Class SplitButton
             ' pixels wide.
             Dim splitOffset As Integer = Me.ClientSize.Width - SplitSize
 
-            ' When the control is narrower than SplitSize the offset is negative, so the width is
-            ' negative. Contains then never matches and OnPaint skips the arrow.
-            Return New Rectangle((Me.ClientRectangle.X + Math.Max(splitOffset, 0)), Me.ClientRectangle.Y, Math.Min(SplitSize, splitOffset), Me.ClientSize.Height)
+            ' When the control is narrower than SplitSize the offset is negative, and the split
+            ' part covers the whole width.
+            Return New Rectangle((Me.ClientRectangle.X + Math.Max(splitOffset, 0)), Me.ClientRectangle.Y, Math.Min(SplitSize, Me.ClientSize.Width), Me.ClientSize.Height)
         End Get
     End Property
 #End Region
@@ -462,8 +462,9 @@ Public NotInheritable Class SplitButton
 
     Protected Overrides Sub OnKeyUp(kea As KeyEventArgs)
         ' Alt with Space, or releasing Ctrl while Space is held, toggles the menu instead of
-        ' clicking. _altDown is cleared so the later Space release does not also click.
-        If (_contextMenu IsNot Nothing AndAlso kea.Modifiers = Keys.Alt AndAlso (kea.KeyCode = Keys.Space OrElse _altDown)) OrElse (kea.KeyCode = Keys.ControlKey AndAlso _altDown) Then
+        ' clicking. _altDown is cleared so the later Space release does not also click. Both need
+        ' a menu.
+        If _contextMenu IsNot Nothing AndAlso ((kea.Modifiers = Keys.Alt AndAlso (kea.KeyCode = Keys.Space OrElse _altDown)) OrElse (kea.KeyCode = Keys.ControlKey AndAlso _altDown)) Then
             _altDown = False
             If Not ContextMenuStrip.Visible Then
                 ShowContextMenuStrip()
@@ -506,8 +507,8 @@ Public NotInheritable Class SplitButton
     ''' </summary>
 
     Protected Overrides Function ProcessMnemonic(charCode As Char) As Boolean
-        ' For a Text of "&Copy", Alt+C clicks the button.
-        If Control.IsMnemonic(charCode, Text) Then
+        ' For a Text of "&Copy", Alt+C clicks the button, unless it is disabled or hidden.
+        If Control.IsMnemonic(charCode, Text) AndAlso CanSelect Then
             OnClick(EventArgs.Empty)
             Return True
         End If

@@ -38,15 +38,9 @@ Public Class ToolStripComboBox : Inherits System.Windows.Forms.ToolStripComboBox
             If index < 0 Then
                 Return Nothing
             Else
-                ' The base index is mapped back to the source by position, so if the source
-                ' changed since the last refresh this can return a different item than the one
-                ' shown.
-                For Each item As Object In Me.ItemsSource
-                    If index = 0 Then
-                        Return item
-                    End If
-                    index = index - 1
-                Next
+                ' The base index is mapped to the source item shown at that place at the last
+                ' refresh, so a source changed or replaced since then does not move it.
+                If index < m_ShownItems.Count Then Return m_ShownItems(index)
             End If
             Return Nothing
         End Get
@@ -70,6 +64,7 @@ Public Class ToolStripComboBox : Inherits System.Windows.Forms.ToolStripComboBox
     End Property
 
     Private m_ItemsSource As System.Collections.IEnumerable = Nothing
+    Private ReadOnly m_ShownItems As New List(Of Object)
 
     Private Sub OneItemsSource_DropDown(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.DropDown
         ' Rebuilt on every drop-down so changes made to the source since assignment become
@@ -82,6 +77,7 @@ Public Class ToolStripComboBox : Inherits System.Windows.Forms.ToolStripComboBox
         ' reference identity, so an equal but distinct object is not reselected.
         Dim selItm As Object = Me.SelectedItem
         MyBase.Items.Clear()
+        m_ShownItems.Clear()
         If Me.ItemsSource Is Nothing Then Return
 
         Dim index As Integer = 0
@@ -91,6 +87,7 @@ Public Class ToolStripComboBox : Inherits System.Windows.Forms.ToolStripComboBox
             Else
                 MyBase.Items.Add(item)
             End If
+            m_ShownItems.Add(item)
             If item Is selItm Then Me.SelectedIndex = index
             index = index + 1
         Next

@@ -206,22 +206,24 @@ Public Class MostRecentlyUsedManager : Inherits Component : Implements ICustomFo
         ' Loads only once. On failure this returns False with IsLoaded still False, so the next
         ' access retries.
         If IsLoaded Then Return True
-        If Extensions.Strings.IsNullOrWhitespace(MruRegistryPath) Then Throw New InvalidOperationException("RegistryPath property is not initialized yet")
+        If Extensions.Strings.IsNullOrWhitespace(m_RegistryPath) Then Throw New InvalidOperationException("RegistryPath property is not initialized yet")
         Try
             m_Items.Clear()
-            Dim regkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(MruRegistryPath)
+            ' MruRegistryPath names the root as well, so the key under the root is opened.
+            Using regkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(m_RegistryPath.TrimStart("\"c) & "\Mru")
             If Not regkey Is Nothing Then
-                ' Missing or empty slots and repeated paths are skipped, so gaps close up. A
-                ' non-string value makes DirectCast throw, which is caught here.
+                ' Missing, empty or non-string slots and repeated paths are skipped, so gaps
+                ' close up.
                 For index As Integer = 0 To MaximumLength - 1
                     Dim itemName As String = ItemPrefix & index.ToString()
-                    Dim itemValue As String = DirectCast(regkey.GetValue(itemName, ""), String)
+                    Dim itemValue As String = TryCast(regkey.GetValue(itemName, ""), String)
                     If String.IsNullOrEmpty(itemValue) Then
                         Continue For
                     End If
                     If Not m_Items.Contains(itemValue) Then m_Items.Add(itemValue)
                 Next
             End If
+            End Using
             IsLoaded = True
             Return True
         Catch ex As Exception
@@ -235,9 +237,9 @@ Public Class MostRecentlyUsedManager : Inherits Component : Implements ICustomFo
         ' A list that was never loaded is not written, so the stored list is not overwritten with
         ' an empty one.
         If Not IsLoaded Then Return True
-        If Extensions.Strings.IsNullOrWhitespace(MruRegistryPath) Then Throw New InvalidOperationException("RegistryPath property is not initialized yet")
+        If Extensions.Strings.IsNullOrWhitespace(m_RegistryPath) Then Throw New InvalidOperationException("RegistryPath property is not initialized yet")
         Try
-            Dim regkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(MruRegistryPath)
+            Using regkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(m_RegistryPath.TrimStart("\"c) & "\Mru")
             If Not regkey Is Nothing Then
                 With regkey
                     ' OnItem.GetValueNames() variant not used here because 
@@ -254,6 +256,7 @@ Public Class MostRecentlyUsedManager : Inherits Component : Implements ICustomFo
                     Next
                 End With
             End If
+            End Using
             Return True
         Catch ex As Exception
             Trace.WriteLine("MostRecentlyUsed.Save: " & ex.Message)
