@@ -109,14 +109,11 @@ Partial Class IntelliSenseRichTextBox
             Dim str As String = lb.SelectedItem.ToString()
             Dim i = Me.SelectionStart
             ' The matched tail before the caret and any selected text are replaced by the item;
-            ' the caret ends just after the item.
-            Dim before = Text.Substring(0, i - CompleteString(Text.Substring(0, Me.SelectionStart), str))
-            Dim after = Text.Substring(i + SelectionLength)
-            Me.Text = before
-            Me.AppendText(lb.SelectedItem.ToString())
-            Dim pos = Me.Text.Length
-            Me.AppendText(after)
-            Me.SelectionStart = pos
+            ' the caret ends just after the item. The rest of the text keeps its format and the
+            ' undo history.
+            Dim tail = CompleteString(Text.Substring(0, Me.SelectionStart), str)
+            Me.Select(i - tail, tail + SelectionLength)
+            Me.SelectedText = str
         End If
         HideIntelliSence()
     End Sub
