@@ -128,6 +128,19 @@ Public Class ClipTests
         End Using
     End Sub
 
+    ''' <summary>Shows the details dialog from the window, as a tile's More button does, and runs act in it once it is up.</summary>
+    Private Shared Function ShowDetailForm(form As MainForm, detail As ClipDetailForm, act As Action) As DialogResult
+        Using timer As New Timer With {.Interval = 200}
+            AddHandler timer.Tick,
+                Sub()
+                    timer.Stop()
+                    act()
+                End Sub
+            timer.Start()
+            Return form.ShowClipDetailForm(detail)
+        End Using
+    End Function
+
     ' J23: ClipDetailForm, shown as a tile's More button shows it, writes type, content, name and
     ' hotkey back on OK; the hotkey is kept as XML in a setting and read back from there.
     <Fact>
@@ -137,20 +150,15 @@ Public Class ClipTests
             ClipItemShortcuts.SetShortcut(item.Sequence, Nothing)
             Dim hotkey As New KeyInfo(Keys.F7, True, False, True, False)
             SettingsModule.Settings.Options_ShowHideHotkey = Nothing ' no application hotkey takes it
-            Dim detail As New ClipDetailForm()
-            detail.Item = item
-            Dim timer As New Timer With {.Interval = 200}
-            AddHandler timer.Tick,
+            Dim detail As New ClipDetailForm With {.Item = item}
+            Assert.Equal(DialogResult.OK, ShowDetailForm(form, detail,
                 Sub()
-                    timer.Stop()
                     CType(detail.EditorPanel.Controls(0), IEditor).Content = "hello world"
                     detail.ToolStrip.Items("RtfTypeToolStripButton").PerformClick()
                     detail.NameTextBox.Text = "Greeting"
                     detail.ShortcutTextBox.Shortcut = hotkey
                     detail.OkButton.PerformClick()
-                End Sub
-            timer.Start()
-            Assert.Equal(DialogResult.OK, form.ShowClipDetailForm(detail))
+                End Sub))
 
             Assert.Equal(ClipItem.TypeEnum.RtfText, item.Type)
             Assert.StartsWith("{\rtf", CStr(item.Content))
@@ -175,20 +183,15 @@ Public Class ClipTests
     Public Sub RichTextTypedInDetailFormIsKeptOnOk()
         Using form As MainForm = OpenMainForm()
             Dim item As New ClipItem(ClipItem.TypeEnum.RtfText)
-            Dim detail As New ClipDetailForm()
-            detail.Item = item
-            Dim timer As New Timer With {.Interval = 200}
-            AddHandler timer.Tick,
+            Dim detail As New ClipDetailForm With {.Item = item}
+            Assert.Equal(DialogResult.OK, ShowDetailForm(form, detail,
                 Sub()
-                    timer.Stop()
                     Dim editor As RichTextEditor = CType(detail.EditorPanel.Controls(0), RichTextEditor)
                     editor.ContentRichTextBox.SelectedText = "rich five"
                     editor.ContentRichTextBox.Select(5, 4)
                     editor.BoldToolStripButton.PerformClick()
                     detail.OkButton.PerformClick()
-                End Sub
-            timer.Start()
-            Assert.Equal(DialogResult.OK, form.ShowClipDetailForm(detail))
+                End Sub))
             Dim rtf As String = CStr(item.Content)
             Assert.Contains("\b five", rtf)
             Assert.Equal("rich five", New RichTextBox With {.Rtf = rtf}.Text.TrimEnd())
@@ -209,14 +212,7 @@ Public Class ClipTests
         Using form As MainForm = OpenMainForm()
             Dim item As New ClipItem With {.Content = "kept"}
             Dim detail As New ClipDetailForm With {.Item = item}
-            Dim edit As New Timer With {.Interval = 200}, answer As New Timer With {.Interval = 200}
-            AddHandler edit.Tick,
-                Sub()
-                    edit.Stop()
-                    CType(detail.EditorPanel.Controls(0), IEditor).Content = "changed"
-                    answer.Start()
-                    GetType(ClipDetailForm).GetMethod("ProcessCmdKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(detail, {New Message(), Keys.Escape})
-                End Sub
+            Dim answer As New Timer With {.Interval = 200}
             AddHandler answer.Tick,
                 Sub()
                     For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
@@ -224,8 +220,12 @@ Public Class ClipTests
                         box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()
                     Next
                 End Sub
-            edit.Start()
-            Assert.Equal(DialogResult.Cancel, form.ShowClipDetailForm(detail))
+            Assert.Equal(DialogResult.Cancel, ShowDetailForm(form, detail,
+                Sub()
+                    CType(detail.EditorPanel.Controls(0), IEditor).Content = "changed"
+                    answer.Start()
+                    GetType(ClipDetailForm).GetMethod("ProcessCmdKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(detail, {New Message(), Keys.Escape})
+                End Sub))
             Assert.Equal("kept", item.Content)
         End Using
     End Sub
