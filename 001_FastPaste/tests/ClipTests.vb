@@ -18,7 +18,7 @@ Public Class ClipTests
         GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctrl, New Object() {args})
     End Sub
 
-    ' J20: each type reaches the clipboard in its formats.
+    ' Each type reaches the clipboard in its formats.
     <Fact>
     Public Sub CopyPutsTextRtfAndImageOnClipboard()
         Using form As MainForm = OpenMainForm()
@@ -45,7 +45,7 @@ Public Class ClipTests
         End Using
     End Sub
 
-    ' J15 and J21: the Paste button copies, or with autopaste pastes into the last active window;
+    ' The Paste button copies, or with autopaste pastes into the last active window;
     ' with no window known the status says so and the after-paste action is skipped.
     <Fact>
     Public Sub PasteButtonFollowsAutopasteAndAfterPasteAction()
@@ -75,7 +75,7 @@ Public Class ClipTests
         End Using
     End Sub
 
-    ' J22: typing and Ctrl+V of text, RTF and an image file into tiles set the clips and mark the project changed.
+    ' Typing and Ctrl+V of text, RTF and an image file into tiles set the clips and mark the project changed.
     <Fact>
     Public Sub TileTakesTypedTextAndPastedRtfAndImage()
         Using form As MainForm = OpenMainForm()
@@ -110,7 +110,7 @@ Public Class ClipTests
         End Using
     End Sub
 
-    ' J13: in move mode a tile dropped on another swaps their clips in the project.
+    ' In move mode a tile dropped on another swaps their clips in the project.
     <Fact>
     Public Sub DroppingTileOnAnotherSwapsClips()
         Using form As MainForm = OpenMainForm()
@@ -141,7 +141,7 @@ Public Class ClipTests
         End Using
     End Function
 
-    ' J23: ClipDetailForm, shown as a tile's More button shows it, writes type, content, name and
+    ' ClipDetailForm, shown as a tile's More button shows it, writes type, content, name and
     ' hotkey back on OK; the hotkey is kept as XML in a setting and read back from there.
     <Fact>
     Public Sub DetailFormSetsTypeContentNameAndHotkey()
@@ -177,7 +177,7 @@ Public Class ClipTests
         End Using
     End Sub
 
-    ' J23: text typed into the details dialog's rich-text editor, a word made bold, is the clip's RTF on OK
+    ' Text typed into the details dialog's rich-text editor, a word made bold, is the clip's RTF on OK
     ' and is shown again by the next dialog.
     <Fact>
     Public Sub RichTextTypedInDetailFormIsKeptOnOk()
@@ -206,7 +206,7 @@ Public Class ClipTests
         End Using
     End Sub
 
-    ' J23: Esc in the details dialog asks before it drops the changes; Yes drops them.
+    ' Esc in the details dialog asks before it drops the changes; Yes drops them.
     <Fact>
     Public Sub EscapeWithChangesAsksAndYesDropsThem()
         Using form As MainForm = OpenMainForm()
@@ -230,7 +230,7 @@ Public Class ClipTests
         End Using
     End Sub
 
-    ' J23: the image editor of the details dialog saves in the type chosen in its save dialog, and a
+    ' The image editor of the details dialog saves in the type chosen in its save dialog, and a
     ' file that is no image is refused with a message.
     <Fact>
     Public Sub ImageEditorSavesTheChosenTypeAndRefusesOtherFiles()
@@ -259,7 +259,7 @@ Public Class ClipTests
         End Using
     End Sub
 
-    ' J23: the conflict check of the detail form: another clip's key, an application hotkey and a
+    ' The conflict check of the detail form: another clip's key, an application hotkey and a
     ' quick-project key, in that order of precedence; the clip's own key is no conflict.
     <Fact>
     Public Sub ConflictDetectorReportsClipAppAndQuickProjectKeys()
@@ -297,7 +297,7 @@ Public Class ClipTests
         End Using
     End Sub
 
-    ' J16: the text tools change the text on the clipboard; the date and time copies put today on it.
+    ' The text tools change the text on the clipboard; the date and time copies put today on it.
     <Fact>
     Public Sub ClipboardToolsChangeTheText()
         Dim tools As ClipboardActions = ClipboardActions.Instance()
@@ -330,7 +330,7 @@ Public Class ClipTests
         Assert.Contains(DateTime.Now.Year.ToString(), Clipboard.GetText())
     End Sub
 
-    ' J16: Clear empties the clipboard; a tool on an empty clipboard leaves it empty.
+    ' Clear empties the clipboard; a tool on an empty clipboard leaves it empty.
     <Fact>
     Public Sub ClearEmptiesClipboard()
         Clipboard.SetText("something")

@@ -4,7 +4,7 @@ Imports Microsoft.Win32
 Imports FastPaste
 Imports FastPaste.UI
 
-''' <summary>The trial that LicenseManager counts in the registry, and the codes it refuses (J25, J18).</summary>
+''' <summary>The trial that LicenseManager counts in the registry, and the codes it refuses.</summary>
 Public Class LicenceTests
     Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Static
 

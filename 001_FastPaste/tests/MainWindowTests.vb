@@ -9,7 +9,7 @@ Imports FastPaste.Utils
 Imports Tellenia.Utils
 
 ''' <summary>
-''' The main window's own jobs (J1, J12, J13, J24, J29, J30): the start, the tray, the layout, the
+''' The main window's own jobs: the start, the tray, the layout, the
 ''' global hotkeys, the status bar and docking, through MainForm as the start makes it.
 ''' </summary>
 Public Class MainWindowTests
@@ -39,7 +39,7 @@ Public Class MainWindowTests
         Return hotkey.PreFilterMessage(Message.Create(form.Handle, CInt(Tellenia.Interop.Hotkey.WM_HOTKEY), New IntPtr(id), IntPtr.Zero))
     End Function
 
-    ' J1: the start's first load opens the default project and shows its clips in the grid.
+    ' The start's first load opens the default project and shows its clips in the grid.
     <Fact>
     Public Sub StartShowsTheDefaultProjectsClips()
         Dim file As String = SaveProject("first", "second")
@@ -60,7 +60,7 @@ Public Class MainWindowTests
         End Try
     End Sub
 
-    ' J24: a clip's own hotkey, the application hotkeys and a quick-load hotkey, each sent as WM_HOTKEY.
+    ' A clip's own hotkey, the application hotkeys and a quick-load hotkey, each sent as WM_HOTKEY.
     <Fact>
     Public Sub HotkeysCopyClipsToggleOpenMenusAndLoadQuickProject()
         Dim quickProject As String = SaveProject("quick")
@@ -107,7 +107,7 @@ Public Class MainWindowTests
         End Using
     End Sub
 
-    ' J13: the Window menu's column items lay the 30 clips out in one, two or three columns; Show numbers.
+    ' The Window menu's column items lay the 30 clips out in one, two or three columns; Show numbers.
     <Fact>
     Public Sub ColumnLayoutItemsRelayTheGrid()
         Using form As MainForm = OpenMainForm()
@@ -143,7 +143,7 @@ Public Class MainWindowTests
         End Using
     End Sub
 
-    ' J12: hide to the tray and back from the tray icon; Esc hides only with its option; always on top
+    ' Hide to the tray and back from the tray icon; Esc hides only with its option; always on top
     ' from the Window menu and the pin. (Minimizing needs a window manager, which the tests run without.)
     <Fact>
     Public Sub TrayEscMinimizeAndAlwaysOnTop()
@@ -202,7 +202,7 @@ Public Class MainWindowTests
         End Using
     End Sub
 
-    ' J29: a message shows in the status bar until the status timer puts the idle text back; with no
+    ' A message shows in the status bar until the status timer puts the idle text back; with no
     ' other program's window here, no last active window is shown.
     <Fact>
     Public Sub StatusBarShowsMessagesAndTheLastActiveWindow()
@@ -222,7 +222,7 @@ Public Class MainWindowTests
         End Using
     End Sub
 
-    ' J30: with docking on, the window takes the chosen screen edge; off, it gets its place back.
+    ' With docking on, the window takes the chosen screen edge; off, it gets its place back.
     <Fact>
     Public Sub DockingMovesTheWindowToTheChosenEdge()
         SettingsModule.Settings.Options_EnableDocking = False

@@ -6,7 +6,7 @@ Imports FastPaste
 Imports FastPaste.Model
 Imports FastPaste.UI
 
-''' <summary>The project jobs (J3–J11) through MainForm's menu items, its actions and their real dialogs.</summary>
+''' <summary>The project jobs through MainForm's menu items, its actions and their real dialogs.</summary>
 Public Class ProjectTests
 
     ''' <summary>Runs opening and waits until the grid shows another project, the one of path (Nothing for a new one).</summary>
@@ -27,7 +27,7 @@ Public Class ProjectTests
         Return IO.Path.Combine(folder, name)
     End Function
 
-    ' J3, J5: New, Save as and Open from the File menu, through the file dialogs.
+    ' New, Save as and Open from the File menu, through the file dialogs.
     <Fact>
     Public Sub NewSaveAsAndOpenKeepClipsNamesTypesAndImages()
         Dim path As String = TempFile("project.fastpaste")
@@ -97,7 +97,7 @@ Public Class ProjectTests
         End Using
     End Sub
 
-    ' J4: an older project opens, is saved at once in the new format and keeps a backup of the old file.
+    ' An older project opens, is saved at once in the new format and keeps a backup of the old file.
     <Fact>
     Public Sub OldProjectIsConvertedAndSavedInTheNewFormat()
         Dim path As String = TempFile("old.fp")
@@ -120,7 +120,7 @@ Public Class ProjectTests
         Assert.Equal("Old rtf", converted(1).Name)
     End Sub
 
-    ' J6: the recent list is written when a project opens and read again by the next start; its entry opens the project.
+    ' The recent list is written when a project opens and read again by the next start; its entry opens the project.
     <Fact>
     Public Sub RecentProjectsAreKeptAcrossARestart()
         Dim path As String = TempFile("project.fastpaste")
@@ -140,7 +140,7 @@ Public Class ProjectTests
         End Using
     End Sub
 
-    ' J7: the open project becomes the default one (after its question), and Default project opens it.
+    ' The open project becomes the default one (after its question), and Default project opens it.
     <Fact>
     Public Sub MadeDefaultProjectOpensFromDefaultProject()
         SettingsModule.Settings.QuickLoad_DefaultProject = ""
@@ -171,7 +171,7 @@ Public Class ProjectTests
         End Try
     End Sub
 
-    ' J8: a quick-project slot that holds a project shows its toolbar button, which opens it.
+    ' A quick-project slot that holds a project shows its toolbar button, which opens it.
     <Fact>
     Public Sub QuickProjectButtonOpensItsProject()
         Dim path As String = TempFile("project.fastpaste")
@@ -189,7 +189,7 @@ Public Class ProjectTests
         End Try
     End Sub
 
-    ' J9: an encrypted project is saved as data only; the password dialog refuses a wrong password and opens with the right one.
+    ' An encrypted project is saved as data only; the password dialog refuses a wrong password and opens with the right one.
     <Fact>
     Public Sub EncryptedProjectOpensOnlyWithItsPassword()
         Dim path As String = TempFile("project.fastpaste")
@@ -223,7 +223,7 @@ Public Class ProjectTests
         Assert.Equal("secret clip", opened(0).Content)
     End Sub
 
-    ' J10: the published page lists each clip that holds something with its number, name and hotkey, saved as .html.
+    ' The published page lists each clip that holds something with its number, name and hotkey, saved as .html.
     <Fact>
     Public Sub PublishSavesEachClipNumberNameAndHotkey()
         Dim path As String = TempFile("published.html")
@@ -249,7 +249,7 @@ Public Class ProjectTests
         Assert.DoesNotContain("<TD class='number'>2</TD>", html)
     End Sub
 
-    ' J5: a save that fails leaves the project unsaved, and Yes in the save prompt then stops the next step.
+    ' A save that fails leaves the project unsaved, and Yes in the save prompt then stops the next step.
     <Fact>
     Public Sub FailedSaveKeepsTheProjectUnsaved()
         Dim folder As String = TempFile("folder.fastpaste")
@@ -267,7 +267,7 @@ Public Class ProjectTests
         End Using
     End Sub
 
-    ' J11: Portable option is refused unless portable; portable and licensed, it copies the program's files from its
+    ' Portable option is refused unless portable; portable and licensed, it copies the program's files from its
     ' folder into a folder named after it (under the test host that folder lacks the program's components).
     <Fact>
     Public Sub DeployCopiesTheProgramOnlyWhenPortableAndLicensed()

@@ -4,7 +4,7 @@ Imports Microsoft.Win32
 Imports FastPaste
 Imports FastPaste.UI
 
-''' <summary>The start's own pieces, the error report, the contact form and the quick guide (J1, J2, J17, J19, J26, J28).</summary>
+''' <summary>The start's own pieces, the error report, the contact form and the quick guide.</summary>
 Public Class StartupTests
 
     ''' <summary>Closes the message boxes that the forms under test open.</summary>
