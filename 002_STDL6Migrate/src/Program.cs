@@ -49,7 +49,7 @@ namespace STDL6Migrate
             ProcessFPFile(sDefaultDB, dictSTDLFiles, bDefaultDB);
             for (int i = 1; i <= 10; i++) // for each recent project
             {
-                ProcessFPFile(ini.ReadValue("FastPaste", "RecentProject" + i.ToString(System.Globalization.CultureInfo.InvariantCulture)), dictSTDLFiles, false);
+                ProcessFPFile(ini.ReadValue("FastPaste", "RecentProject" + i.ToString(CultureInfo.InvariantCulture)), dictSTDLFiles, false);
                 ProcessFPFile(ini.ReadValue("FastProjects", "FastProject" + i.ToString(CultureInfo.InvariantCulture)), dictSTDLFiles, false);
             }
             if (OriginalInstallationPathUsed)
@@ -82,22 +82,22 @@ namespace STDL6Migrate
             }
             for (int i = 1; i <= 10; i++) // for each recent project
             {
-                string s = ini.ReadValue("FastPaste", "RecentProject" + i.ToString(System.Globalization.CultureInfo.InvariantCulture));
+                string s = ini.ReadValue("FastPaste", "RecentProject" + i.ToString(CultureInfo.InvariantCulture));
                 if (!string.IsNullOrEmpty(s))
                 {
                     foreach (string sKey in dictSTDLFiles.Keys)
                     {
                         if (sKey.ToUpperInvariant() == s.ToUpperInvariant())
-                            ini.WriteValue("FastPaste", "RecentProject" + i.ToString(System.Globalization.CultureInfo.InvariantCulture), dictSTDLFiles[sKey]);
+                            ini.WriteValue("FastPaste", "RecentProject" + i.ToString(CultureInfo.InvariantCulture), dictSTDLFiles[sKey]);
                     }
                 }
-                s = ini.ReadValue("FastProjects", "FastProject" + i.ToString(System.Globalization.CultureInfo.InvariantCulture));
+                s = ini.ReadValue("FastProjects", "FastProject" + i.ToString(CultureInfo.InvariantCulture));
                 if (!string.IsNullOrEmpty(s))
                 {
                     foreach (string sKey in dictSTDLFiles.Keys)
                     {
                         if (sKey.ToUpperInvariant() == s.ToUpperInvariant())
-                            ini.WriteValue("FastProjects", "FastProject" + i.ToString(System.Globalization.CultureInfo.InvariantCulture), dictSTDLFiles[sKey]);
+                            ini.WriteValue("FastProjects", "FastProject" + i.ToString(CultureInfo.InvariantCulture), dictSTDLFiles[sKey]);
                     }
                 }
             }
@@ -154,12 +154,12 @@ namespace STDL6Migrate
         {
             if (!File.Exists(strFileName) && !Directory.Exists(strFileName))
                 return strFileName;
-            string sName = System.IO.Path.GetFileNameWithoutExtension(strFileName);
-            string sPath = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(strFileName), sName);
+            string sName = Path.GetFileNameWithoutExtension(strFileName);
+            string sPath = Path.Combine(Path.GetDirectoryName(strFileName), sName);
 
             for (int i = 1; i <= 999; i++)
             {
-                string sNewName = sPath + (sName != "" ? " " : "") + "(" + i.ToString() + ")" + System.IO.Path.GetExtension(strFileName);
+                string sNewName = sPath + (sName != "" ? " " : "") + "(" + i.ToString() + ")" + Path.GetExtension(strFileName);
                 if (!File.Exists(sNewName) && !Directory.Exists(sNewName))
                     return sNewName;
             }
