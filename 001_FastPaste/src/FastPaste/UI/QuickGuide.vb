@@ -66,8 +66,7 @@ Public Class QuickGuide
 
             mCurrentPage = value
 
-            ' The literals 1 and 5 must stay equal to MINPAGE and MAXPAGE.
-            If Page = 1 Then
+            If Page = MINPAGE Then
                 PreviousButton.ForeColor = Color.Gray
                 PreviousButton.Enabled = False
             Else
@@ -75,7 +74,7 @@ Public Class QuickGuide
                 PreviousButton.Enabled = True
             End If
 
-            If Page = 5 Then
+            If Page = MAXPAGE Then
                 NextButton.ForeColor = Color.Gray
                 NextButton.Enabled = False
             Else
