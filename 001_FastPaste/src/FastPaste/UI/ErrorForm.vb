@@ -284,21 +284,21 @@ Public Class ErrorForm
     ''' Shared and driven only by sender, so the handler holds no reference to this form and works
     ''' for any form that contains a "DebugInfo" textbox.
     ''' </summary>
-    Private Shared Sub KeyDownEventHandler(sender2 As Object, e2 As System.Windows.Forms.KeyEventArgs)
+    Private Shared Sub KeyDownEventHandler(sender As Object, e As System.Windows.Forms.KeyEventArgs)
 
         ' Close the dialog if escape is pressed.
-        If e2.KeyCode = System.Windows.Forms.Keys.Escape Then
+        If e.KeyCode = System.Windows.Forms.Keys.Escape Then
 
-            CType(sender2, Form).Close()
+            CType(sender, Form).Close()
 
-        ElseIf e2.KeyCode = System.Windows.Forms.Keys.A Then
+        ElseIf e.KeyCode = System.Windows.Forms.Keys.A Then
 
             ' Select all of the text.
-            If e2.Modifiers = System.Windows.Forms.Keys.Control Then
+            If e.Modifiers = System.Windows.Forms.Keys.Control Then
 
                 ' This lookup depends on the name "DebugInfo" set on the textbox. If either is
                 ' renamed, the lookup finds nothing and Ctrl+A throws.
-                CType(CType(sender2, Form).Controls("DebugInfo"), TextBox).SelectAll()
+                CType(CType(sender, Form).Controls("DebugInfo"), TextBox).SelectAll()
 
             End If
 
