@@ -1,6 +1,6 @@
 Namespace FastPaste.UI
 Public NotInheritable Class SplashScreenForm
-    Private Const CS_DROPSHADOW As Integer = 131072 ' &H20000
+    Private Const CS_DROPSHADOW As Integer = &H20000
     Private tagFontForDate As Font = New Font("Segoe UI", 11, FontStyle.Regular)
     Private tagFontForLicense As Font = New Font("Segoe UI", 9, FontStyle.Regular)
     Private tagBrushForText As SolidBrush = New SolidBrush(FeatureManager.GetSplashForeColor())
@@ -67,11 +67,11 @@ Public NotInheritable Class SplashScreenForm
         ' Ratios of the 480x280 splash size: x = 155, version at y = 142, license line at y = 170.
         ' Other sizes scale with these.
         Const drawingRectXRatio As Double = 0.3229166666666667
-        Const drawingYRatioBarely As Double = 0.5071428571428571
-        Const drawingYRatio As Double = 0.6071428571428571
+        Const drawingVersionYRatio As Double = 0.5071428571428571
+        Const drawingLicenseYRatio As Double = 0.6071428571428571
 
         Dim iXPos As Integer = CInt(Me.Size.Width * drawingRectXRatio)
-        Dim iYPos As Integer = CInt(Me.Size.Height * drawingYRatioBarely)
+        Dim iYPos As Integer = CInt(Me.Size.Height * drawingVersionYRatio)
 
 
         ' The point is taken before iYPos is changed below, so the version stays on the upper
@@ -79,7 +79,7 @@ Public NotInheritable Class SplashScreenForm
         Dim oPoint = New Point(iXPos, iYPos)
 
         If FeatureManager.GetFeatureEnabled(eFeature.Licensing) Then
-            iYPos = CInt(Me.Size.Height * drawingYRatio)
+            iYPos = CInt(Me.Size.Height * drawingLicenseYRatio)
             e.Graphics.DrawString(Me.tagLicenseStatus, tagFontForDate, tagBrushForText, New Point(iXPos, iYPos), StringFormat.GenericDefault)
         End If
 
