@@ -8,7 +8,7 @@ Partial Public Class OptionsForm
     Inherits System.Windows.Forms.Form
 
 #Region "Properties"
-    Private ReadOnly MyNumbersOfColumsRows As IList(Of Integer) = New List(Of Integer) From {1, 2, 3, 5, 6, 10, 15, 30}
+    Private ReadOnly MyNumbersOfColumnsRows As IList(Of Integer) = New List(Of Integer) From {1, 2, 3, 5, 6, 10, 15, 30}
     Private MyTabPages As Dictionary(Of ToolStripButton, Control) = Nothing
     Private ReadOnly MyShortcutControls As IDictionary(Of Control, String) = Nothing
 
@@ -58,7 +58,7 @@ Partial Public Class OptionsForm
         ' CreateTabsDic must run before any SwitchTabs call, since MyTabPages is Nothing until
         ' then. SyncDockingControls runs after BindSettings so the enabled state reflects the
         ' loaded setting.
-        UpdateTabs()
+        CreateProjectRows()
         CreateTabsDic()
         BindSettings()
         SyncDockingControls()
@@ -93,7 +93,7 @@ Partial Public Class OptionsForm
     ''' <summary>
     ''' Creates all the rows of the Projects panel
     ''' </summary>
-    Private Sub UpdateTabs()
+    Private Sub CreateProjectRows()
         With ProjectsTableLayoutPanel
             .SuspendLayout()
             ' Rows 1 to 10 hold one quick-load project each. Row 0 holds the header labels.
@@ -220,8 +220,7 @@ Partial Public Class OptionsForm
         Dim clickedButton As Button = DirectCast(sender, Button)
         ' Nothing and an empty string both mean that no project is assigned.
         If SettingsModule.Settings(key) Is Nothing OrElse String.IsNullOrEmpty(SettingsModule.Settings(key).ToString) Then
-            Dim dr = ProjectOpenFileDialog.ShowDialog(Me)
-            If dr = Windows.Forms.DialogResult.OK Then
+            If ProjectOpenFileDialog.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 pathBox.Text = ProjectOpenFileDialog.FileName
                 SettingsModule.Settings(key) = ProjectOpenFileDialog.FileName
                 pathBox.SelectionStart = pathBox.Text.Length
@@ -264,10 +263,10 @@ Partial Public Class OptionsForm
     ''' </summary>
     Private Sub SetFactor(sender As Object, e As System.EventArgs) Handles RowsNumericUpDown.ValueChanged, ColumnsNumericUpDown.ValueChanged
         Dim toChange As NumericUpDown = If(sender Is RowsNumericUpDown, RowsNumericUpDown, ColumnsNumericUpDown)
-        Dim x As NumericUpDown = If(sender Is RowsNumericUpDown, ColumnsNumericUpDown, RowsNumericUpDown)
+        Dim other As NumericUpDown = If(sender Is RowsNumericUpDown, ColumnsNumericUpDown, RowsNumericUpDown)
         ' The product of rows and columns decides the direction: above the 30 maximum the value
         ' was stepped up, otherwise it was stepped down.
-        Dim maxRowsPerColumns As Decimal = RowsNumericUpDown.Value * ColumnsNumericUpDown.Value
+        Dim rowsTimesColumns As Decimal = RowsNumericUpDown.Value * ColumnsNumericUpDown.Value
         Dim oldFactor As Decimal = toChange.Value
         Dim maxFactor As Decimal = toChange.Maximum
         Dim newFactor As Decimal = oldFactor
@@ -275,8 +274,8 @@ Partial Public Class OptionsForm
         ' example, rows 5 and columns 6 stepped up to rows 6 gives a product of 36, so rows snap
         ' up to 6 and columns become 5. Stepped down to rows 4, the product is 24, so rows snap
         ' down to 3 and columns become 10.
-        For Each v In MyNumbersOfColumsRows
-            If maxRowsPerColumns > maxFactor Then
+        For Each v In MyNumbersOfColumnsRows
+            If rowsTimesColumns > maxFactor Then
                 If v >= oldFactor Then
                     newFactor = v
                     Exit For
@@ -292,7 +291,7 @@ Partial Public Class OptionsForm
         ' already in place and a matching partner, so it stops with rows times columns equal to
         ' 30.
         toChange.Value = newFactor
-        x.Value = Decimal.Divide(x.Maximum, newFactor)
+        other.Value = Decimal.Divide(other.Maximum, newFactor)
     End Sub
 
     ''' <summary>
@@ -342,9 +341,9 @@ Partial Public Class OptionsForm
     Private Sub Cancel()
         ' Reload would also revert the last opened tab. It is kept and saved so that the next
         ' opening still starts on that tab.
-        Dim wasOpened = SettingsModule.Settings.OptionsForm_LastOpenedTab
+        Dim lastOpenedTab = SettingsModule.Settings.OptionsForm_LastOpenedTab
         SettingsModule.Settings.Reload()
-        SettingsModule.Settings.OptionsForm_LastOpenedTab = wasOpened
+        SettingsModule.Settings.OptionsForm_LastOpenedTab = lastOpenedTab
         SaveSettings()
     End Sub
 
