@@ -7,12 +7,12 @@ Namespace FastPaste.UI.Actions
 ''' caller owns the stream and must close it.
 ''' </summary>
 Public Class OpenBinaryFile
-    Private _ownner As Control
+    Private _owner As Control
 
     Public Property Path As String = Nothing
 
-    Public Sub New(Optional ByRef ownner As Control = Nothing)
-        _ownner = ownner
+    Public Sub New(Optional ByRef owner As Control = Nothing)
+        _owner = owner
     End Sub
 
     Public Function Invoke() As FileStream
@@ -24,25 +24,25 @@ Public Class OpenBinaryFile
             Dim file As New FileInfo(Path)
             Return file.OpenRead()
         Catch ex As FileNotFoundException
-            MessageBox.Show(_ownner, Global.UI.Properties.Resources.EXCEPTION_MSG_FILE_NOT_FOUND,
+            MessageBox.Show(_owner, Global.UI.Properties.Resources.EXCEPTION_MSG_FILE_NOT_FOUND,
                             Global.UI.Properties.Resources.EXCEPTION_TITLE_FILE_NOT_FOUND, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As NotSupportedException
-            MessageBox.Show(_ownner, Global.UI.Properties.Resources.EXCEPTION_MSG_FILE_NOT_SUPPORTED,
+            MessageBox.Show(_owner, Global.UI.Properties.Resources.EXCEPTION_MSG_FILE_NOT_SUPPORTED,
                             Global.UI.Properties.Resources.GENERIC_EXCEPTION_TITLE, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As PathTooLongException
-            MessageBox.Show(_ownner, Global.UI.Properties.Resources.EXCEPTION_MSG_PATH_TOO_LONG,
+            MessageBox.Show(_owner, Global.UI.Properties.Resources.EXCEPTION_MSG_PATH_TOO_LONG,
                             Global.UI.Properties.Resources.GENERIC_EXCEPTION_TITLE, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As OutOfMemoryException
-            MessageBox.Show(_ownner, Global.UI.Properties.Resources.EXCEPTION_MSG_OUT_OF_MEMORY,
+            MessageBox.Show(_owner, Global.UI.Properties.Resources.EXCEPTION_MSG_OUT_OF_MEMORY,
                             Global.UI.Properties.Resources.EXCEPTION_TITLE_OUT_OF_MEMORY, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As IOException
-            MessageBox.Show(_ownner, Global.UI.Properties.Resources.EXCEPTION_MSG_IO,
+            MessageBox.Show(_owner, Global.UI.Properties.Resources.EXCEPTION_MSG_IO,
                             Global.UI.Properties.Resources.EXCEPTION_TITLE_IO, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As SecurityException
-            MessageBox.Show(_ownner, Global.UI.Properties.Resources.EXCEPTION_MSG_NO_FILE_ACCESS_PERMISSION,
+            MessageBox.Show(_owner, Global.UI.Properties.Resources.EXCEPTION_MSG_NO_FILE_ACCESS_PERMISSION,
                             Global.UI.Properties.Resources.EXCEPTION_TITLE_NO_FILE_ACCESS_PERMISSION, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As Exception
-            MessageBox.Show(_ownner, Global.UI.Properties.Resources.EXCEPTION_MSG_GENERIC,
+            MessageBox.Show(_owner, Global.UI.Properties.Resources.EXCEPTION_MSG_GENERIC,
                             Global.UI.Properties.Resources.EXCEPTION_TITLE_GENERIC, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
