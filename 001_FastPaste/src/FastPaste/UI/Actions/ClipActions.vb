@@ -105,16 +105,16 @@ Public Class ClipActions
                 End If
         End Select
 
-        Dim pasteImmediatelly As Boolean = False
+        Dim pasteImmediately As Boolean = False
 
         ' Hotkey and non-hotkey calls follow separate autopaste settings.
         If byShortcut AndAlso SettingsModule.Settings.Options_EnableAutopasteForHotkeys Then
-            pasteImmediatelly = True
+            pasteImmediately = True
         ElseIf Not byShortcut AndAlso SettingsModule.Settings.Options_EnableAutopaste Then
-            pasteImmediatelly = True
+            pasteImmediately = True
         End If
 
-        If pasteImmediatelly Then
+        If pasteImmediately Then
             ' Shortcut calls skip activating the last window, so Paste refuses them while this
             ' application's window is active.
             Paste(item, Not byShortcut)
@@ -342,7 +342,7 @@ Public Class ClipActions
 
                         Dim zeros(&HFF) As Byte
                         Try
-                            Dim ss As Boolean = SetKeyboardState(zeros)
+                            SetKeyboardState(zeros)
                             My.Computer.Keyboard.SendKeys(content, True)
                         Catch ex As Exception
                             Trace.TraceInformation(ex.Message)
@@ -415,7 +415,6 @@ Public Class ClipActions
     ''' Only two group-1 values produce output; every other match is removed.
     ''' </summary>
     Private Shared Function RemoveMenuItemKeyCodes(ByVal match As Match) As String
-        Dim originalValue As String = match.Groups(1).Value
         Select Case match.Groups(1).Value
             Case StringTable.LookupString(16498)
                 Return StringTable.LookupString(16393)
@@ -431,7 +430,6 @@ Public Class ClipActions
     End Function
 
     Private Shared Function ProcessKeyCodes(ByVal match As Match) As String
-        Dim originalValue As String = match.Groups(1).Value
         Dim suffix As String = ""
         ' Group 3 wins over group 4; the suffix is lowercased.
         If match.Groups(3).Success Then
