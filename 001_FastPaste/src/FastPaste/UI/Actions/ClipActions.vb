@@ -472,28 +472,28 @@ Public Class ClipActions
     End Function
 
     Private Function TokenReplacerMethod(ByVal match As Match) As String
-        Dim originalValue As String
+        Dim replacement As String
         Dim token As String = match.Groups(3).Value
         Dim key As String = token.ToLower()
         ' A non-empty group 1 marks an escaped token, so group 2 is output verbatim and no
         ' replacer runs.
         If match.Groups(1).Length > 0 Then
-            originalValue = match.Groups(2).Value
+            replacement = match.Groups(2).Value
         ElseIf Me.TokenReplacers.ContainsKey(key) Then
             Dim replacer As TokenReplacer = Me.TokenReplacers(key)
             Try
-                originalValue = replacer.Invoke()
+                replacement = replacer.Invoke()
             Catch ex As Exception
                 ' A replacer failure is reported through Trace.Fail, and the token text is kept as
                 ' it was.
                 Trace.Fail(StringTable.LookupString(16839) + token + StringTable.LookupString(16865), ex.ToString())
-                originalValue = match.Value
+                replacement = match.Value
             End Try
         Else
             ' Unknown tokens stay exactly as they appear.
-            originalValue = match.Value
+            replacement = match.Value
         End If
-        Return originalValue
+        Return replacement
     End Function
 End Class
 End Namespace
