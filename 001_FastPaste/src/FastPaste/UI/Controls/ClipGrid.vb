@@ -193,7 +193,6 @@ Namespace FastPaste.UI.Controls
             '-- Prevent repetitive work
             If _OpCount > 0 Then Return
 
-            Dim sl = Rows * Columns
             Dim controlCountChanged As Boolean = (Rows <> Table.RowCount OrElse Columns <> Table.ColumnCount)
             ' Setting Items sets docked, which forces a rebuild even when the dimensions are
             ' unchanged.
@@ -233,11 +232,10 @@ Namespace FastPaste.UI.Controls
                     Dim y = (i - 1) \ rowCount
                     Dim x = (i - 1) Mod rowCount
                     Dim idx = i - 1
-                    Dim num = i
                     Dim clip = getClip(idx)
                     Dim ctrl = getChildControl(idx)
                     ctrl.Item = clip
-                    ctrl.Number = num
+                    ctrl.Number = i
                     Table.SetRow(ctrl, x)
                     Table.SetColumn(ctrl, y)
                     Table.Controls.Add(ctrl)
