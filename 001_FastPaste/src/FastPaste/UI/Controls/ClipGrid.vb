@@ -311,15 +311,15 @@ Namespace FastPaste.UI.Controls
             End If
         End Sub
 
-        Private Function getChildControl(ByVal num As Integer) As ClipControl
+        Private Function getChildControl(ByVal index As Integer) As ClipControl
             ' Keys stay contiguous from 0 only because callers ask for them in ascending order, so
-            ' a count at or below num means the key is missing.
-            If _clipControls.Count <= num Then
-                Dim contrl = createClipControl()
-                _clipControls.Item(num) = contrl
-                Return contrl
+            ' a count at or below index means the key is missing.
+            If _clipControls.Count <= index Then
+                Dim ctrl = createClipControl()
+                _clipControls.Item(index) = ctrl
+                Return ctrl
             End If
-            Return _clipControls(num)
+            Return _clipControls(index)
         End Function
 
         Private Function createClipControl(Optional item As ClipItem = Nothing, Optional number As Integer = 0) As ClipControl
