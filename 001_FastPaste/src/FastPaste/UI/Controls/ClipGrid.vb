@@ -8,7 +8,7 @@ Namespace FastPaste.UI.Controls
 
     Public Class ClipGrid
 
-        Private docked As Boolean = False
+        Private itemsChanged As Boolean = False
 
         <DefaultValue(False)>
         Public Property ShowNumbers As Boolean
@@ -58,7 +58,7 @@ Namespace FastPaste.UI.Controls
             End Get
             Set(value As IList(Of ClipItem))
                 _Items = value
-                docked = True
+                itemsChanged = True
                 Reconfigure()
             End Set
         End Property
@@ -194,9 +194,9 @@ Namespace FastPaste.UI.Controls
             If _OpCount > 0 Then Return
 
             Dim controlCountChanged As Boolean = (Rows <> Table.RowCount OrElse Columns <> Table.ColumnCount)
-            ' Setting Items sets docked, which forces a rebuild even when the dimensions are
+            ' Setting Items sets itemsChanged, which forces a rebuild even when the dimensions are
             ' unchanged.
-            If docked = False And controlCountChanged = False Then Return   '-- Prevent repetitive work
+            If itemsChanged = False And controlCountChanged = False Then Return   '-- Prevent repetitive work
 
             Table.SuspendLayout()
             '-- Prepare the table
@@ -218,7 +218,7 @@ Namespace FastPaste.UI.Controls
             resetScrollSize()
             Table.ResumeLayout()
             Me.Invalidate()
-            docked = False
+            itemsChanged = False
         End Sub
 
         Private Sub addControls(rowCount As Integer, colCount As Integer)
