@@ -58,7 +58,7 @@ Public Class ClipControl
     End Property
 
     Private mHighlighted As Boolean = False
-    Public Property IsHightlighted() As Boolean
+    Public Property IsHighlighted() As Boolean
         Get
             Return mHighlighted
         End Get

@@ -94,7 +94,7 @@ Namespace FastPaste.UI.Controls
                 For Each obj As Object In Table.Controls
                     Dim ctrl = DirectCast(obj, ClipControl)
                     ' Returns the first highlighted slot in table order.
-                    If ctrl.IsHightlighted Then Return ctrl.Item
+                    If ctrl.IsHighlighted Then Return ctrl.Item
                 Next
                 Return Nothing
             End Get
@@ -103,9 +103,9 @@ Namespace FastPaste.UI.Controls
                     Dim ctrl = DirectCast(obj, ClipControl)
                     ' Matches by reference, not by value.
                     If ctrl.Item Is value Then
-                        ctrl.IsHightlighted = True
+                        ctrl.IsHighlighted = True
                     Else
-                        ctrl.IsHightlighted = False
+                        ctrl.IsHighlighted = False
                     End If
                 Next
             End Set
