@@ -321,9 +321,9 @@ Public Class ClipControl
                                 e.SuppressKeyPress = True
                             End If
                         ElseIf System.Windows.Forms.Clipboard.ContainsData(DataFormats.Rtf) And Me.Item.IsEmpty Then
-                            Dim intputrtf As Object = Clipboard.GetData(DataFormats.Rtf)
+                            Dim inputRtf As Object = Clipboard.GetData(DataFormats.Rtf)
                             Me.Item.Type = ClipItem.TypeEnum.RtfText
-                            Me.Item.Content = intputrtf
+                            Me.Item.Content = inputRtf
                             Me.SetDirty()
                             Me.RefreshItem()
                             e.SuppressKeyPress = True
