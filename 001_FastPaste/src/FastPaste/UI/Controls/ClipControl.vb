@@ -440,8 +440,7 @@ Public Class ClipControl
 
     Private Sub ClipControl_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
         ' Get the ClipControl which is being dragged.
-        Dim o As Object = e.Data.GetData(GetType(ClipControl))
-        Dim ctrl As ClipControl = CType(o, ClipControl)
+        Dim ctrl As ClipControl = CType(e.Data.GetData(GetType(ClipControl)), ClipControl)
 
         ' Both items are captured before the Item setters run. SwitchItems updates the project
         ' order first, then the two tiles exchange items, and each setter calls RefreshItem.
