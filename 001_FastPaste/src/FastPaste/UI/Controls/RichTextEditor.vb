@@ -181,8 +181,7 @@ Partial Public Class RichTextEditor
         Dim requestedStyle As FontStyle
         ' CheckOnClick has already flipped Checked before Click runs, so Checked is the wanted new
         ' state. This holds for PerformClick from the shortcuts too.
-        Dim flag As Boolean = styleToolStripButton.Checked
-        If flag Then
+        If styleToolStripButton.Checked Then
             requestedStyle = ContentRichTextBox.SelectionFont.Style Or newStyle
         Else
             requestedStyle = ContentRichTextBox.SelectionFont.Style And Not newStyle
