@@ -315,7 +315,7 @@ Partial Public Class RichTextEditor
     ''' Untyped interface member. It forwards to Content, and non-string values are passed as their
     ''' ToString.
     ''' </summary>
-    Private Property Content1() As Object Implements IEditor.Content
+    Private Property ContentAsObject() As Object Implements IEditor.Content
         Get
             Return MyClass.Content
         End Get

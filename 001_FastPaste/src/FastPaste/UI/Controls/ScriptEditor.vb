@@ -41,7 +41,7 @@ Public Class ScriptEditor
         End Set
     End Property
 
-    Private Property Content2 As Object Implements IEditor.Content
+    Private Property ContentAsObject As Object Implements IEditor.Content
         Get
             Return Me.Content
         End Get

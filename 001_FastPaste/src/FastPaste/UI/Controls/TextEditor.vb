@@ -40,7 +40,7 @@ Public Class TextEditor
         End Set
     End Property
 
-    Private Property Content2 As Object Implements IEditor.Content
+    Private Property ContentAsObject As Object Implements IEditor.Content
         Get
             Return Me.Content
         End Get
