@@ -135,7 +135,7 @@ Partial Public Class RichTextEditor
         ContentRichTextBox.AppendText("{date}")
     End Sub
 
-    Private Sub RichTextBox1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles ContentRichTextBox.KeyDown
+    Private Sub ContentRichTextBox_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles ContentRichTextBox.KeyDown
         Select Case e.KeyCode
             Case Keys.B
                 Select Case e.Modifiers
