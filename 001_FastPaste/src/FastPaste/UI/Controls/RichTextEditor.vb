@@ -20,18 +20,18 @@ Partial Public Class RichTextEditor
         Me.CreateControl()
         ' For example, the save filter becomes "RTF文本|*.rtf|TEXT文件|*.txt|所有文件|*.*". The open
         ' filter becomes "所有支持文件|*.rtf;*.txt|所有文件|*.*", replacing the designer's filter.
-        Dim builder1 As New StringBuilder
-        Dim builder2 As New StringBuilder
+        Dim filterInfoBuilder As New StringBuilder
+        Dim filterExtensionsBuilder As New StringBuilder
         For Each item As Object() In SupportedExt
             ' Each pair ends in "|", so the "所有文件" part follows with no extra separator.
-            builder1.Append(String.Format("{0}|{1}|", item(0), item(1)))
-            builder2.Append(item(1)).Append(";")
+            filterInfoBuilder.Append(String.Format("{0}|{1}|", item(0), item(1)))
+            filterExtensionsBuilder.Append(item(1)).Append(";")
         Next
-        Dim strFilter1 As String = builder1.ToString
+        Dim filterInfo As String = filterInfoBuilder.ToString
         ' Drops the trailing ";" so the pattern list ends cleanly.
-        Dim strFilter2 As String = builder2.ToString.TrimEnd(";")
-        SaveFileDialog.Filter = String.Format("{0}所有文件|*.*", strFilter1)
-        OpenFileDialog.Filter = String.Format("所有支持文件|{0}|所有文件|*.*", strFilter2)
+        Dim filterExtensions As String = filterExtensionsBuilder.ToString.TrimEnd(";")
+        SaveFileDialog.Filter = String.Format("{0}所有文件|*.*", filterInfo)
+        OpenFileDialog.Filter = String.Format("所有支持文件|{0}|所有文件|*.*", filterExtensions)
     End Sub
 
     Public ReadOnly Property EditorToolStrip As ToolStrip Implements IEditor.EditorToolStrip
