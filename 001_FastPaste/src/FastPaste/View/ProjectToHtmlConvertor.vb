@@ -131,8 +131,7 @@ Public Class ProjectToHtmlConvertor
     ''' encoding produced stay as they are.
     ''' </summary>
     Private Function ConvertTextToHtml(text As String, Optional amp As Boolean = False) As String
-        Dim result As String = RegistryGuard.HtmlEncode(text).ToString
-        text = result
+        text = RegistryGuard.HtmlEncode(text).ToString
 
         If amp Then
             text = System.Text.RegularExpressions.Regex.Replace(text, "&(?!#?\w+;)", "&amp;")
