@@ -58,7 +58,7 @@ Public Class ProjectToHtmlConvertor
             html.AppendLine(StringTable.LookupString(4804))
 
             Dim rowIndex As Integer = 0
-            Dim boundlineCounter As Integer = 0
+            Dim printedRowCounter As Integer = 0
             Dim style As String = String.Empty
 
             For Each item In project.Items
@@ -77,16 +77,16 @@ Public Class ProjectToHtmlConvertor
 
                 ' Counts only the rows that are printed, so even and odd alternate across visible
                 ' rows.
-                boundlineCounter += 1
+                printedRowCounter += 1
 
                 style = String.Empty
 
                 ' One class attribute holds all the row's classes; a browser keeps only the first.
-                If boundlineCounter = 1 Then
+                If printedRowCounter = 1 Then
                     style &= " top"
                 End If
 
-                If boundlineCounter Mod 2 = 0 Then
+                If printedRowCounter Mod 2 = 0 Then
                     style &= " report_row even"
                 Else
                     style &= " report_row odd"
@@ -94,7 +94,7 @@ Public Class ProjectToHtmlConvertor
 
                 ' Compared with the full item count, which includes skipped empty items, so
                 ' 'bottom' applies only when none were skipped.
-                If boundlineCounter = project.Items.Count Then
+                If printedRowCounter = project.Items.Count Then
                     style &= " bottom"
                 End If
 
