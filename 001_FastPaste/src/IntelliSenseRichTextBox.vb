@@ -25,7 +25,7 @@ Partial Class IntelliSenseRichTextBox
 
     Private WithEvents _intelliSenceList As ListBox = Nothing
 
-    Private Sub IntelliSence()
+    Private Sub ShowIntelliSence()
         Dim i = Me.SelectionStart
         Dim line = Me.GetLineFromCharIndex(i)
         Dim pos = Me.GetPositionFromCharIndex(i)
@@ -46,7 +46,7 @@ Partial Class IntelliSenseRichTextBox
     Private Sub HideIntelliSence()
         GetIntelliSenceList().Visible = False
     End Sub
-    Private Function ShowIntelliSenceItems(lb As ListBox) As Boolean
+    Private Function FillIntelliSenceList(lb As ListBox) As Boolean
         Dim i As Integer = lb.SelectedIndex
         lb.Items.Clear()
         If IntelliSenceSource Is Nothing Then
@@ -101,9 +101,9 @@ Partial Class IntelliSenseRichTextBox
         Return _intelliSenceList
     End Function
     Private Sub _intelliSenceList_Click(sender As Object, e As EventArgs) Handles _intelliSenceList.Click
-        IntelliSenceCkick()
+        InsertSelectedIntelliSenceItem()
     End Sub
-    Private Sub IntelliSenceCkick()
+    Private Sub InsertSelectedIntelliSenceItem()
         Dim lb As ListBox = GetIntelliSenceList()
         If lb.SelectedItem IsNot Nothing Then
             Dim str As String = lb.SelectedItem.ToString()
@@ -133,10 +133,10 @@ Partial Class IntelliSenseRichTextBox
                     lb.SelectedIndex = Math.Min(lb.Items.Count - 1, lb.SelectedIndex + 1)
                     e.Handled = True
                 ElseIf e.KeyCode = Keys.Enter AndAlso e.Modifiers = 0 Then
-                    IntelliSenceCkick()
+                    InsertSelectedIntelliSenceItem()
                     e.Handled = True
                 ElseIf e.KeyCode = Keys.Tab AndAlso e.Modifiers = 0 Then
-                    IntelliSenceCkick()
+                    InsertSelectedIntelliSenceItem()
                     e.Handled = True
                 ElseIf e.KeyCode = Keys.Escape Then
                     HideIntelliSence()
@@ -162,8 +162,8 @@ Partial Class IntelliSenseRichTextBox
                 If e.Handled Then
                     HideIntelliSence()
                 Else
-                    If ShowIntelliSenceItems(lb) Then
-                        IntelliSence()
+                    If FillIntelliSenceList(lb) Then
+                        ShowIntelliSence()
                     Else
                         HideIntelliSence()
                     End If
