@@ -27,7 +27,6 @@ Partial Class IntelliSenseRichTextBox
 
     Private Sub ShowIntelliSence()
         Dim i = Me.SelectionStart
-        Dim line = Me.GetLineFromCharIndex(i)
         Dim pos = Me.GetPositionFromCharIndex(i)
         Dim lb = GetIntelliSenceList()
         ' Placed one line below the caret, pulled left if it overruns the right edge, and flipped
