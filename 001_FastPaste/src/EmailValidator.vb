@@ -134,7 +134,7 @@ Module EmailValidator
 		If rxProtocol.IsMatch(strLink) Then
 			Return strLink
 		Else
-			Return "http://" & strLink
+			Return cHttp & strLink
 		End If
 	End Function
 
