@@ -365,8 +365,7 @@ Friend Class MruList
 
     Public Function Format(ByVal formatString As String, ByVal arg As Object, ByVal formatProvider As System.IFormatProvider) As String Implements System.ICustomFormatter.Format
         ' Lets String.Format with this object as provider render paths as display names.
-        Dim item As String = GetDisplayName(arg.ToString())
-        Return item
+        Return GetDisplayName(arg.ToString())
     End Function
 
     Public Function GetFormat(ByVal formatType As Type) As Object Implements System.IFormatProvider.GetFormat
