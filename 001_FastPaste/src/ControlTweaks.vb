@@ -15,8 +15,8 @@ Friend Module ControlTweaks
                     ' The format is compared in lower case, so "HH:mm" matches as well.
                     If (.Format = DateTimePickerFormat.Custom AndAlso .CustomFormat.ToLowerInvariant() = "hh:mm") Or _
                          (.Format = DateTimePickerFormat.Time) Then
-                        DirectCast(ctlChild, DateTimePicker).CustomFormat = GetShortTimeStringFormat()
-                        DirectCast(ctlChild, DateTimePicker).Format = DateTimePickerFormat.Custom
+                        .CustomFormat = GetShortTimeStringFormat()
+                        .Format = DateTimePickerFormat.Custom
                     End If
                 End With
 
