@@ -48,14 +48,14 @@ Partial Class BottomBorderPanel
       Me.ContentPanel.Size = New System.Drawing.Size(381, 67)
       Me.ContentPanel.TabIndex = 15
       '
-      'PSUControl
+      'BottomBorderPanel
       '
       Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
       Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
       Me.BackColor = System.Drawing.SystemColors.ControlLightLight
       Me.Controls.Add(Me.ContentPanel)
       Me.Controls.Add(Me.lblBorder)
-      Me.Name = "PSUControl"
+      Me.Name = "BottomBorderPanel"
       Me.Size = New System.Drawing.Size(381, 68)
       Me.ResumeLayout(False)
 
