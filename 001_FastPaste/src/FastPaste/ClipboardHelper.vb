@@ -37,14 +37,14 @@ Public MustInherit Class ClipboardHelper
     ''' <summary>
     ''' Clears the clipboard.
     ''' </summary>
-    Public Shared Sub g()
+    Public Shared Sub Clear()
         ClearText()
     End Sub
 
     ''' <summary>
     ''' Puts the data on the clipboard, where it stays after the program exits.
     ''' </summary>
-    Public Shared Sub brc(ByVal data As DataObject)
+    Public Shared Sub SetDataObject(ByVal data As DataObject)
         Clipboard.SetDataObject(data, True)
     End Sub
 

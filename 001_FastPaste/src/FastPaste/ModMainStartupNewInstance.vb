@@ -59,8 +59,8 @@ Public MustInherit Class modMainStartupNewInstance
             modMain.frmSplashInstance = New FastPaste.UI.SplashScreenForm
             modMain.frmSplashInstance.Show()
             modMain.frmSplashInstance.Refresh()
-            NativeWindowApi.h(modMain.frmSplashInstance)
-            NativeWindowApi.j(modMain.frmSplashInstance)
+            NativeWindowApi.PutOnTop(modMain.frmSplashInstance)
+            NativeWindowApi.Activate(modMain.frmSplashInstance)
             modMain.frmSplashInstance.Refresh()
 
             ' Do not set the splash form to nothing here, it is closed further below

@@ -82,21 +82,21 @@ Public MustInherit Class NativeWindowApi
     ''' <summary>
     ''' Puts a just-shown form on top of the others.
     ''' </summary>
-    Public Shared Sub h(ByVal f As Form)
+    Public Shared Sub PutOnTop(ByVal f As Form)
         SetWindowPos(f)
     End Sub
 
     ''' <summary>
     ''' Gives a just-shown form the focus.
     ''' </summary>
-    Public Shared Sub j(ByVal f As Form)
+    Public Shared Sub Activate(ByVal f As Form)
         f.Activate()
     End Sub
 
     ''' <summary>
     ''' Brings the form forward, as before a message about it.
     ''' </summary>
-    Public Shared Sub af(ByVal f As Form)
+    Public Shared Sub BringForward(ByVal f As Form)
         SetForegroundWindow(f)
     End Sub
 

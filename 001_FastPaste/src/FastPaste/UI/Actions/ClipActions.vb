@@ -157,19 +157,19 @@ Public Class ClipActions
         ' what was there before this copy.
         Dim textContent As String = Me.TokenReplace(item.Content.ToString())
         If String.IsNullOrEmpty(item.Content.ToString()) Then
-            ClipboardHelper.g()
+            ClipboardHelper.Clear()
         Else
             Dim o As New DataObject()
             o.SetText(textContent)
             o.SetData(DataFormats.UnicodeText, textContent)
-            ClipboardHelper.brc(o)
+            ClipboardHelper.SetDataObject(o)
         End If
     End Sub
 
     Private Sub CopyRtfText(ByVal item As ClipItem)
         Dim rtfContent As String = Me.TokenReplace(item.Content.ToString())
         If String.IsNullOrEmpty(item.Content.ToString()) Then
-            ClipboardHelper.g()
+            ClipboardHelper.Clear()
         Else
             Dim d As New DataObject()
             d.SetData(DataFormats.Rtf, rtfContent)
@@ -181,7 +181,7 @@ Public Class ClipActions
 
             d.SetData(DataFormats.UnicodeText, r.Text.Replace(StringTable.LookupString(18072), StringTable.LookupString(20107)))
             End Using
-            ClipboardHelper.brc(d)
+            ClipboardHelper.SetDataObject(d)
         End If
     End Sub
 
@@ -192,7 +192,7 @@ Public Class ClipActions
     Private Sub CopyImage(ByVal item As ClipItem)
         Dim objectToPaste As New DataObject()
         If item.Content Is Nothing Then
-            ClipboardHelper.g()
+            ClipboardHelper.Clear()
             Exit Sub
         End If
 
@@ -225,7 +225,7 @@ Public Class ClipActions
                     ' The clipboard gets its own copy: the Using below disposes newBitmap, and Mono
                     ' reads the data object only when the clipboard is asked.
                     objectToPaste.SetData(DataFormats.Bitmap, True, New Bitmap(newBitmap))
-                    ClipboardHelper.brc(objectToPaste)
+                    ClipboardHelper.SetDataObject(objectToPaste)
                 End Using
             End Using
         End Using
@@ -359,7 +359,7 @@ Public Class ClipActions
                 Else
                     ' After the second failure the main form is brought forward to show the error;
                     ' any other exception type propagates.
-                    NativeWindowApi.af(MainForm.Instance)
+                    NativeWindowApi.BringForward(MainForm.Instance)
                     MessageBox.Show(StringTable.LookupString(18320), StringTable.LookupString(18280), MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End Try
