@@ -13,12 +13,12 @@ Public Class SettingsBinder
     ''' </summary>
     Public Shared ReadOnly [Default] As SettingsBinder = New SettingsBinder(SettingsModule.Settings)
 
-    Private bgw As SettingsBase
+    Private m_settings As SettingsBase
 #End Region
 
 
     Public Sub New(settings As SettingsBase)
-        bgw = settings
+        m_settings = settings
     End Sub
 
 #Region "CheckBox"
@@ -26,17 +26,17 @@ Public Class SettingsBinder
 
         ' CBool turns a missing (Nothing) value into False, so an unset setting shows as
         ' unchecked.
-        Dim value = bgw(setting)
+        Dim value = m_settings(setting)
         checkbox.Checked = CBool(value)
 
         '//two way data binding
-        checkbox.DataBindings.Add(New Binding("Checked", bgw, setting, True, DataSourceUpdateMode.OnPropertyChanged))
+        checkbox.DataBindings.Add(New Binding("Checked", m_settings, setting, True, DataSourceUpdateMode.OnPropertyChanged))
     End Sub
 #End Region
 
 #Region "RadioButtons"
     Public Sub Bind(setting As String, trueRadio As RadioButton, falseRadio As RadioButton)
-        Dim value = bgw(setting)
+        Dim value = m_settings(setting)
 
         If CBool(value) Then
             trueRadio.Checked = CBool(value)
@@ -45,11 +45,11 @@ Public Class SettingsBinder
         End If
 
         '//two way data binding
-        trueRadio.DataBindings.Add(New Binding("Checked", bgw, setting, True, DataSourceUpdateMode.OnPropertyChanged))
+        trueRadio.DataBindings.Add(New Binding("Checked", m_settings, setting, True, DataSourceUpdateMode.OnPropertyChanged))
     End Sub
 
     Public Sub Bind(Of T)(setting As String, options As Dictionary(Of T, RadioButton))
-        Dim value = bgw(setting)
+        Dim value = m_settings(setting)
 
         For Each entry As KeyValuePair(Of T, RadioButton) In options
             ' When the stored value is Nothing, no radio button starts checked.
@@ -58,7 +58,7 @@ Public Class SettingsBinder
             ' variable.
             Dim key = entry.Key
 
-            AddHandler entry.Value.CheckedChanged, Sub(sender, args) bgw(setting) = key
+            AddHandler entry.Value.CheckedChanged, Sub(sender, args) m_settings(setting) = key
         Next
     End Sub
 #End Region
@@ -70,18 +70,18 @@ Public Class SettingsBinder
     ''' </summary>
     Public Sub Bind(setting As String, control As Control, propertyName As String)
         Dim p = control.[GetType]().GetProperty(propertyName)
-        Dim value = bgw(setting)
+        Dim value = m_settings(setting)
         ' Sets the initial value first, then adds the binding, which keeps the two in sync from
         ' then on.
         p.SetValue(control, value, Nothing)
         '//two way data binding
-        control.DataBindings.Add(New Binding(propertyName, bgw, setting, True, DataSourceUpdateMode.OnPropertyChanged))
+        control.DataBindings.Add(New Binding(propertyName, m_settings, setting, True, DataSourceUpdateMode.OnPropertyChanged))
     End Sub
 #End Region
 
 #Region "ToolStripMenuItem"
     Public Sub Bind(setting As String, options As Dictionary(Of Object, ToolStripMenuItem))
-        Dim value = bgw(setting)
+        Dim value = m_settings(setting)
         For Each entry As KeyValuePair(Of Object, ToolStripMenuItem) In options
             Dim bar = entry.Value
             Dim key = entry.Key
@@ -96,7 +96,7 @@ Public Class SettingsBinder
             ' never writes back to the settings.
             AddHandler bar.CheckedChanged, Sub(sender, args)
                                                If bar.Checked Then
-                                                   bgw(setting) = key
+                                                   m_settings(setting) = key
                                                    For Each item In options.Values
                                                        ' Unchecking the other items raises their
                                                        ' CheckedChanged too. They take the Else branch,
@@ -117,7 +117,7 @@ Public Class SettingsBinder
                                                    ' Unchecking the only checked item leaves no choice,
                                                    ' so the setting becomes Nothing.
                                                    If Not anyChecked Then
-                                                       bgw(setting) = Nothing
+                                                       m_settings(setting) = Nothing
                                                    End If
                                                End If
                                            End Sub
@@ -125,16 +125,16 @@ Public Class SettingsBinder
     End Sub
 
     Public Sub Bind(setting As String, item As ToolStripMenuItem)
-        Dim value = bgw(setting)
+        Dim value = m_settings(setting)
         item.Checked = CBool(value)
         ' Writes on every toggle but does not save. Saving is left to the caller.
-        AddHandler item.CheckedChanged, Sub(sender, args) bgw(setting) = item.Checked
+        AddHandler item.CheckedChanged, Sub(sender, args) m_settings(setting) = item.Checked
     End Sub
 #End Region
 
 #Region "BarCheckItem"
     Public Sub Bind(setting As String, options As Dictionary(Of Object, BarCheckItem), Optional autoCommit As Boolean = False)
-        Dim value = bgw(setting)
+        Dim value = m_settings(setting)
         For Each entry As KeyValuePair(Of Object, BarCheckItem) In options
             Dim bar = entry.Value
             Dim key = entry.Key
@@ -147,7 +147,7 @@ Public Class SettingsBinder
             End If
             AddHandler bar.CheckedChanged, Sub(sender, args)
                                                If bar.Checked Then
-                                                   bgw(setting) = key
+                                                   m_settings(setting) = key
                                                    For Each item In options.Values
                                                        If item IsNot sender Then
                                                            item.Checked = False
@@ -162,30 +162,30 @@ Public Class SettingsBinder
                                                        End If
                                                    Next
                                                    If Not anyChecked Then
-                                                       bgw(setting) = Nothing
+                                                       m_settings(setting) = Nothing
                                                    End If
                                                End If
                                                ' Runs for every CheckedChanged, including items
                                                ' unchecked by the loop above, so one click can save
                                                ' more than once.
                                                If autoCommit Then
-                                                   bgw.Save()
+                                                   m_settings.Save()
                                                End If
                                            End Sub
         Next
     End Sub
 
     Public Sub Bind(setting As String, item As BarCheckItem, Optional autoCommit As Boolean = False)
-        Dim value = bgw(setting)
+        Dim value = m_settings(setting)
         item.Checked = CBool(value)
         AddHandler item.CheckedChanged, Sub(sender, args)
 
                                             ' Writes on every toggle. With autoCommit the change
                                             ' is saved to disk at once.
-                                            bgw(setting) = item.Checked
+                                            m_settings(setting) = item.Checked
 
                                             If autoCommit Then
-                                                bgw.Save()
+                                                m_settings.Save()
                                             End If
                                         End Sub
     End Sub
