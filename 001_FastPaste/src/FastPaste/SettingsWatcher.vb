@@ -61,24 +61,24 @@ Public Class SettingsWatcher
             If Not newValDictCopy.ContainsKey(kvp.Key) Then Continue For
 
             ' Holds the value recorded after the change.
-            Dim oldVal = newValDictCopy(kvp.Key)
+            Dim newVal = newValDictCopy(kvp.Key)
 
             '// compare the values
-            If kvp.Value Is Nothing AndAlso oldVal Is Nothing Then
+            If kvp.Value Is Nothing AndAlso newVal Is Nothing Then
                 '// null == null, so we do nothing
                 Continue For
             End If
             If kvp.Value IsNot Nothing Then
                 ' A setting changed and then set back to its original value before the save raises
                 ' no event.
-                If kvp.Value.Equals(oldVal) Then
+                If kvp.Value.Equals(newVal) Then
                     Continue For
                 End If
-            ElseIf oldVal.Equals(kvp) Then
+            ElseIf newVal.Equals(kvp) Then
                 Continue For
             End If
 
-            Dim args As New SettingsChangedEventArgs(kvp.Key, oldVal, kvp.Value)
+            Dim args As New SettingsChangedEventArgs(kvp.Key, newVal, kvp.Value)
 
             '// fire off any change handlers for this setting
             If _handlerDict.ContainsKey(kvp.Key) Then
