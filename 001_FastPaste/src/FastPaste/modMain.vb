@@ -75,7 +75,7 @@ Public Module modMain
         End If
         Trace.WriteLine(StringTable.LookupString(8318))
 
-        If ShowApplocationHelperIfNeeded() = False Then
+        If ShowApplicationHelperIfNeeded() = False Then
             Exit Sub
         End If
 
@@ -105,7 +105,7 @@ Public Module modMain
     ''' Returns True when the environment is satisfied or the user answers No to continue anyway.
     ''' Yes opens the help page and quits, and Cancel or closing the box quits.
     ''' </summary>
-    Private Function ShowApplocationHelperIfNeeded() As Boolean
+    Private Function ShowApplicationHelperIfNeeded() As Boolean
 
         If EnvironmentCheck.IsSatisfied(EnvironmentCheck.DefaultRequirement) Then
             Return True
