@@ -16,7 +16,7 @@ Friend Module MainFormHost
         GetType(ApplicationSettingsBase).GetField("SettingsSaving", Flags).SetValue(SettingsModule.Settings, Nothing)
         ' Every clip has its default hotkey.
         SettingsModule.Settings.Application_ClipHotkeys = ""
-        GetType(ClipItemShortcuts).GetField("s", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
+        GetType(ClipItemShortcuts).GetField("m_shortcuts", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
         Dim form As New MainForm()
         form.OpenProject(projectFile)
         WaitFor(Function() Not form.OpenProjectBackgroundWorker.IsBusy AndAlso form.IsProjectOpened AndAlso form.ClipTable.Items Is form.CurrentProject.Items)

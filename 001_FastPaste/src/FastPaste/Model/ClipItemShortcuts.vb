@@ -16,7 +16,7 @@ Namespace FastPaste.Model
 
 #Region " Fields "
 
-		Private Shared s As SerializableDictionary(Of Integer, KeyInfo) = Nothing
+		Private Shared m_shortcuts As SerializableDictionary(Of Integer, KeyInfo) = Nothing
 
 #End Region
 
@@ -25,7 +25,7 @@ Namespace FastPaste.Model
 		Private Shared ReadOnly Property Shortcuts As SerializableDictionary(Of Integer, KeyInfo)
 			Get
 				LoadDic()
-				Return s
+				Return m_shortcuts
 			End Get
 		End Property
 
@@ -34,20 +34,20 @@ Namespace FastPaste.Model
 #Region " Methods "
 
 		Private Shared Sub LoadDic()
-			If s IsNot Nothing Then Return
+			If m_shortcuts IsNot Nothing Then Return
 
 			'Parse the shortcuts dict
 			Dim availableText As String = Settings.Application_ClipHotkeys
 			Try
-				Dim sWriter As New StringReader(availableText)
-				Dim xmlWriter As New XmlSerializer(GetType(SerializableDictionary(Of Integer, KeyInfo)))
-				s = xmlWriter.Deserialize(sWriter)
-				sWriter.Close()
+				Dim sReader As New StringReader(availableText)
+				Dim serializer As New XmlSerializer(GetType(SerializableDictionary(Of Integer, KeyInfo)))
+				m_shortcuts = serializer.Deserialize(sReader)
+				sReader.Close()
 			Catch ex As Exception
 				If Not String.IsNullOrEmpty(availableText) Then
 					Trace.TraceInformation("Could not load clip item shortcuts, re-create them: {0}", ex)
 				End If
-				s = New SerializableDictionary(Of Integer, KeyInfo)
+				m_shortcuts = New SerializableDictionary(Of Integer, KeyInfo)
 			End Try
 		End Sub
 

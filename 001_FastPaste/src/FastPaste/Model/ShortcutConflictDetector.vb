@@ -11,8 +11,8 @@ Namespace FastPaste.Model
             Me.DetectGlobalHotkeysConflict = True
         End Sub
 
-        Public Delegate Function ShortcutGetterDelegate(ByVal v As Control) As KeyInfo
-        Public Delegate Function ContextGetterDelegate(ByVal w As Control) As Object
+        Public Delegate Function ShortcutGetterDelegate(ByVal control As Control) As KeyInfo
+        Public Delegate Function ContextGetterDelegate(ByVal control As Control) As Object
 
         <DefaultValue(GetType(Control), Nothing)> _
         Public Property DisplayControl() As Control
@@ -115,8 +115,8 @@ Namespace FastPaste.Model
                 cfDetected = False
                 ' With no shortcut, every check above returns NoConflict, so the error is cleared.
                 If Me.DetectGlobalHotkeysConflict AndAlso inf IsNot Nothing Then
-                    Dim kmed As New Tellenia.Interop.Hotkey(inf)
-                    If kmed.CanRegister(onControl) = False Then
+                    Dim hotkey As New Tellenia.Interop.Hotkey(inf)
+                    If hotkey.CanRegister(onControl) = False Then
                         If ignoringConflictsWithMyOwns = False Then
                             Me.SetError(onControl, "CannotBecauseConflictBroadcast")
                             cfDetected = True
@@ -138,10 +138,10 @@ Namespace FastPaste.Model
             End If
 
             ' Needs MainForm.Instance and its CurrentProject to be set.
-            Dim ss As IList(Of ClipItem) = UI.MainForm.Instance.CurrentProject.GetItemsByShortcut(shortcut)
-            If ss.Count = 0 Then
+            Dim matches As IList(Of ClipItem) = UI.MainForm.Instance.CurrentProject.GetItemsByShortcut(shortcut)
+            If matches.Count = 0 Then
                 Return ShortcutConflictType.NoConflict
-            ElseIf ss.Count = 1 AndAlso ss(0) Is assignedItem Then
+            ElseIf matches.Count = 1 AndAlso matches(0) Is assignedItem Then
                 Return ShortcutConflictType.MyConflict
             Else
                 Return ShortcutConflictType.Conflict
