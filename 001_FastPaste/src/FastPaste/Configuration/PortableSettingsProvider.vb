@@ -204,17 +204,17 @@ Public Class PortableSettingsProvider
             Return Nothing
         End If
 
-        Dim regex As New System.Text.RegularExpressions.Regex("[^a-zA-Z0-9_.-]")
-        Dim reg2 As New System.Text.RegularExpressions.Regex("^[a-zA-Z_].*")
+        Dim invalidChars As New System.Text.RegularExpressions.Regex("[^a-zA-Z0-9_.-]")
+        Dim validStart As New System.Text.RegularExpressions.Regex("^[a-zA-Z_].*")
 
         ' Characters that are not allowed in an element name are removed. For example, "PC 01!"
         ' becomes "PC01".
-        nod = regex.Replace(nod, "")
+        nod = invalidChars.Replace(nod, "")
         Dim len As Integer = nod.Length
         Dim i As Integer = 0
         ' A "_" is added only when the name is non-empty and does not start with a letter or
         ' underscore. For example, "42-PC" becomes "_42-PC".
-        If i < len AndAlso reg2.Match(nod).Success = False Then
+        If i < len AndAlso validStart.Match(nod).Success = False Then
             nod = "_" & nod
         End If
 
@@ -247,13 +247,13 @@ Public Class PortableSettingsProvider
 
         'Create nodes if they dont exist
         ' A roaming setting has no segment and goes straight under the root.
-        For Each nome As String In path.Split(New Char() {"/"c}, StringSplitOptions.RemoveEmptyEntries)
+        For Each segment As String In path.Split(New Char() {"/"c}, StringSplitOptions.RemoveEmptyEntries)
             ' Each path segment is an XPath relative to the current parent, so existing nodes are
             ' reused instead of duplicated.
-            Dim childNode As XmlNode = parentNode.SelectSingleNode(nome)
+            Dim childNode As XmlNode = parentNode.SelectSingleNode(segment)
 
             If childNode Is Nothing Then
-                childNode = SettingsXmlDocument.CreateElement(nome)
+                childNode = SettingsXmlDocument.CreateElement(segment)
                 parentNode.AppendChild(childNode)
             End If
             parentNode = childNode
