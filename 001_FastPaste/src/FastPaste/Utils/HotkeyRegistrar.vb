@@ -74,8 +74,8 @@ Public Class HotkeyRegistrar
     ''' dictionary is never changed while it is being enumerated.
     ''' </summary>
     Public Sub UnregisterAll(Optional removeHandlers As Boolean = False)
-        For Each hotkeyName As KeyValuePair(Of String, Tellenia.Interop.Hotkey) In _hotkeys
-            hotkeyName.Value.Unregister()
+        For Each entry As KeyValuePair(Of String, Tellenia.Interop.Hotkey) In _hotkeys
+            entry.Value.Unregister()
         Next
 
         _hotkeys.Clear()
@@ -148,12 +148,12 @@ Public Class HotkeyRegistrar
     ''' Yields KeyValuePair entries, while the typed enumerator yields only the checkers. A
     ''' non-generic For Each therefore sees pairs.
     ''' </summary>
-    Public Function GetGenericEnumerator() As IEnumerator
+    Public Function GetEntryEnumerator() As IEnumerator
         Return _hotkeys.GetEnumerator
     End Function
 
-    Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
-        Return Me.GetGenericEnumerator
+    Private Function GetNonGenericEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+        Return Me.GetEntryEnumerator
     End Function
 
 #End Region
