@@ -95,7 +95,6 @@ Public MustInherit Class modError
   Public Shared Sub LogRecreateHandle()
     Dim blnAlreadyLogged As Boolean
     Dim stk As StackTrace = New StackTrace
-    Dim sk As String = stk.ToString
 
     'Determine if the error has already been logged
     blnAlreadyLogged = m_mlstErrors.Contains(stk.ToString())

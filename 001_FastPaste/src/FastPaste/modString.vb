@@ -68,7 +68,7 @@ Public MustInherit Class modString
 		strValue = _
 			Replace( _
 				strValue, _
-				IntToChr(9), _
+				vbTab, _
 				sSPACE6NBSP _
 		)
 

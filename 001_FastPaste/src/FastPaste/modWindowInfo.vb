@@ -62,11 +62,11 @@ Public MustInherit Class modWindowInfo
 			If Location.Y < .Y Then Location.Y = .Y
 
 			If (Location.X + Size.Width) > .Width Then
-				Location.X = CInt(.Width - Size.Width)
+				Location.X = .Width - Size.Width
 			End If
 
 			If (Location.Y + Size.Height) > .Height Then
-				Location.Y = CInt(.Height - Size.Height)
+				Location.Y = .Height - Size.Height
 			End If
 		End With
 
