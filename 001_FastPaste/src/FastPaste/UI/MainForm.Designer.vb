@@ -1,9 +1,7 @@
 Imports Tellenia.Forms.Controls
-Imports Tellenia.License.Shared
 Imports System.ComponentModel
 Imports FastPaste.UI.Controls
 Imports System.IO
-Imports FastPaste.UI.Models
 Imports DevExpress.XtraBars
 
 Namespace FastPaste.UI

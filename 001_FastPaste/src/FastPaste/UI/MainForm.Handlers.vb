@@ -5,11 +5,6 @@ Imports FastPaste.Model
 Imports FastPaste.Utils
 Imports FastPaste.UI.Actions
 Imports FastPaste.UI.Controls
-Imports FastPaste.UI.Views
-Imports FastPaste.UI.Model
-Imports FastPaste.Utils.FastPasteContants.AppConstants
-Imports FastPaste.Utils.FastPasteContants.Menus
-Imports FastPaste.Utils.FastPasteContants.Images
 
 Namespace FastPaste.UI
 Partial Public Class MainForm
