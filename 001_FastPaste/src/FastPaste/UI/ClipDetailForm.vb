@@ -127,7 +127,7 @@ Public Class ClipDetailForm
         End With
     End Sub
 
-    Private Function _changingItem_TypeChanging(ByVal c As Model.ClipItem, ByVal newType As Model.ClipItem.TypeEnum) As Boolean
+    Private Function TryChangeType(ByVal c As Model.ClipItem, ByVal newType As Model.ClipItem.TypeEnum) As Boolean
         ' Je mozne vsechno, pokud je obsah prazdny
         ' Pokud jsem RichText, tak mohu svuj obsah po potvrzeni zmensit nebo vyhodit
         ' Pokud jsem Script, tak mohu svuj obsah po potvrzeni vyhodit
@@ -191,8 +191,8 @@ Public Class ClipDetailForm
         End Select
     End Function
 
-    Private Function ConfirmDrop(ByVal av As String) As Boolean
-        Dim res As DialogResult = MessageBox.Show(av, "Drop Content?", MessageBoxButtons.YesNo)
+    Private Function ConfirmDrop(ByVal message As String) As Boolean
+        Dim res As DialogResult = MessageBox.Show(message, "Drop Content?", MessageBoxButtons.YesNo)
         Return (res = Windows.Forms.DialogResult.Yes)
     End Function
 
@@ -321,7 +321,7 @@ Public Class ClipDetailForm
                 If Me._changingItem.Type <> pair.Value Then
                     ' The returned Boolean is not used here; a refusal just leaves the type
                     ' unchanged, which the loop below shows.
-                    Me._changingItem_TypeChanging(Me._changingItem, pair.Value)
+                    Me.TryChangeType(Me._changingItem, pair.Value)
                 End If
             End If
         Next
