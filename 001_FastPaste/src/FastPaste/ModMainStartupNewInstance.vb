@@ -178,7 +178,7 @@ Public MustInherit Class modMainStartupNewInstance
         End If
 
 
-        modMain.frmMainInstance.modProtection_Changed()
+        modMain.frmMainInstance.OnLicenseChanged()
 
 
         ' ---------------------------------------------------------------------

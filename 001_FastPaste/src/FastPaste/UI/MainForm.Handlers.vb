@@ -60,12 +60,12 @@ Partial Public Class MainForm
 
 #End Region
 
-    Private Sub ShowAsteriskMessage()
+    Private Sub ShowConversionMessage()
         MessageBox.Show(Me, StringTable.LookupString(3176), StringTable.LookupString(3088), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
     End Sub
 
     Friend Class MenuClickClosure
-        Public MenuName As String
+        Public ProjectFile As String
         Public Owner As MainForm
 
         ''' <summary>
@@ -73,14 +73,14 @@ Partial Public Class MainForm
         ''' </summary>
         Public Sub New(other As MenuClickClosure)
             If other IsNot Nothing Then
-                Me.MenuName = other.MenuName
+                Me.ProjectFile = other.ProjectFile
                 Me.Owner = other.Owner
             End If
         End Sub
 
         Public Sub OnMenuItemClick(s As Object, args As ItemClickEventArgs)
             ' The owning form is passed as the sender, not the clicked menu item.
-            Me.Owner.OnRecentProjectSelected(Me.Owner, New FileTarget(Me.MenuName))
+            Me.Owner.OnRecentProjectSelected(Me.Owner, New FileTarget(Me.ProjectFile))
         End Sub
     End Class
 
@@ -113,23 +113,23 @@ Partial Public Class MainForm
     End Class
 
     Friend Class SettingChangeHandler
-        Public SettingName As String
+        Public StartCommand As String
 
         Public Sub OnSettingChanged(sender As Object, args As SettingsChangedEventArgs)
             ' CBool turns a Nothing value into False, so the startup entry follows the setting's
             ' new value.
-            StartupRegistry.TrySetStartup(StringTable.LookupString(3393), Me.SettingName, True, CBool(args.NewValue))
+            StartupRegistry.TrySetStartup(StringTable.LookupString(3393), Me.StartCommand, True, CBool(args.NewValue))
         End Sub
     End Class
 
-    Friend Class RecentProjectOpener
+    Friend Class QuickProjectOpener
         Public ProjectIndex As Integer
         Public Owner As MainForm
 
         ''' <summary>
         ''' With Nothing, Owner stays Nothing and ProjectIndex stays 0.
         ''' </summary>
-        Public Sub New(other As RecentProjectOpener)
+        Public Sub New(other As QuickProjectOpener)
             If other IsNot Nothing Then
                 Me.Owner = other.Owner
                 Me.ProjectIndex = other.ProjectIndex
@@ -137,10 +137,10 @@ Partial Public Class MainForm
         End Sub
 
         Public Sub OnOpenProjectClick(sender As Object, args As ItemClickEventArgs)
-            OpenProject2()
+            OpenProject()
         End Sub
 
-        Public Sub OpenProject2()
+        Public Sub OpenProject()
             ' A Nothing file name means no project is stored for this index, and the click does
             ' nothing.
             Dim fileName As String = ShortcutKeys.GetSettingValue(Me.ProjectIndex)

@@ -88,7 +88,7 @@ Partial Public Class MainForm
         End Using
         ' Licence-dependent UI is refreshed after the dialog closes, since licence state may have
         ' changed.
-        modProtection_Changed()
+        OnLicenseChanged()
     End Sub
 
     Public Sub ShowExportForm()
@@ -121,7 +121,7 @@ Partial Public Class MainForm
         End Using
         ' The unlock dialog can change licence state, so the menus and title are refreshed
         ' afterwards.
-        modProtection_Changed()
+        OnLicenseChanged()
     End Sub
 
     ''' <summary>
@@ -179,12 +179,12 @@ Partial Public Class MainForm
             frm.Project = sp
             Dim currentVisibleState As Boolean = Me.Visible
             Dim currentWindowState As FormWindowState = Me.WindowState
-            Dim userAllreadyLoggedIn As Boolean = IsVisibleToUser
-            If Not userAllreadyLoggedIn Then
+            Dim wasVisibleToUser As Boolean = IsVisibleToUser
+            If Not wasVisibleToUser Then
                 Actions.Show()
             End If
             Dim ret As DialogResult = frm.ShowDialog(Me)
-            If Not userAllreadyLoggedIn Then
+            If Not wasVisibleToUser Then
                 Me.WindowState = currentWindowState
                 Me.Visible = currentVisibleState
             End If
@@ -213,7 +213,7 @@ Partial Public Class MainForm
         NotifyIcon.ShowBalloonTip(3000, ProductName, message, ToolTipIcon.Info)
     End Sub
 
-    Public Sub DismisBallon()
+    Public Sub DismissBalloon()
         NotifyIcon.ShowBalloonTip(0)
     End Sub
 
@@ -287,9 +287,9 @@ Partial Public Class MainForm
     ''' paths. Path.Combine returns a rooted second argument unchanged, so these still resolve to
     ''' themselves.
     ''' </summary>
-    Private Function IsRelativePath(provjera As String) As Boolean
-        If String.IsNullOrEmpty(provjera) Then Return False
-        If provjera.Contains(Global.System.IO.Path.VolumeSeparatorChar) Then Return False
+    Private Function IsRelativePath(path As String) As Boolean
+        If String.IsNullOrEmpty(path) Then Return False
+        If path.Contains(Global.System.IO.Path.VolumeSeparatorChar) Then Return False
         Return True
     End Function
 
@@ -318,7 +318,7 @@ Partial Public Class MainForm
             End If
         Next
         ConfigureClipTable()
-        modProtection_Changed()
+        OnLicenseChanged()
 
         Dim hasProject As Boolean = False
         If project IsNot Nothing Then hasProject = True
@@ -412,7 +412,7 @@ Partial Public Class MainForm
         ' FastPaste_2 projects are re-saved straight away. Save errors are swallowed so the
         ' project still opens, and the conversion message is shown on the UI thread.
         If project.Version = SavePointVerisons.FastPaste_2 Then
-            Dim d As New VoidCallback(AddressOf ShowAsteriskMessage)
+            Dim d As New VoidCallback(AddressOf ShowConversionMessage)
             Try
                 project.Save(Nothing)
             Catch

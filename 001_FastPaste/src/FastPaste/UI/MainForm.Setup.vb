@@ -140,7 +140,7 @@ Partial Public Class MainForm
     ''' A window state that MainFormActions.Show restores once in place of LastWindowState. Normal
     ''' means LastWindowState is used.
     ''' </summary>
-    Friend fr As FormWindowState = FormWindowState.Normal
+    Friend PendingWindowState As FormWindowState = FormWindowState.Normal
 
 #End Region
 
@@ -243,7 +243,7 @@ Partial Public Class MainForm
         AddHandler MyPastePopupMenu.BeforePopup, AddressOf UpdatePastePopupMenu
 
         ' A licence entered anywhere shows in the title and in the buy and licence items.
-        AddHandler LicenseManager.LicenseChanged, AddressOf modProtection_Changed
+        AddHandler LicenseManager.LicenseChanged, AddressOf OnLicenseChanged
 
         BindSettings()
 
@@ -335,7 +335,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Public Sub modProtection_Changed()
+    Public Sub OnLicenseChanged()
         UpdateLicenseBarItems()
         RefreshTitleBar()
     End Sub
@@ -382,7 +382,7 @@ Partial Public Class MainForm
             .SettingChanged(SettingKeys.DockStyle, Sub(sender, args) ApplyDocking())
 
             ' The same start command as at program start.
-            Dim autostartHandler As New SettingChangeHandler With {.SettingName = """" & My.Paths.ApplicationPath & """"}
+            Dim autostartHandler As New SettingChangeHandler With {.StartCommand = """" & My.Paths.ApplicationPath & """"}
             .SettingChanged(SettingKeys.Autostart, AddressOf autostartHandler.OnSettingChanged)
 
             For Each hotkeyName As String In ShortcutList
@@ -527,8 +527,8 @@ Partial Public Class MainForm
     End Sub
 
     Friend Sub Hotkey_QuickLoadProject(sender As Object, e As HotkeyPressedEventArgs, index As Integer)
-        Dim opener As New RecentProjectOpener(Nothing) With {.Owner = Me, .ProjectIndex = index}
-        opener.OpenProject2()
+        Dim opener As New QuickProjectOpener(Nothing) With {.Owner = Me, .ProjectIndex = index}
+        opener.OpenProject()
         e.Handled = True
     End Sub
 
@@ -588,7 +588,7 @@ Partial Public Class MainForm
         For index As Integer = 1 To QuickProjectCount
             Dim button As New BarButtonItem()
             button.Visibility = BarItemVisibility.Never
-            Dim opener As New RecentProjectOpener(Nothing) With {.Owner = Me, .ProjectIndex = index}
+            Dim opener As New QuickProjectOpener(Nothing) With {.Owner = Me, .ProjectIndex = index}
             AddHandler button.ItemClick, AddressOf opener.OnOpenProjectClick
             _quickProjectButtons.Add(button)
             MyToolBar.ItemLinks.Insert(position, button)
@@ -607,7 +607,7 @@ Partial Public Class MainForm
             For Each projectFile As String In MyMruManager.Items
                 Dim item As New BarButtonItem()
                 item.Caption = MyMruManager.GetDisplayName(projectFile)
-                Dim closure As New MenuClickClosure(Nothing) With {.MenuName = projectFile, .Owner = Me}
+                Dim closure As New MenuClickClosure(Nothing) With {.ProjectFile = projectFile, .Owner = Me}
                 AddHandler item.ItemClick, AddressOf closure.OnMenuItemClick
                 .ItemLinks.Add(item)
             Next

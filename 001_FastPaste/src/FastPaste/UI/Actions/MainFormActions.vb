@@ -205,13 +205,13 @@ Public Class MainFormActions
 
             Select Case TargetForm.WindowState
                 Case FormWindowState.Minimized
-                    ' A value of fr other than Normal is applied once and then reset to Normal;
+                    ' A value of PendingWindowState other than Normal is applied once and then reset to Normal;
                     ' otherwise LastWindowState is restored.
-                    If TargetForm.fr = FormWindowState.Normal Then
+                    If TargetForm.PendingWindowState = FormWindowState.Normal Then
                         TargetForm.WindowState = TargetForm.LastWindowState
                     Else
-                        TargetForm.WindowState = TargetForm.fr
-                        TargetForm.fr = FormWindowState.Normal
+                        TargetForm.WindowState = TargetForm.PendingWindowState
+                        TargetForm.PendingWindowState = FormWindowState.Normal
                     End If
             End Select
 
