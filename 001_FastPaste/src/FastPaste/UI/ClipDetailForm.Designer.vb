@@ -81,8 +81,8 @@ Partial Class ClipDetailForm
         '
         'Label1
         '
-        Label1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
-                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Label1.Anchor = (System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right
         Label1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         DetailForm_Fill_Panel.SetColumnSpan(Label1, 3)
         Label1.ImeMode = System.Windows.Forms.ImeMode.NoControl
@@ -116,7 +116,7 @@ Partial Class ClipDetailForm
         'ShortcutTextBox
         '
         Me.ShortcutTextBox.AllowStandaloneModifiers = True
-        Me.ShortcutTextBox.Anchor = CType((System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ShortcutTextBox.Anchor = System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
         Me.ShortcutTextBox.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ShortcutTextBox.ForeColor = System.Drawing.Color.Gray
         Me.MyShortcutConflictDetector.SetIconPadding(Me.ShortcutTextBox, -19)

@@ -613,7 +613,7 @@ Namespace FastPaste.UI
             Me.NewProjectBarButtonItem.Caption = "New project"
             Me.NewProjectBarButtonItem.Glyph = My.Resources.Resources.New_Blank_Document_16_n_p
             Me.NewProjectBarButtonItem.Id = 32
-            Me.NewProjectBarButtonItem.ItemShortcut = New DevExpress.XtraBars.BarShortcut(CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys))
+            Me.NewProjectBarButtonItem.ItemShortcut = New DevExpress.XtraBars.BarShortcut(System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N)
             Me.NewProjectBarButtonItem.Name = "NewProjectBarButtonItem"
             '
             'OpenProjectBarButtonItem
@@ -621,7 +621,7 @@ Namespace FastPaste.UI
             Me.OpenProjectBarButtonItem.Caption = "Open project"
             Me.OpenProjectBarButtonItem.Glyph = My.Resources.Resources.Open_File_or_Folder_16_n_p
             Me.OpenProjectBarButtonItem.Id = 33
-            Me.OpenProjectBarButtonItem.ItemShortcut = New DevExpress.XtraBars.BarShortcut(CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.O), System.Windows.Forms.Keys))
+            Me.OpenProjectBarButtonItem.ItemShortcut = New DevExpress.XtraBars.BarShortcut(System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.O)
             Me.OpenProjectBarButtonItem.Name = "OpenProjectBarButtonItem"
             '
             'RecentProjectsBarSubItem
@@ -642,7 +642,7 @@ Namespace FastPaste.UI
             Me.SaveBarButtonItem.Caption = "Save project"
             Me.SaveBarButtonItem.Glyph = My.Resources.Resources.Save_Blue_16_n_p
             Me.SaveBarButtonItem.Id = 36
-            Me.SaveBarButtonItem.ItemShortcut = New DevExpress.XtraBars.BarShortcut(CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys))
+            Me.SaveBarButtonItem.ItemShortcut = New DevExpress.XtraBars.BarShortcut(System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S)
             Me.SaveBarButtonItem.Name = "SaveBarButtonItem"
             '
             'SaveAsBarButtonItem
@@ -650,8 +650,8 @@ Namespace FastPaste.UI
             Me.SaveAsBarButtonItem.Caption = "Save project as"
             Me.SaveAsBarButtonItem.Glyph = My.Resources.Resources.Save_As_16_n_p
             Me.SaveAsBarButtonItem.Id = 37
-            Me.SaveAsBarButtonItem.ItemShortcut = New DevExpress.XtraBars.BarShortcut(CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
-                        Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys))
+            Me.SaveAsBarButtonItem.ItemShortcut = New DevExpress.XtraBars.BarShortcut((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
+                        Or System.Windows.Forms.Keys.S)
             Me.SaveAsBarButtonItem.Name = "SaveAsBarButtonItem"
             '
             'MakeProjectDefaultBarButtonItem
