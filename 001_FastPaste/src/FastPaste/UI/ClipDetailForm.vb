@@ -238,7 +238,7 @@ Public Class ClipDetailForm
                 Dim ctrl As ScriptEditor = TryCast(Editor, ScriptEditor)
                 If Not ctrl Is Nothing Then
                     ' pokud je zobrazeno intelisense
-                    With CType(Editor, ScriptEditor)
+                    With ctrl
                         ' Returning False lets Escape reach the editor, so it closes its
                         ' IntelliSense list instead of the dialog.
                         If .IsIntelliSenceShown Then Return False

@@ -19,8 +19,7 @@ Public Class ExportForm
         End Set
     End Property
     Public Sub RefreshProject()
-        Dim Convertor As New ProjectToHtmlConvertor
-        Html = Convertor.Convert(Project)
+        Html = New ProjectToHtmlConvertor().Convert(Project)
     End Sub
     Private _html As String = Nothing
     Private Property Html As String

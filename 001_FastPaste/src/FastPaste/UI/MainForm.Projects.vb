@@ -150,7 +150,7 @@ Partial Public Class MainForm
         End If
 
         Using frm As New EncryptProjectForm
-            Dim result As DialogResult = frm.ShowDialog(Me)
+            frm.ShowDialog(Me)
             If frm.ProjectEncrypted Then
                 ' A project that has never been saved is not saved here and gets no confirmation
                 ' message.

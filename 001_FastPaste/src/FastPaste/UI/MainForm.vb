@@ -50,8 +50,7 @@ Partial Public Class MainForm
                 .Clear()
                 ' The submenu is disabled when no recent clip was added, so an empty list cannot
                 ' be opened.
-                Dim enable As Boolean = AddRecentClipBarItems(links)
-                ClipsContextBarSubItem.Enabled = enable
+                ClipsContextBarSubItem.Enabled = AddRecentClipBarItems(links)
             End With
             ClipsContextBarSubItem.EndUpdate()
         End With
