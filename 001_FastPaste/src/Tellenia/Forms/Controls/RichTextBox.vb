@@ -10,7 +10,7 @@ Namespace Tellenia.Forms.Controls
         ''' <remarks></remarks>
         <System.ComponentModel.DefaultValue(GetType(System.Windows.Forms.AutoCompleteStringCollection), Nothing)> _
         <System.ComponentModel.Category("Misc")> _
-        Public Property IntelliSenceSource As AutoCompleteStringCollection = Nothing
+        Public Property IntelliSenseSource As AutoCompleteStringCollection = Nothing
 
         ''' <summary>
         ''' comparsion method to find possible entries for intellisence
@@ -19,17 +19,17 @@ Namespace Tellenia.Forms.Controls
         ''' <remarks></remarks>
         <System.ComponentModel.DefaultValue(StringComparison.CurrentCultureIgnoreCase)> _
         <System.ComponentModel.Category("Misc")> _
-        Public Property IntelliSenceComparsion As StringComparison = StringComparison.CurrentCultureIgnoreCase
+        Public Property IntelliSenseComparison As StringComparison = StringComparison.CurrentCultureIgnoreCase
 
         ''' <summary>
         ''' True if intellisence is shown
         ''' </summary>
         ''' <value></value>
         ''' <remarks></remarks>
-        Public ReadOnly Property IntelliSenceShown As Boolean
+        Public ReadOnly Property IntelliSenseShown As Boolean
             Get
                 ' False until the list is created on first use.
-                Return _intelliSenceList IsNot Nothing AndAlso _intelliSenceList.Visible
+                Return _intelliSenseList IsNot Nothing AndAlso _intelliSenseList.Visible
             End Get
         End Property
 
@@ -38,19 +38,19 @@ Namespace Tellenia.Forms.Controls
         ''' </summary>
         ''' <value></value>
         ''' <remarks></remarks>
-        Private WithEvents _intelliSenceList As ListBox = Nothing
+        Private WithEvents _intelliSenseList As ListBox = Nothing
 
         ''' <summary>
         ''' True if intellisence was updated by keyboard
         ''' </summary>
         ''' <remarks></remarks>
-        Private _intelliSenceDirty As Boolean = False
+        Private _intelliSenseDirty As Boolean = False
 
         ''' <summary>
-        ''' Show the intelliSenceList
+        ''' Show the intelliSenseList
         ''' </summary>
         ''' <remarks></remarks>
-        Private Sub ShowIntelliSenceList()
+        Private Sub ShowIntelliSenseList()
 
             ' Positions are in this editor's client coordinates. They also suit the list, which is
             ' a child of this editor.
@@ -58,7 +58,7 @@ Namespace Tellenia.Forms.Controls
             Dim lineNo As Integer = GetLineFromCharIndex(charIndex)
             Dim oPoint As Point = GetPositionFromCharIndex(charIndex)
 
-            With GetIntelliSenceList()
+            With GetIntelliSenseList()
 
                 'y new line with 1 char padding
                 oPoint.Y += Font.Height
@@ -91,12 +91,12 @@ Namespace Tellenia.Forms.Controls
         End Sub
 
         ''' <summary>
-        ''' hide the intelliSenceList
+        ''' hide the intelliSenseList
         ''' </summary>
         ''' <remarks></remarks>
-        Private Sub HideIntelliSenceList()
+        Private Sub HideIntelliSenseList()
 
-            With GetIntelliSenceList()
+            With GetIntelliSenseList()
 
                 .Visible = False
 
@@ -110,7 +110,7 @@ Namespace Tellenia.Forms.Controls
         ''' <param name="oList">control to update</param>
         ''' <returns>True if a possibility is found</returns>
         ''' <remarks></remarks>
-        Private Function UpdateIntelliSenceOptions(ByVal oList As ListBox) As Boolean
+        Private Function UpdateIntelliSenseOptions(ByVal oList As ListBox) As Boolean
 
             'necessary to preserver selection
             With oList
@@ -125,13 +125,13 @@ Namespace Tellenia.Forms.Controls
 
                 ' Items are already cleared at this point, so a missing source leaves an empty
                 ' list and reports no match.
-                If IntelliSenceSource Is Nothing Then
+                If IntelliSenseSource Is Nothing Then
 
                     Return False
 
                 End If
 
-                For Each oSuggestion In IntelliSenceSource
+                For Each oSuggestion In IntelliSenseSource
 
                     Dim cSuggestion As String = oSuggestion.ToString
 
@@ -202,7 +202,7 @@ Namespace Tellenia.Forms.Controls
             ' The longest suffix is tried first, so the largest overlap wins.
             For i As Integer = 0 To lastIndex
 
-                If total.StartsWith([partial].Substring(i), IntelliSenceComparsion) Then
+                If total.StartsWith([partial].Substring(i), IntelliSenseComparison) Then
 
                     Return [partial].Length - i
 
@@ -220,24 +220,24 @@ Namespace Tellenia.Forms.Controls
         ''' </summary>
         ''' <returns></returns>
         ''' <remarks></remarks>
-        Private Function GetIntelliSenceList() As ListBox
+        Private Function GetIntelliSenseList() As ListBox
 
-            With _intelliSenceList
+            With _intelliSenseList
 
                 ' The list is created lazily, hidden, and added as a child, so its Location is
                 ' relative to this editor.
-                If Me._intelliSenceList Is Nothing Then
+                If Me._intelliSenseList Is Nothing Then
 
-                    Me._intelliSenceList = New ListBox
+                    Me._intelliSenseList = New ListBox
 
-                    With Me._intelliSenceList
+                    With Me._intelliSenseList
 
                         .Visible = False
 
                     End With
 
                     'set the cursor
-                    With Me._intelliSenceList
+                    With Me._intelliSenseList
 
                         ' Cursor is ambient in Windows Forms. Without this line the list would
                         ' show the editor's text cursor.
@@ -245,13 +245,13 @@ Namespace Tellenia.Forms.Controls
 
                     End With
 
-                    Me.Controls.Add(Me._intelliSenceList)
+                    Me.Controls.Add(Me._intelliSenseList)
 
                 End If
 
             End With
 
-            Return _intelliSenceList
+            Return _intelliSenseList
 
         End Function
 
@@ -261,10 +261,10 @@ Namespace Tellenia.Forms.Controls
         ''' <param name="sender"></param>
         ''' <param name="e"></param>
         ''' <remarks></remarks>
-        Private Sub oIntelliSenceList_Click(ByVal sender As Object, ByVal e As EventArgs) Handles _intelliSenceList.Click
+        Private Sub oIntelliSenseList_Click(ByVal sender As Object, ByVal e As EventArgs) Handles _intelliSenseList.Click
 
             'add selection to editor
-            InsertSelectedIntelliSenceListAndClose()
+            InsertSelectedIntelliSenseListAndClose()
 
         End Sub
 
@@ -272,9 +272,9 @@ Namespace Tellenia.Forms.Controls
         ''' Adds the selection to the cursor and closes the dropdown box
         ''' </summary>
         ''' <remarks></remarks>
-        Private Sub InsertSelectedIntelliSenceListAndClose()
+        Private Sub InsertSelectedIntelliSenseListAndClose()
 
-            With GetIntelliSenceList()
+            With GetIntelliSenseList()
 
                 If .SelectedItem IsNot Nothing Then
 
@@ -295,7 +295,7 @@ Namespace Tellenia.Forms.Controls
             End With
 
             ' The list is hidden even when nothing was selected.
-            HideIntelliSenceList()
+            HideIntelliSenseList()
 
         End Sub
 
@@ -312,9 +312,9 @@ Namespace Tellenia.Forms.Controls
 
             ' Keys are intercepted only while the list is visible. Otherwise they reach the editor
             ' normally.
-            If IntelliSenceShown Then
+            If IntelliSenseShown Then
 
-                With GetIntelliSenceList()
+                With GetIntelliSenseList()
 
                     Select Case e.KeyCode
 
@@ -347,7 +347,7 @@ Namespace Tellenia.Forms.Controls
                             If e.KeyCode = Keys.Enter AndAlso e.Modifiers = Keys.None Then
 
                                 'insert selection and close popupbox
-                                InsertSelectedIntelliSenceListAndClose()
+                                InsertSelectedIntelliSenseListAndClose()
 
                                 e.Handled = True
 
@@ -358,7 +358,7 @@ Namespace Tellenia.Forms.Controls
                             If e.KeyCode = Keys.Tab AndAlso e.Modifiers = Keys.None Then
 
                                 'insert selection and close popupbox
-                                InsertSelectedIntelliSenceListAndClose()
+                                InsertSelectedIntelliSenseListAndClose()
 
                                 e.Handled = True
 
@@ -367,7 +367,7 @@ Namespace Tellenia.Forms.Controls
                         Case Keys.Escape
 
                             ' Escape closes the list whatever modifiers are held.
-                            HideIntelliSenceList()
+                            HideIntelliSenseList()
 
                             e.Handled = True
 
@@ -383,7 +383,7 @@ Namespace Tellenia.Forms.Controls
 
                 e.SuppressKeyPress = True
 
-                _intelliSenceDirty = True
+                _intelliSenseDirty = True
 
             End If
 
@@ -398,32 +398,32 @@ Namespace Tellenia.Forms.Controls
         Private Sub oRTB_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyClass.KeyUp
 
             'Ignore Context specific commands when already processed by _KeyDown
-            If _intelliSenceDirty Then
+            If _intelliSenseDirty Then
 
                 ' The flag is cleared on the first KeyUp, so one release is skipped per handled
                 ' KeyDown.
-                _intelliSenceDirty = False
+                _intelliSenseDirty = False
 
                 Return
 
             End If
 
-            If Not e.SuppressKeyPress AndAlso Not Me.IntelliSenceSource Is Nothing Then
+            If Not e.SuppressKeyPress AndAlso Not Me.IntelliSenseSource Is Nothing Then
 
                 ' The refresh runs on KeyUp, because by then Text and SelectionStart include the
                 ' typed character.
-                Dim o As ListBox = GetIntelliSenceList()
+                Dim o As ListBox = GetIntelliSenseList()
 
                 'after other possible events, so use this text
-                If Not e.Handled AndAlso UpdateIntelliSenceOptions(o) Then
+                If Not e.Handled AndAlso UpdateIntelliSenseOptions(o) Then
 
                     'show if we actually found something to show
-                    ShowIntelliSenceList()
+                    ShowIntelliSenseList()
 
                 Else
 
                     'else hide the list
-                    HideIntelliSenceList()
+                    HideIntelliSenseList()
 
                 End If
 
@@ -440,7 +440,7 @@ Namespace Tellenia.Forms.Controls
         Private Sub oRTB_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyClass.MouseUp
 
             'hide the list
-            HideIntelliSenceList()
+            HideIntelliSenseList()
 
         End Sub
 
