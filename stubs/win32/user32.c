@@ -15,7 +15,7 @@ intptr_t SendMessage(intptr_t hwnd, unsigned int msg, intptr_t wparam, intptr_t 
     return 0;
 }
 
-/* The Unicode form (Tellenia _Interop: EM_SETCUEBANNER); the cue banner is not drawn. */
+/* The Unicode form (Tellenia NativeMethods: EM_SETCUEBANNER); the cue banner is not drawn. */
 intptr_t SendMessageW(intptr_t hwnd, unsigned int msg, intptr_t wparam, intptr_t lparam)
 {
     return SendMessage(hwnd, msg, wparam, lparam);

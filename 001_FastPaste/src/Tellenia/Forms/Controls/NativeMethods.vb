@@ -3,7 +3,7 @@ Namespace Tellenia.Forms.Controls
 ''' The Windows calls of the controls in this namespace. The version checks are those of
 ''' FastPaste.NativeWindowApi.
 ''' </summary>
-Friend NotInheritable Class _Interop
+Friend NotInheritable Class NativeMethods
 
     Private Sub New()
     End Sub

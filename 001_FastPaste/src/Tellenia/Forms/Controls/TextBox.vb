@@ -56,11 +56,11 @@ Public Class TextBox
     End Sub
 
     Private Sub SetPlaceholder(Optional ByVal showWhenFocused As Boolean = False)
-        If _Interop.IsWinXPOrHigher Then
+        If NativeMethods.IsWinXPOrHigher Then
             Dim focused As Boolean = showWhenFocused
             ' Before Vista the show-when-focused flag is always sent as False.
-            If Not _Interop.IsWinVistaOrHigher Then focused = False
-            _Interop.SendMessage(Me.Handle, 5377, focused, Placeholder)
+            If Not NativeMethods.IsWinVistaOrHigher Then focused = False
+            NativeMethods.SendMessage(Me.Handle, 5377, focused, Placeholder)
         End If
     End Sub
 
