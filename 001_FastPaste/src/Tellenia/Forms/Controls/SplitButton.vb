@@ -58,7 +58,7 @@ Public NotInheritable Class SplitButton
     Private _splitImageList As ImageList
     Private _contextMenu As ContextMenuStrip
     Private _dialogResult As DialogResult
-    Private _altDown As Boolean = False
+    Private _spaceDown As Boolean = False
     ''' <summary>
     ''' One delegate instance is kept so that RemoveHandler detaches exactly the handler that
     ''' AddHandler attached.
@@ -333,9 +333,9 @@ Public NotInheritable Class SplitButton
             CurrentSplitState = SplitState.Disabled
         ElseIf _contextMenu IsNot Nothing AndAlso _contextMenu.Visible Then
             CurrentSplitState = SplitState.SplitPressed
-        ElseIf IsMouseInButton OrElse _altDown Then
-            ' A held Space key (_altDown) draws the button pressed even without the mouse.
-            CurrentSplitState = If(MouseButtons = MouseButtons.Left OrElse _altDown, SplitState.ButtonPressed, SplitState.ButtonHot)
+        ElseIf IsMouseInButton OrElse _spaceDown Then
+            ' A held Space key (_spaceDown) draws the button pressed even without the mouse.
+            CurrentSplitState = If(MouseButtons = MouseButtons.Left OrElse _spaceDown, SplitState.ButtonPressed, SplitState.ButtonHot)
         ElseIf IsMouseInSplit Then
             CurrentSplitState = If(MouseButtons = MouseButtons.Left, SplitState.SplitPressed, SplitState.SplitHot)
         Else
@@ -444,7 +444,7 @@ Public NotInheritable Class SplitButton
             ' raised on key up. The press counts only while focused.
             Case Keys.Space
                 If Focused Then
-                    _altDown = True
+                    _spaceDown = True
                 End If
                 UpdateDrawing()
             Case Else
@@ -462,17 +462,17 @@ Public NotInheritable Class SplitButton
 
     Protected Overrides Sub OnKeyUp(kea As KeyEventArgs)
         ' Alt with Space, or releasing Ctrl while Space is held, toggles the menu instead of
-        ' clicking. _altDown is cleared so the later Space release does not also click. Both need
+        ' clicking. _spaceDown is cleared so the later Space release does not also click. Both need
         ' a menu.
-        If _contextMenu IsNot Nothing AndAlso ((kea.Modifiers = Keys.Alt AndAlso (kea.KeyCode = Keys.Space OrElse _altDown)) OrElse (kea.KeyCode = Keys.ControlKey AndAlso _altDown)) Then
-            _altDown = False
+        If _contextMenu IsNot Nothing AndAlso ((kea.Modifiers = Keys.Alt AndAlso (kea.KeyCode = Keys.Space OrElse _spaceDown)) OrElse (kea.KeyCode = Keys.ControlKey AndAlso _spaceDown)) Then
+            _spaceDown = False
             If Not ContextMenuStrip.Visible Then
                 ShowContextMenuStrip()
             Else
                 ContextMenuStrip.Hide()
             End If
-        ElseIf _altDown AndAlso kea.KeyCode = Keys.Space Then
-            _altDown = False
+        ElseIf _spaceDown AndAlso kea.KeyCode = Keys.Space Then
+            _spaceDown = False
             ' A Space release clicks only if the matching press started while focused.
             OnClick(EventArgs.Empty)
         End If
