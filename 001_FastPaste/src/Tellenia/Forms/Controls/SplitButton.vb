@@ -51,10 +51,10 @@ Public NotInheritable Class SplitButton
     ''' These initial values match the DefaultValue attributes on the properties, so the designer
     ''' writes a property to code only after it has been changed.
     ''' </summary>
-    Private _doubleClickEnabled As Boolean = False
-    Private _alwaysDropDown As Boolean = False
-    Private _splitSize As Integer = 24
-    Private _splitGlyphScaling As Single = 1.5
+    Private _doubleClickEnabled As Boolean = DoubleClickEnabledDefault
+    Private _alwaysDropDown As Boolean = AlwaysDropDownDefault
+    Private _splitSize As Integer = SplitSizeDefault
+    Private _splitGlyphScaling As Single = SplitGlyphScalingDefault
     Private _splitImageList As ImageList
     Private _contextMenu As ContextMenuStrip
     Private _dialogResult As DialogResult
@@ -94,7 +94,7 @@ Public NotInheritable Class SplitButton
     ''' <summary>
     ''' Indicates whether the double click event is raised on the SplitButton
     ''' </summary>
-    <DefaultValue(False), Category("Behavior"), Description("Indicates whether the double click event is raised on the SplitButton")> _
+    <DefaultValue(DoubleClickEnabledDefault), Category("Behavior"), Description("Indicates whether the double click event is raised on the SplitButton")> _
     Public Overloads Property DoubleClickEnabled() As Boolean
         Get
             Return _doubleClickEnabled
@@ -110,7 +110,7 @@ Public NotInheritable Class SplitButton
     ''' Indicates whether the SplitButton always shows the drop down menu
     ''' even if the button part of the SplitButton is clicked.
     ''' </summary>
-    <Category("Split Button"), DefaultValue(False), Description("Indicates whether the SplitButton always shows the drop down menu even if the button part of the SplitButton is clicked.")> _
+    <Category("Split Button"), DefaultValue(AlwaysDropDownDefault), Description("Indicates whether the SplitButton always shows the drop down menu even if the button part of the SplitButton is clicked.")> _
     Public Overloads Property AlwaysDropDown() As Boolean
         Get
             Return _alwaysDropDown
@@ -125,7 +125,7 @@ Public NotInheritable Class SplitButton
     ''' <summary>
     ''' Split part width in pixels.
     ''' </summary>
-    <Description("Split part width in pixels."), DefaultValue(24)> _
+    <Description("Split part width in pixels."), DefaultValue(SplitSizeDefault)> _
     Public Property SplitSize() As Integer
         Get
             Return _splitSize
@@ -141,7 +141,7 @@ Public NotInheritable Class SplitButton
     ''' <summary>
     ''' Split are glyph scaling factor.
     ''' </summary>
-    <Description("Split are glyph scaling factor."), DefaultValue(1.5F)> _
+    <Description("Split are glyph scaling factor."), DefaultValue(SplitGlyphScalingDefault)> _
     Public Property SplitGlyphScaling() As Single
         Get
             Return _splitGlyphScaling
@@ -233,7 +233,7 @@ Public NotInheritable Class SplitButton
             ' Values outside the enum, such as CType(99, DialogResult), are rejected here rather
             ' than later assigned to the form.
             If Not [Enum].IsDefined(GetType(DialogResult), value) Then
-                Throw New InvalidEnumArgumentException("value", CInt(Fix(value)), GetType(DialogResult))
+                Throw New InvalidEnumArgumentException("value", CInt(value), GetType(DialogResult))
             End If
 
             _dialogResult = Value
@@ -601,9 +601,8 @@ Public NotInheritable Class SplitButton
         Dim buttonRect As Rectangle = ButtonRectangle
         Dim splitRect As Rectangle = SplitRectangle
         Dim foreBrush As Brush = New SolidBrush(ForeColor)
-        Dim resetRendererFlag As Boolean = True
         ' Visual styles are used only when the application has them enabled.
-        ButtonRenderer.RenderMatchingApplicationState = resetRendererFlag
+        ButtonRenderer.RenderMatchingApplicationState = True
 
         Dim pbState As VisualStyles.PushButtonState = VisualStyles.PushButtonState.[Default]
         Select Case _splitState
@@ -677,7 +676,7 @@ Public NotInheritable Class SplitButton
             If SplitImageList IsNot Nothing Then
                 ' The image is centred; >> 1 halves the spare space. A 16 pixel image in a 24
                 ' pixel part is drawn 4 pixels in. The index is the current state.
-                SplitImageList.Draw(pea.Graphics, (splitRect.X + ((splitRect.Width - SplitImageList.ImageSize.Width) >> 1)), (splitRect.Y + ((splitRect.Height - SplitImageList.ImageSize.Height) >> 1)), CInt(Fix(CurrentSplitState)))
+                SplitImageList.Draw(pea.Graphics, (splitRect.X + ((splitRect.Width - SplitImageList.ImageSize.Width) >> 1)), (splitRect.Y + ((splitRect.Height - SplitImageList.ImageSize.Height) >> 1)), CInt(CurrentSplitState))
             Else
                 ' The triangle is centred one pixel left of the middle.
                 Dim middleX As Single = splitRect.X + (splitRect.Width / 2) - 1
