@@ -207,8 +207,7 @@ Namespace Tellenia.Forms.Controls
             If Not ValidateShortcut(Me.LastShortcut) Then
                 Me.LastShortcut = Nothing
             End If
-            Dim buf As KeyInfo = Me.LastShortcut
-            Me.Shortcut = buf
+            Me.Shortcut = Me.LastShortcut
             If e.KeyCode = Keys.LWin OrElse e.KeyCode = Keys.RWin Then
                 Me.IsWinKeyPressed = False
                 ' With AcceptsWin off, the Win key-up is left unsuppressed.

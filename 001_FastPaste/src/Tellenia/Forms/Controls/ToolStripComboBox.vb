@@ -66,7 +66,7 @@ Public Class ToolStripComboBox : Inherits System.Windows.Forms.ToolStripComboBox
     Private m_ItemsSource As System.Collections.IEnumerable = Nothing
     Private ReadOnly m_ShownItems As New List(Of Object)
 
-    Private Sub OneItemsSource_DropDown(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.DropDown
+    Private Sub ToolStripComboBox_DropDown(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.DropDown
         ' Rebuilt on every drop-down so changes made to the source since assignment become
         ' visible.
         Me.RefreshItemList()
