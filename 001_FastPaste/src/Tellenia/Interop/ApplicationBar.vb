@@ -121,21 +121,21 @@ Partial Public Class ApplicationBar
     ''' AppBar functions
     ''' http://msdn.microsoft.com/en-us/library/cc144177(VS.85).aspx
     ''' </summary>
-    ''' <param name="a">ABM_QUERYPOS / ABM_SETPOS</param>
-    ''' <param name="p1"></param>
+    ''' <param name="dwMessage">ABM_QUERYPOS / ABM_SETPOS</param>
+    ''' <param name="pData"></param>
     ''' <returns>TRUE/FALSE or other specific value</returns>
     ''' <remarks></remarks>
     Private Declare Function abm Lib "shell32.dll" _
-        Alias "SHAppBarMessage" (ByVal a As Integer, ByRef p1 As Data) As Integer
+        Alias "SHAppBarMessage" (ByVal dwMessage As Integer, ByRef pData As Data) As Integer
 
     ''' <summary>
     ''' RegisterWindowMessage function defines a new window message that is guaranteed to be unique throughout the system. 
     ''' </summary>
-    ''' <param name="a"></param>
+    ''' <param name="lpString"></param>
     ''' <returns></returns>
     ''' <remarks>http://msdn.microsoft.com/en-us/library/ms644947(VS.85).aspx</remarks>
     <DllImport("user32.dll", EntryPoint:="RegisterWindowMessage", CharSet:=CharSet.Unicode)> _
-    Private Shared Function rwm(ByRef a As String) As Integer
+    Private Shared Function rwm(ByRef lpString As String) As Integer
     End Function
 
     ''' <summary>
@@ -213,7 +213,7 @@ Partial Public Class ApplicationBar
     ''' </summary>
     Private mOriginalLocation As New Point
     Private mOriginalSize As New Size
-    Private mOriginalFrameStyle As FrameStyle = FrameStyle.Dashed
+    Private mOriginalFormBorderStyle As FormBorderStyle = FormBorderStyle.None
     Private mOriginalShow As Boolean = True
     Private mOriginalMaximizedBox As Boolean = True
     Private mOriginalFormWindowState As FormWindowState = FormWindowState.Normal
@@ -259,7 +259,7 @@ Partial Public Class ApplicationBar
             'Sizing
             Me.mOriginalLocation = .Location
             Me.mOriginalSize = .Size
-            Me.mOriginalFrameStyle = .FormBorderStyle
+            Me.mOriginalFormBorderStyle = .FormBorderStyle
             Me.mOriginalShow = .ShowInTaskbar
             Me.mOriginalMaximizedBox = .MaximizeBox
             Me.mOriginalFormWindowState = .WindowState
@@ -268,7 +268,7 @@ Partial Public Class ApplicationBar
             ' Leaves the maximized or minimized state so the bar's own bounds can be applied.
             .WindowState = FormWindowState.Normal
 
-            Dim d As Data = abm_newState()
+            Dim d As Data = NewAppBarData()
             ' The callback id is set before the Register message so the shell's notifications
             ' already carry it.
             Id = GetUniqueIdentifier()
@@ -293,8 +293,8 @@ Partial Public Class ApplicationBar
         If Not Registered Then Exit Sub
         With Me.Registree
             Id = 0
-            Dim d As Data = abm_newState()
-            ' The Data is built here on the UI thread because abm_newState reads the form's
+            Dim d As Data = NewAppBarData()
+            ' The Data is built here on the UI thread because NewAppBarData reads the form's
             ' Handle; only the shell call runs on the thread pool.
             Dim f As MethodInvoker = Sub() abm(Messages.Unregister, d)
             Dim ar As IAsyncResult = f.BeginInvoke(Nothing, Nothing)
@@ -318,7 +318,7 @@ Partial Public Class ApplicationBar
             .Location = mOriginalLocation
             .MaximizeBox = mOriginalMaximizedBox
             .ShowInTaskbar = mOriginalShow
-            .FormBorderStyle = mOriginalFrameStyle
+            .FormBorderStyle = mOriginalFormBorderStyle
 
             .WindowState = mOriginalFormWindowState
 
@@ -327,20 +327,20 @@ Partial Public Class ApplicationBar
 
     ''' <summary>
     ''' The shell adjusts the proposed rectangle to the space it allows; the adjusted one is copied
-    ''' back into a.
+    ''' back into bounds.
     ''' </summary>
-    Private Sub QueryPosition(ByRef a As Rectangle, ByRef b As DockStyle)
-        Dim d As Data = abm_newState()
-        d.uEdge = b
-        d.rc = a
+    Private Sub QueryPosition(ByRef bounds As Rectangle, ByRef edge As DockStyle)
+        Dim d As Data = NewAppBarData()
+        d.uEdge = edge
+        d.rc = bounds
         abm(Messages.QueryPosition, d)
-        a = d.rc
+        bounds = d.rc
     End Sub
 
-    Private Sub SetPosition(ByVal a As Rectangle, ByVal b As DockStyle)
-        Dim rc As Rectangle = a
-        Dim d As Data = abm_newState()
-        d.uEdge = b
+    Private Sub SetPosition(ByVal bounds As Rectangle, ByVal edge As DockStyle)
+        Dim rc As Rectangle = bounds
+        Dim d As Data = NewAppBarData()
+        d.uEdge = edge
         d.rc = rc
         Dim f As MethodInvoker = Sub()
                                      abm(Messages.SetPosition, d)
@@ -368,7 +368,7 @@ Partial Public Class ApplicationBar
         Else
             r.right = r.left + Math.Min(mOriginalSize.Width, Screen.FromHandle(Registree.Handle).WorkingArea.Width \ 2)
         End If
-        h(r)
+        DockToEdge(r)
     End Sub
 
     ''' <summary>
@@ -376,7 +376,7 @@ Partial Public Class ApplicationBar
     ''' the shell is asked for the place, the answer keeps that size, the place is reserved and the
     ''' form moved there.
     ''' </summary>
-    Private Sub h(ByVal r As Rectangle)
+    Private Sub DockToEdge(ByVal r As Rectangle)
         Dim edge As DockStyle = Dock
         Dim width As Integer = r.right - r.left
         Dim height As Integer = r.bottom - r.top
@@ -425,7 +425,7 @@ Partial Public Class ApplicationBar
     ''' Passes WM_ACTIVATE on to the shell, which appbars are expected to do.
     ''' </summary>
     Private Sub OnActivated()
-        Dim d As Data = abm_newState()
+        Dim d As Data = NewAppBarData()
         abm(Messages.Activate, d)
     End Sub
 
@@ -433,20 +433,20 @@ Partial Public Class ApplicationBar
     ''' Passes WM_WINDOWPOSCHANGED on to the shell, which appbars are expected to do.
     ''' </summary>
     Private Sub OnWindowPositionChanged()
-        Dim d As Data = abm_newState()
+        Dim d As Data = NewAppBarData()
         abm(Messages.WindowPositionChanged, d)
     End Sub
 
-    Private Function SetAutoHide(ByVal a As Boolean) As Boolean
-        Dim d As Data = abm_newState()
+    Private Function SetAutoHide(ByVal autoHide As Boolean) As Boolean
+        Dim d As Data = NewAppBarData()
         d.uEdge = Dock
-        d.lParam = a
+        d.lParam = autoHide
         Return abm(Messages.SetAutoHideBar, d) <> 0
     End Function
 
-    Private Function GetAutoHideBar(ByVal a As DockStyle) As System.IntPtr
-        Dim d As Data = abm_newState()
-        d.uEdge = a
+    Private Function GetAutoHideBar(ByVal edge As DockStyle) As System.IntPtr
+        Dim d As Data = NewAppBarData()
+        d.uEdge = edge
         Return abm(Messages.GetAutoHideBar, d)
     End Function
 
@@ -454,27 +454,27 @@ Partial Public Class ApplicationBar
     ''' Only cbSize and hWnd are filled; the return value is the States bit set.
     ''' </summary>
     Private Function GetState() As States
-        Dim d As Data = abm_newState()
+        Dim d As Data = NewAppBarData()
         Return abm(Messages.GetState, d)
     End Function
 
-    Private Sub SetState(ByVal a As States)
-        Dim d As Data = abm_newState()
-        d.lParam = a
+    Private Sub SetState(ByVal state As States)
+        Dim d As Data = NewAppBarData()
+        d.lParam = state
         abm(Messages.SetState, d)
     End Sub
 
-    Private Sub GetTaskBarPosition(ByRef a As Rectangle)
-        Dim d As Data = abm_newState()
+    Private Sub GetTaskBarPosition(ByRef bounds As Rectangle)
+        Dim d As Data = NewAppBarData()
         abm(Messages.GetTaskBarPosition, d)
-        a = d.rc
+        bounds = d.rc
     End Sub
 
     ''' <summary>
     ''' Every call starts from a zeroed structure, so callers set only the fields their message
     ''' uses; reading Handle ties it to the UI thread.
     ''' </summary>
-    Private Function abm_newState() As Data
+    Private Function NewAppBarData() As Data
         Dim d As New Data
         d.cbSize = Marshal.SizeOf(d)
         d.hWnd = Registree.Handle
@@ -511,10 +511,10 @@ Partial Public Class ApplicationBar
     End Function
 #End Region
 
-    Private Sub OnNotification(ByRef a As Message)
+    Private Sub OnNotification(ByRef m As Message)
         ' WParam holds the notification code; LParam carries the flag for FullScreenApp and
         ' WindowArrange.
-        Select Case CInt(a.WParam)
+        Select Case CInt(m.WParam)
             Case Notifications.PosChanged
                 SyncPosition()
 
@@ -531,7 +531,7 @@ Partial Public Class ApplicationBar
             Case Notifications.FullScreenApp
                 ' Nonzero means a full-screen application is opening; on closing, the shell's
                 ' always-on-top state decides the z-order again.
-                If CInt(a.LParam) <> 0 Then
+                If CInt(m.LParam) <> 0 Then
                     Registree.TopMost = False
                     Registree.SendToBack()
                 Else
@@ -548,7 +548,7 @@ Partial Public Class ApplicationBar
             Case Notifications.WindowArrange
                 ' Nonzero means the system is about to arrange windows, so the bar is hidden until
                 ' the zero notification arrives.
-                Select Case CInt(a.LParam)
+                Select Case CInt(m.LParam)
                     Case 0
                         Registree.Visible = True
                     Case Else
@@ -561,23 +561,23 @@ Partial Public Class ApplicationBar
     ''' Result is left unchanged when it already holds HTCLOSE or the resize code of the edge facing
     ''' the screen interior; any other value becomes HTCLIENT.
     ''' </summary>
-    Private Sub OnHitTest(ByRef a As Message)
+    Private Sub OnHitTest(ByRef m As Message)
         Select Case Dock
             Case 1
-                If CInt(a.Result) = MousePositionCodes.HTBOTTOM Then Exit Sub
+                If CInt(m.Result) = MousePositionCodes.HTBOTTOM Then Exit Sub
             Case 3
-                If CInt(a.Result) = MousePositionCodes.HTTOP Then Exit Sub
+                If CInt(m.Result) = MousePositionCodes.HTTOP Then Exit Sub
         End Select
-        If Dock = DockStyle.Left AndAlso CInt(a.Result) = MousePositionCodes.HTRIGHT Then
+        If Dock = DockStyle.Left AndAlso CInt(m.Result) = MousePositionCodes.HTRIGHT Then
             Exit Sub
         End If
-        If Dock = DockStyle.Right AndAlso CInt(a.Result) = MousePositionCodes.HTLEFT Then
+        If Dock = DockStyle.Right AndAlso CInt(m.Result) = MousePositionCodes.HTLEFT Then
             Exit Sub
         End If
-        If CInt(a.Result) = MousePositionCodes.HTCLOSE Then
+        If CInt(m.Result) = MousePositionCodes.HTCLOSE Then
             Exit Sub
         End If
-        a.Result = New IntPtr(MousePositionCodes.HTCLIENT)
+        m.Result = New IntPtr(MousePositionCodes.HTCLIENT)
     End Sub
 
 
@@ -595,7 +595,7 @@ Partial Public Class ApplicationBar
             r.right = Registree.Right
             r.bottom = Registree.Bottom
 
-            h(r)
+            DockToEdge(r)
         End If
     End Sub
     ''' <summary>
