@@ -297,7 +297,7 @@ Partial Public Class ApplicationBar
             ' The Data is built here on the UI thread because NewAppBarData reads the form's
             ' Handle; only the shell call runs on the thread pool.
             Dim f As MethodInvoker = Sub() abm(Messages.Unregister, d)
-            Dim ar As IAsyncResult = f.BeginInvoke(Nothing, Nothing)
+            f.BeginInvoke(Nothing, Nothing)
 
             _registered = False
 
@@ -519,8 +519,7 @@ Partial Public Class ApplicationBar
                 SyncPosition()
 
             Case Notifications.StateChange
-                Dim r As States = GetState()
-                If (r And States.AlwaysOnTop) <> 0 Then
+                If (GetState() And States.AlwaysOnTop) <> 0 Then
                     Registree.TopMost = True
                     Registree.BringToFront()
                 Else
@@ -535,8 +534,7 @@ Partial Public Class ApplicationBar
                     Registree.TopMost = False
                     Registree.SendToBack()
                 Else
-                    Dim t As States = GetState()
-                    If (t And States.AlwaysOnTop) <> 0 Then
+                    If (GetState() And States.AlwaysOnTop) <> 0 Then
                         Registree.TopMost = True
                         Registree.BringToFront()
                     Else
@@ -563,9 +561,9 @@ Partial Public Class ApplicationBar
     ''' </summary>
     Private Sub OnHitTest(ByRef m As Message)
         Select Case Dock
-            Case 1
+            Case DockStyle.Top
                 If CInt(m.Result) = MousePositionCodes.HTBOTTOM Then Exit Sub
-            Case 3
+            Case DockStyle.Left
                 If CInt(m.Result) = MousePositionCodes.HTTOP Then Exit Sub
         End Select
         If Dock = DockStyle.Left AndAlso CInt(m.Result) = MousePositionCodes.HTRIGHT Then
