@@ -181,7 +181,7 @@ Public Class MostRecentlyUsedManager : Inherits Component : Implements ICustomFo
         ' Removing first keeps the list free of duplicates, so adding an existing file moves it to
         ' the head.
         Me.Remove(file)
-        If String.IsNullOrEmpty(file) Then Throw New ArgumentNullException(ItemPrefix)
+        If String.IsNullOrEmpty(file) Then Throw New ArgumentNullException("file")
         ' At capacity the oldest entry is dropped: with a maximum of 10, index 9 goes.
         If m_Items.Count = MaximumLength Then
             m_Items.RemoveAt(MaximumLength - 1)
@@ -249,10 +249,10 @@ Public Class MostRecentlyUsedManager : Inherits Component : Implements ICustomFo
                     ' All slots are cleared first so entries beyond the new count do not survive
                     ' from a longer list.
                     For index As Integer = 0 To MaximumLength - 1
-                        regkey.DeleteValue("file" & index.ToString(), False)
+                        regkey.DeleteValue(ItemPrefix & index.ToString(), False)
                     Next
                     For index As Integer = 0 To count - 1
-                        regkey.SetValue("file" & index.ToString(), m_Items(index))
+                        regkey.SetValue(ItemPrefix & index.ToString(), m_Items(index))
                     Next
                 End With
             End If
