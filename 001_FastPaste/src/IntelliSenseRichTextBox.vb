@@ -9,26 +9,26 @@ Partial Class IntelliSenseRichTextBox
     ''' </summary>
     <System.ComponentModel.Category("Misc")> _
     <System.ComponentModel.DefaultValue(GetType(AutoCompleteStringCollection), Nothing)> _
-    Public Property IntelliSenceSource As AutoCompleteStringCollection = Nothing
+    Public Property IntelliSenseSource As AutoCompleteStringCollection = Nothing
     ''' <summary>
     ''' IntelliSense string comparsion method
     ''' </summary>
     <System.ComponentModel.DefaultValue(StringComparison.CurrentCultureIgnoreCase)> _
     <System.ComponentModel.Category("Misc")> _
-    Public Property IntelliSenceComparsion As StringComparison = StringComparison.CurrentCultureIgnoreCase
+    Public Property IntelliSenseComparison As StringComparison = StringComparison.CurrentCultureIgnoreCase
 
-    Public ReadOnly Property IntelliSenceShown As Boolean
+    Public ReadOnly Property IntelliSenseShown As Boolean
         Get
-            Return _intelliSenceList IsNot Nothing AndAlso _intelliSenceList.Visible
+            Return _intelliSenseList IsNot Nothing AndAlso _intelliSenseList.Visible
         End Get
     End Property
 
-    Private WithEvents _intelliSenceList As ListBox = Nothing
+    Private WithEvents _intelliSenseList As ListBox = Nothing
 
-    Private Sub ShowIntelliSence()
+    Private Sub ShowIntelliSense()
         Dim i = Me.SelectionStart
         Dim pos = Me.GetPositionFromCharIndex(i)
-        Dim lb = GetIntelliSenceList()
+        Dim lb = GetIntelliSenseList()
         ' Placed one line below the caret, pulled left if it overruns the right edge, and flipped
         ' above the line if it overruns the bottom.
         pos.Y += Font.Height
@@ -42,16 +42,16 @@ Partial Class IntelliSenseRichTextBox
         lb.Visible = True
     End Sub
 
-    Private Sub HideIntelliSence()
-        GetIntelliSenceList().Visible = False
+    Private Sub HideIntelliSense()
+        GetIntelliSenseList().Visible = False
     End Sub
-    Private Function FillIntelliSenceList(lb As ListBox) As Boolean
+    Private Function FillIntelliSenseList(lb As ListBox) As Boolean
         Dim i As Integer = lb.SelectedIndex
         lb.Items.Clear()
-        If IntelliSenceSource Is Nothing Then
+        If IntelliSenseSource Is Nothing Then
             Return False
         Else
-            For Each s In IntelliSenceSource
+            For Each s In IntelliSenseSource
                 Dim str = s.ToString
                 Dim l = CompleteString(Text.Substring(0, Me.SelectionStart), str)
                 ' A zero match means the word does not fit the text before the caret.
@@ -80,7 +80,7 @@ Partial Class IntelliSenseRichTextBox
         If System.[String].IsNullOrEmpty(s) Then Return 0
         Dim i = 0
         While i <= s.Length - 1
-            If search.StartsWith(s.Substring(i), IntelliSenceComparsion) Then
+            If search.StartsWith(s.Substring(i), IntelliSenseComparison) Then
                 Return s.Length - i
             End If
             i += 1
@@ -90,20 +90,20 @@ Partial Class IntelliSenseRichTextBox
     ''' <summary>
     ''' Created on first use and added as a child, so its Location is relative to this text box.
     ''' </summary>
-    Private Function GetIntelliSenceList() As ListBox
-        If _intelliSenceList Is Nothing Then
-            _intelliSenceList = New ListBox()
-            _intelliSenceList.Visible = False
-            _intelliSenceList.Cursor = Cursors.Arrow
-            Controls.Add(_intelliSenceList)
+    Private Function GetIntelliSenseList() As ListBox
+        If _intelliSenseList Is Nothing Then
+            _intelliSenseList = New ListBox()
+            _intelliSenseList.Visible = False
+            _intelliSenseList.Cursor = Cursors.Arrow
+            Controls.Add(_intelliSenseList)
         End If
-        Return _intelliSenceList
+        Return _intelliSenseList
     End Function
-    Private Sub _intelliSenceList_Click(sender As Object, e As EventArgs) Handles _intelliSenceList.Click
-        InsertSelectedIntelliSenceItem()
+    Private Sub _intelliSenseList_Click(sender As Object, e As EventArgs) Handles _intelliSenseList.Click
+        InsertSelectedIntelliSenseItem()
     End Sub
-    Private Sub InsertSelectedIntelliSenceItem()
-        Dim lb As ListBox = GetIntelliSenceList()
+    Private Sub InsertSelectedIntelliSenseItem()
+        Dim lb As ListBox = GetIntelliSenseList()
         If lb.SelectedItem IsNot Nothing Then
             Dim str As String = lb.SelectedItem.ToString()
             Dim i = Me.SelectionStart
@@ -114,17 +114,17 @@ Partial Class IntelliSenseRichTextBox
             Me.Select(i - tail, tail + SelectionLength)
             Me.SelectedText = str
         End If
-        HideIntelliSence()
+        HideIntelliSense()
     End Sub
     ''' <summary>
     ''' Set when KeyDown consumes a key, so the matching KeyUp skips refiltering and does not reopen
     ''' the list.
     ''' </summary>
     Private _handled As Boolean = False
-    Private Sub RichTextBoxIntelliSence_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub RichTextBoxIntelliSense_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If Not e.Handled Then
-            If IntelliSenceShown Then
-                Dim lb = GetIntelliSenceList()
+            If IntelliSenseShown Then
+                Dim lb = GetIntelliSenseList()
                 If e.KeyCode = Keys.Up AndAlso e.Modifiers = 0 Then
                     lb.SelectedIndex = Math.Max(0, lb.SelectedIndex - 1)
                     e.Handled = True
@@ -132,13 +132,13 @@ Partial Class IntelliSenseRichTextBox
                     lb.SelectedIndex = Math.Min(lb.Items.Count - 1, lb.SelectedIndex + 1)
                     e.Handled = True
                 ElseIf e.KeyCode = Keys.Enter AndAlso e.Modifiers = 0 Then
-                    InsertSelectedIntelliSenceItem()
+                    InsertSelectedIntelliSenseItem()
                     e.Handled = True
                 ElseIf e.KeyCode = Keys.Tab AndAlso e.Modifiers = 0 Then
-                    InsertSelectedIntelliSenceItem()
+                    InsertSelectedIntelliSenseItem()
                     e.Handled = True
                 ElseIf e.KeyCode = Keys.Escape Then
-                    HideIntelliSence()
+                    HideIntelliSense()
                     e.Handled = True
                 End If
             End If
@@ -150,21 +150,21 @@ Partial Class IntelliSenseRichTextBox
     End Sub
 
 
-    Private Sub RichTextBoxIntelliSence_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp
+    Private Sub RichTextBoxIntelliSense_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp
         If _handled Then
             _handled = False
             Return
         End If
         If Not e.SuppressKeyPress Then
-            If IntelliSenceSource IsNot Nothing Then
-                Dim lb = GetIntelliSenceList()
+            If IntelliSenseSource IsNot Nothing Then
+                Dim lb = GetIntelliSenseList()
                 If e.Handled Then
-                    HideIntelliSence()
+                    HideIntelliSense()
                 Else
-                    If FillIntelliSenceList(lb) Then
-                        ShowIntelliSence()
+                    If FillIntelliSenseList(lb) Then
+                        ShowIntelliSense()
                     Else
-                        HideIntelliSence()
+                        HideIntelliSense()
                     End If
                 End If
             End If
@@ -175,8 +175,8 @@ Partial Class IntelliSenseRichTextBox
     ''' <summary>
     ''' Clicking moves the caret, so the list is closed.
     ''' </summary>
-    Private Sub RichTextBoxIntelliSence_MouseUp(sender As Object, e As MouseEventArgs) Handles Me.MouseUp
-        HideIntelliSence()
+    Private Sub RichTextBoxIntelliSense_MouseUp(sender As Object, e As MouseEventArgs) Handles Me.MouseUp
+        HideIntelliSense()
         Return
     End Sub
 End Class

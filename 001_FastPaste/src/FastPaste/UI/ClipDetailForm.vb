@@ -241,7 +241,7 @@ Public Class ClipDetailForm
                     With ctrl
                         ' Returning False lets Escape reach the editor, so it closes its
                         ' IntelliSense list instead of the dialog.
-                        If .IsIntelliSenceShown Then Return False
+                        If .IsIntelliSenseShown Then Return False
                     End With
                 End If
                 Dim cancel As DialogResult = DialogResult.Yes

@@ -122,14 +122,14 @@ Partial Public Class MainForm
         End Sub
     End Class
 
-    Friend Class QuickProjectOpener
+    Friend Class RecentProjectOpener
         Public ProjectIndex As Integer
         Public Owner As MainForm
 
         ''' <summary>
         ''' With Nothing, Owner stays Nothing and ProjectIndex stays 0.
         ''' </summary>
-        Public Sub New(other As QuickProjectOpener)
+        Public Sub New(other As RecentProjectOpener)
             If other IsNot Nothing Then
                 Me.Owner = other.Owner
                 Me.ProjectIndex = other.ProjectIndex

@@ -527,7 +527,7 @@ Partial Public Class MainForm
     End Sub
 
     Friend Sub Hotkey_QuickLoadProject(sender As Object, e As HotkeyPressedEventArgs, index As Integer)
-        Dim opener As New QuickProjectOpener(Nothing) With {.Owner = Me, .ProjectIndex = index}
+        Dim opener As New RecentProjectOpener(Nothing) With {.Owner = Me, .ProjectIndex = index}
         opener.OpenProject()
         e.Handled = True
     End Sub
@@ -588,7 +588,7 @@ Partial Public Class MainForm
         For index As Integer = 1 To QuickProjectCount
             Dim button As New BarButtonItem()
             button.Visibility = BarItemVisibility.Never
-            Dim opener As New QuickProjectOpener(Nothing) With {.Owner = Me, .ProjectIndex = index}
+            Dim opener As New RecentProjectOpener(Nothing) With {.Owner = Me, .ProjectIndex = index}
             AddHandler button.ItemClick, AddressOf opener.OnOpenProjectClick
             _quickProjectButtons.Add(button)
             MyToolBar.ItemLinks.Insert(position, button)

@@ -22,9 +22,9 @@ Public Class ScriptEditor
     ''' <summary>
     ''' True while the IntelliSense list is open. Escape then closes the list, not the dialog.
     ''' </summary>
-    Public ReadOnly Property IsIntelliSenceShown As Boolean
+    Public ReadOnly Property IsIntelliSenseShown As Boolean
         Get
-            Return Me.ContentTextBox.IntelliSenceShown
+            Return Me.ContentTextBox.IntelliSenseShown
         End Get
     End Property
 
