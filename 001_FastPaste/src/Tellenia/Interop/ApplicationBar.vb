@@ -563,7 +563,7 @@ Partial Public Class ApplicationBar
         Select Case Dock
             Case DockStyle.Top
                 If CInt(m.Result) = MousePositionCodes.HTBOTTOM Then Exit Sub
-            Case DockStyle.Left
+            Case DockStyle.Bottom
                 If CInt(m.Result) = MousePositionCodes.HTTOP Then Exit Sub
         End Select
         If Dock = DockStyle.Left AndAlso CInt(m.Result) = MousePositionCodes.HTRIGHT Then
