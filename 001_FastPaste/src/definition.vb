@@ -14,13 +14,10 @@ Friend Structure IntPair
     Public Second As Integer
 End Structure
 
-<DebuggerDisplay("<generated method>", Type:="<generated method>")> _
 Friend Delegate Sub VoidCallback()
 
-<DebuggerDisplay("<generated method>", Type:="<generated method>")> _
 Friend Delegate Function ResultProvider(Of TResult)() As TResult
 
-<DebuggerDisplay("<generated method>", Type:="<generated method>")> _
 Friend Delegate Sub PairCallback(Of T1, T2)(ByVal first As T1, ByVal second As T2)
 
 Namespace Tellenia.Forms.Controls
