@@ -164,7 +164,7 @@ Public Class ClipTests
             Assert.StartsWith("{\rtf", CStr(item.Content))
             Assert.Equal("hello world", New RichTextBox With {.Rtf = CStr(item.Content)}.Text.TrimEnd())
             Assert.Equal("Greeting", item.GetDisplayName())
-            GetType(ClipItemShortcuts).GetField("m_shortcuts", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
+            ForgetClipHotkeys()
             Assert.Contains("F7", SettingsModule.Settings.Application_ClipHotkeys)
             Dim stored As KeyInfo = ClipItemShortcuts.GetShortcut(item)
             Assert.True(stored = hotkey)

@@ -16,12 +16,17 @@ Friend Module MainFormHost
         GetType(ApplicationSettingsBase).GetField("SettingsSaving", Flags).SetValue(SettingsModule.Settings, Nothing)
         ' Every clip has its default hotkey.
         SettingsModule.Settings.Application_ClipHotkeys = ""
-        GetType(ClipItemShortcuts).GetField("m_shortcuts", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
+        ForgetClipHotkeys()
         Dim form As New MainForm()
         form.OpenProject(projectFile)
         WaitFor(Function() Not form.OpenProjectBackgroundWorker.IsBusy AndAlso form.IsProjectOpened AndAlso form.ClipTable.Items Is form.CurrentProject.Items)
         Return form
     End Function
+
+    ''' <summary>Drops the clip hotkeys that ClipItemShortcuts keeps, so the next read parses the setting again.</summary>
+    Friend Sub ForgetClipHotkeys()
+        GetType(ClipItemShortcuts).GetField("m_shortcuts", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
+    End Sub
 
     ''' <summary>Lets the window work (the load worker reports through it) until done holds.</summary>
     Friend Sub WaitFor(done As Func(Of Boolean))
